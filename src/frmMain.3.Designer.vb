@@ -1,0 +1,85 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tb_school_sizeBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Tb_school_listBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents txtStCode As System.Windows.Forms.Label
+    Friend WithEvents lblCode As System.Windows.Forms.Label
+    Friend WithEvents MFA_TOKRKLabel1 As System.Windows.Forms.Label
+    Friend WithEvents LabelTextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelTextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents AlertTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWebConf As System.Windows.Forms.TextBox
+    Friend WithEvents Tb_minibookBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents MsChartSupport1 As PerpetuumSoft.Reporting.MSChart.MSChartSupport
+    Friend WithEvents Ftp3 As Dart.Ftp.Ftp
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+
+
+    Friend WithEvents pnlPrntMain As System.Windows.Forms.Panel
+
+    Friend WithEvents pnlPrntBody As System.Windows.Forms.Panel
+    Friend WithEvents lstPrntMain As System.Windows.Forms.ListBox
+    Friend WithEvents pnlPrntTop As System.Windows.Forms.Panel
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents cmbPrntSerface As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPN2_5 As System.Windows.Forms.Label
+    Friend WithEvents btnPrntOrderOk As System.Windows.Forms.Button
+    Friend WithEvents cmbPrntQuantity As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPN2_11 As System.Windows.Forms.Label
+    Friend WithEvents cmbPrntRami As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPrntSize As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPrntCategry As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPN2_9 As System.Windows.Forms.Label
+    Friend WithEvents lblPN2_l8 As System.Windows.Forms.Label
+    Friend WithEvents lblPN2_7 As System.Windows.Forms.Label
+    Friend WithEvents lblPN2_6 As System.Windows.Forms.Label
+    Friend WithEvents pnlPrntUnder As System.Windows.Forms.Panel
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents PRINT_CheckBox18 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrntCansel As System.Windows.Forms.Button
+    Friend WithEvents btnPrntMemo As System.Windows.Forms.Button
+    Friend WithEvents btnPrntQuit As System.Windows.Forms.Button
+    Friend WithEvents btnPrintSend As System.Windows.Forms.Button
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents ast_Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents txt_txt_DATA_ALBUM_AL_BOX_COL As System.Windows.Forms.TextBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents txt_DATA_ALBUM_AL_BB_STYLE_code As System.Windows.Forms.TextBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents txt_DATA_ALBUM_AL_BB_STYLE_NM As System.Windows.Forms.TextBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents cmb_DATA_ALBUM_AL_BB_STYLE As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_CSV_DATA_ALBUM_AL_BB_STYLE_LABEL As System.Windows.Forms.Label
+    Friend WithEvents ckOpt_12 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckOpt_11 As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_DATA_ALBUM_AL_OPT_CODE_12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents txt_DATA_ALBUM_AL_OPT_12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents txt_DATA_ALBUM_AL_OPT_CODE_11 As System.Windows.Forms.TextBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents txt_DATA_ALBUM_AL_OPT_11 As System.Windows.Forms.TextBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents txtLog As System.Windows.Forms.TextBox
+    Friend WithEvents lstInfo As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox3 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox7 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox5 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox4 As System.Windows.Forms.ListBox
+    Friend WithEvents lstFix As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox8 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox9 As System.Windows.Forms.ListBox
+    Friend WithEvents FileListBox2 As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
+    Friend WithEvents FileListBox1 As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
+    Friend WithEvents DriveListBox1 As Microsoft.VisualBasic.Compatibility.VB6.DriveListBox
+    Friend WithEvents DirListBox1 As Microsoft.VisualBasic.Compatibility.VB6.DirListBox
+    Friend WithEvents txt_DATA_ALBUM_AL_OPT_CODE_10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txt_DATA_ALBUM_AL_OPT_10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class
