@@ -16,23 +16,6 @@ Imports Microsoft.VisualBasic.FileIO
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' 指定のウィンドウが存在すればアクティブにするライブラリ
-    ''' </summary>
-    ''' <param name="lpClassName">対象ウィンドウのクラス名</param>
-    ''' <param name="lpWindowName">対象ウィンドウのキャプション</param>
-    <DllImport("user32.dll", CharSet:=CharSet.Auto)> _
-    Public Shared Function FindWindow(ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
-    End Function
-    <DllImport("user32.dll")> _
-    Public Shared Function SetForegroundWindow(ByVal hWnd As IntPtr) As Boolean
-    End Function
-    <DllImport("user32.dll")> _
-    Private Shared Function ShowWindowAsync(ByVal hWnd As IntPtr, ByVal nCmdShow As Integer) As Boolean
-    End Function
-    <DllImport("user32.dll")> _
-    Private Shared Function IsIconic(ByVal hWnd As IntPtr) As Boolean
-    End Function
 
     Private Sub make_log_album()
 
