@@ -48,7 +48,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Created with no connection string, so one must be set before Open.
     ''' </summary>
-    Private cn As New OleDbConnection               '接続文字列生成オブジェクト
+    Private cn As OleDbConnection               '接続文字列生成オブジェクト
 
     '------------------------------------------------------------------
     'メンバー
