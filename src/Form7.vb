@@ -543,7 +543,7 @@ Public Class Form7
             System.Text.Encoding.GetEncoding("UTF-8")
 
         'データを送信するURL
-        Dim url As String = "http://203.0.113.20/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp"
+        Dim url As String = My.Settings.LabWebUrl2 & "/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp"
 
         'WebClientの作成
         Dim wc As New System.Net.WebClient()

@@ -31,10 +31,10 @@ Public Class Form8
                 End If
 
             Else
-                str_url = "http://www.printshop.example/"
+                str_url = My.Settings.PrintshopUrl
             End If
         Else
-            str_url = "http://www.printshop.example/"
+            str_url = My.Settings.PrintshopUrl
         End If
 
         WebBrowser1.Navigate(str_url)

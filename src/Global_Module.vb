@@ -562,7 +562,7 @@ Module Global_Module
     'send HTTP
     '-------------------------------------------------------------
     Public Sub SendFileHTTP(ByVal senfFname As String)
-        Dim URL As String = "http://203.0.113.10/upload.aspx"
+        Dim URL As String = My.Settings.LabWebUrl & "/upload.aspx"
         Dim fileName As String
         fileName = senfFname
         Dim wc As System.Net.WebClient = New System.Net.WebClient()

@@ -67,7 +67,7 @@ Partial Public Class frmCustomSet
 
             Dim strResult As String
             Dim strUrl As String
-            strUrl = "http://203.0.113.10/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/IPCheck"
+            strUrl = My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/IPCheck"
 
             Dim wc As New Net.WebClient
             wc.Encoding = System.Text.Encoding.UTF8
@@ -96,7 +96,7 @@ Partial Public Class frmCustomSet
 
 
             Dim req As System.Net.WebRequest = _
-                System.Net.WebRequest.Create("http://203.0.113.10/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinCustomCheck")
+                System.Net.WebRequest.Create(My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinCustomCheck")
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
             req.ContentLength = bs.Length

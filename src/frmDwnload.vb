@@ -57,11 +57,11 @@ Public Class frmDwnload
         Ftp2.FileType = Dart.PowerTCP.SecureFtp.FileType.Default
 
         Ftp2.Passive = True
-        G_ftp_path = "203.0.113.10"
+        G_ftp_path = My.Settings.FtpHost
 
         Ftp2.Server = G_ftp_path
-        G_ftp_user = "ftpuser"
-        G_ftp_pass = "<FTP_PASSWORD>"
+        G_ftp_user = My.Settings.FtpUser
+        G_ftp_pass = My.Settings.FtpPassword
         D_ftp_dir = "/dwnld"
 
         Ftp2.Server = G_ftp_path

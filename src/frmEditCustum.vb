@@ -37,7 +37,7 @@ Public Class frmEditCustum
 
             'HttpWebRequestの作成
 
-            Dim objWebReq As System.Net.WebRequest = System.Net.WebRequest.Create("http://203.0.113.10/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomInfo")
+            Dim objWebReq As System.Net.WebRequest = System.Net.WebRequest.Create(My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomInfo")
             'メソッドにPOSTを指定
             objWebReq.Method = "POST"
             'ポストするデータがフォーム形式であることをサーバーに伝える
@@ -81,7 +81,7 @@ Public Class frmEditCustum
             Dim byteData As Byte() = System.Text.Encoding.ASCII.GetBytes(postData)
 
             'HttpWebRequestの作成
-            Dim objWebReq As System.Net.WebRequest = System.Net.WebRequest.Create("http://203.0.113.10/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomGet")
+            Dim objWebReq As System.Net.WebRequest = System.Net.WebRequest.Create(My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomGet")
             'メソッドにPOSTを指定
             objWebReq.Method = "POST"
             'ポストするデータがフォーム形式であることをサーバーに伝える

@@ -34,7 +34,7 @@ Partial Public Class frmMain
             If ALBUM_CSV_URL <> "" Then
                 pTXT = ALBUM_CSV_URL
             Else
-                pTXT = "http://album-data.example/album_csvs_realtime_7.html"
+                pTXT = My.Settings.AlbumCsvUrl
 
             End If
 

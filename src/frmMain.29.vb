@@ -212,7 +212,7 @@ Partial Public Class frmMain
             Dim byteArray As Byte() = System.Text.Encoding.ASCII.GetBytes(postData)
 
             Dim req As System.Net.WebRequest = WebRequest.Create( _
-                "http://203.0.113.10/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp")
+                My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp")
 
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
@@ -245,7 +245,7 @@ Partial Public Class frmMain
             Dim byteArray As Byte() = System.Text.Encoding.ASCII.GetBytes(postData)
 
             Dim req As System.Net.WebRequest = WebRequest.Create( _
-                "http://203.0.113.10/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinCustomCheck")
+                My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinCustomCheck")
 
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
@@ -278,7 +278,7 @@ Partial Public Class frmMain
             Dim byteArray As Byte() = System.Text.Encoding.ASCII.GetBytes(postData)
 
             Dim req As System.Net.WebRequest = WebRequest.Create( _
-                "http://203.0.113.10/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp")
+                My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp")
 
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
@@ -308,7 +308,7 @@ Partial Public Class frmMain
             Dim byteArray As Byte() = System.Text.Encoding.ASCII.GetBytes(postData)
 
             Dim req As System.Net.WebRequest = WebRequest.Create( _
-                "http://203.0.113.10/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp")
+                My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp")
 
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
@@ -640,7 +640,7 @@ Partial Public Class frmMain
     Private Sub Post_data_authenticate(ByVal code As String, ByVal pass As String, ByVal key As String)
 
         Dim url As String = _
-       "http://203.0.113.10/cgi-bin/WebObjects/LORVARAAuth.woa/wa/Auth"
+       My.Settings.LabWebUrl & "/cgi-bin/WebObjects/LORVARAAuth.woa/wa/Auth"
         Dim wc As New WebClient
         Dim response As [Byte]()
 

@@ -442,7 +442,7 @@ Partial Public Class frmMain
 
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        Dim url As String = "http://www.photolab.example/"
+        Dim url As String = My.Settings.PhotolabUrl
         'アプリケーションファイルに関連づけられた形で起動する場合
         System.Diagnostics.Process.Start(url)
     End Sub
@@ -458,7 +458,7 @@ Partial Public Class frmMain
             Try
                 '通信可能であるか調べる
                 Dim fileUrl As String
-                fileUrl = "http://www.photolab.example/soft/albumkun/information/info.html"
+                fileUrl = My.Settings.PhotolabUrl & "soft/albumkun/information/info.html"
 
                 System.Net.WebRequest.DefaultWebProxy = Nothing
                 Dim statusCode As System.Net.HttpStatusCode

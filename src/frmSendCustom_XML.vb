@@ -440,7 +440,7 @@ Public Class frmSendCustom_XML
             ' WebRequestオブジェクトの作成
             Dim webreq As System.Net.WebRequest = _
                 System.Net.WebRequest.Create( _
-                 "http://203.0.113.10/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomInfo")
+                 My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomInfo")
             'Method属性を指定（必須）
             webreq.Method = "POST"
             'ContentType属性を指定（必須）
@@ -493,7 +493,7 @@ Public Class frmSendCustom_XML
             ' WebRequestオブジェクトの作成
             Dim webreq As System.Net.WebRequest = _
                 System.Net.WebRequest.Create( _
-                 "http://203.0.113.10/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomRegist")
+                 My.Settings.LabWebUrl & "/cgi-bin/WebObjects/ProNetCustomSetCl.woa/wa/WinPCLCustomRegist")
             'Method属性を指定（必須）
             webreq.Method = "POST"
             'ContentType属性を指定（必須）
