@@ -431,7 +431,7 @@ Partial Public Class frmMain
         'シリアル化するオブジェクト
         'シリアル化して書き込むファイル
 
-        Dim xmlSer As New System.Xml.Serialization.XmlSerializer(GetType(appClass))
+        Dim xmlSer As New System.Xml.Serialization.XmlSerializer(GetType(appClass_New))
         Dim f As New System.IO.FileStream(SetXMLFile, System.IO.FileMode.Create)
         'シリアル化する
         xmlSer.Serialize(f, zzzzz)
