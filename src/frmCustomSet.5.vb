@@ -784,7 +784,7 @@ Partial Public Class frmCustomSet
                             ' hidden checkbox is not treated as a duplicate.
                             For kk = 0 To 11
                                 If optCheck(kk).Visible = True Then
-                                    If optCheck.Item(kk).Text = AL_OPT_Row(ii).ALBM_OPTION_NM Then '値がリストに存在するなら
+                                    If optCheck(kk).Text = AL_OPT_Row(ii).ALBM_OPTION_NM Then '値がリストに存在するなら
                                         flgExist = True
                                         Exit For
                                     End If
@@ -795,8 +795,8 @@ Partial Public Class frmCustomSet
                                 ' The checkbox used is the one at the row's own index, not the
                                 ' next free one. Row n always lands in slot n, and a row whose
                                 ' name is already shown leaves its slot hidden.
-                                optCheck.Item(ii).Visible = True
-                                optCheck.Item(ii).Text = AL_OPT_Row(ii).ALBM_OPTION_NM
+                                optCheck(ii).Visible = True
+                                optCheck(ii).Text = AL_OPT_Row(ii).ALBM_OPTION_NM
 
                             End If
                         End If

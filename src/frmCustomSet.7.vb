@@ -265,15 +265,15 @@ Partial Public Class frmCustomSet
                     AllOpt_Erase()
                     Dim k As Integer = 0
                     For i As Integer = 0 To dt.Length - 1
-                        If dt.Item(i).ALBM_OPTION_NM <> "" Then
+                        If dt(i).ALBM_OPTION_NM <> "" Then
 
-                            Dim Item_name As String = dt.Item(i).CVR_NM
+                            Dim Item_name As String = dt(i).CVR_NM
                             Dim l As Integer = 0
                             Dim e_bl As Boolean = False
                             '表紙オプション
                             For l = 0 To 11
                                 If optCheck(l).Visible = True Then
-                                    If optCheck(l).Text = dt.Item(i).ALBM_OPTION_NM Then e_bl = True : Exit For
+                                    If optCheck(l).Text = dt(i).ALBM_OPTION_NM Then e_bl = True : Exit For
                                 End If
                             Next
 
@@ -282,7 +282,7 @@ Partial Public Class frmCustomSet
                             ' so that this check can drop them.
                             If Not Item_name.Contains(",!" & Hyoushi_nameComboBox.Text) Then
                                 optCheck(k).Visible = True
-                                optCheck(k).Text = dt.Item(i).ALBM_OPTION_NM
+                                optCheck(k).Text = dt(i).ALBM_OPTION_NM
                                 ' k counts the boxes shown so far. A thirteenth matching option
                                 ' indexes past the twelve boxes and throws, and the Catch reports
                                 ' it, leaving the remaining rows unlisted.

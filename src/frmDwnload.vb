@@ -403,7 +403,7 @@ Public Class frmDwnload
                         events.CompletedFile = AddressOf CompletedFile
                         events.DirectoryFailure = AddressOf DirectoryFailure
                         events.FileFailure = AddressOf FileFailure
-                        events.ProcessDirectory = AddressOf ProcessDirectory
+                        AddHandler events.ProcessDirectory, AddressOf ProcessDirectory
                         events.ProcessFile = AddressOf ProcessFile
                         events.Progress = AddressOf Progress
                         Dim fl As String = ""

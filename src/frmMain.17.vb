@@ -75,7 +75,7 @@ Partial Public Class frmMain
         fe.CompletedFile = New CompletedFileHandler(AddressOf CompletedFile)
         fe.DirectoryFailure = New DirectoryFailureHandler(AddressOf DirectoryFailure)
         fe.FileFailure = New FileFailureHandler(AddressOf FileFailure)
-        fe.ProcessDirectory = New ProcessDirectoryHandler(AddressOf ProcessDirectory)
+        AddHandler fe.ProcessDirectory, AddressOf ProcessDirectory
         fe.ProcessFile = New ProcessFileHandler(AddressOf ProcessFile)
         fe.Progress = New ICSharpCode.SharpZipLib.Core.ProgressHandler(AddressOf Progress)
 
@@ -99,7 +99,7 @@ Partial Public Class frmMain
                 oSW.Start()
                 ' Nothing for both filters takes every file and folder, and recurse includes
                 ' subfolders.
-                fr.CreateZip(zipPath, sourceDir, recurse, Nothing, Nothing)
+                fr.CreateZip(zipPath, sourceDir, recurse, CStr(Nothing), CStr(Nothing))
 
 
             Catch exp As Exception

@@ -50,7 +50,7 @@ Partial Public Class frmMain
 
         Yr = Year(dateY)
         Mt = Month(dateY)
-        Dy = Day(dateY)
+        Dy = DateAndTime.Day(dateY)
 
 
         Dim insReportline As String

@@ -364,7 +364,7 @@ Partial Public Class frmMain
         FE.CompletedFile = AddressOf CompletedFile
         FE.DirectoryFailure = AddressOf DirectoryFailure
         FE.FileFailure = AddressOf FileFailure
-        FE.ProcessDirectory = AddressOf ProcessDirectory
+        AddHandler FE.ProcessDirectory, AddressOf ProcessDirectory
         FE.ProcessFile = AddressOf ProcessFile
         FE.Progress = AddressOf Progress
 
@@ -386,7 +386,7 @@ Partial Public Class frmMain
             End If
 
             Try
-                fz.CreateZip(zipPath, sorcePath, recurse, Nothing, Nothing)
+                fz.CreateZip(zipPath, sorcePath, recurse, CStr(Nothing), CStr(Nothing))
             Catch ex As Exception
                 lstPN2Info.Items.Add(ex.Message)
 

@@ -59,7 +59,7 @@ Partial Public Class frmMain
             ctrCnt = orderPanel.Length
             ' This grows the array by one, and the new panel takes the last index. An exception
             ' after this point leaves the grown array and any placed control in place.
-            ReDim Preserve orderPanel(Me.ctrCnt)
+            ReDim Preserve orderPanel(ctrCnt)
             orderPanel(ctrCnt) = New DALNOLOR.puroduct
             ' The Name comes from gPanelNo. It is only ever incremented here, so names stay unique
             ' and do not follow position.
@@ -130,7 +130,7 @@ Partial Public Class frmMain
                     orderPanel(ctrCnt).Label15.ForeColor = Color.White
                     Me.lstPN2_4.Items.Add(orderPanel(ctrCnt).Name)
                 Else '//如果被選取項被增加
-                    Dim Ftext As Integer = Me.AddSousePno
+                    Dim Ftext As Integer = AddSousePno
                     Dim iCtr As Integer = 0
                     Dim IptCtr As Integer = 0
                     Try
@@ -256,7 +256,7 @@ Partial Public Class frmMain
             Dim MaxM = (Integer.Parse(orderPanel(Integer.Parse(text)).Label17.Text))
             AdCount = 0
             ctrCnt = orderPanel.Length
-            ReDim Preserve orderPanel(Me.ctrCnt)
+            ReDim Preserve orderPanel(ctrCnt)
             orderPanel(ctrCnt) = New DALNOLOR.puroduct
             orderPanel(ctrCnt).Name = gPanelNo
             orderPanel(ctrCnt).Label15.Text = uFname
@@ -315,7 +315,7 @@ Partial Public Class frmMain
                     orderPanel(ctrCnt).Label15.ForeColor = Color.White
                     Me.lstPN2_4.Items.Add(orderPanel(ctrCnt).Name)
                 Else '//如果被選取項被增加
-                    Dim Ftext As Integer = Me.AddSousePno
+                    Dim Ftext As Integer = AddSousePno
                     Dim iCtr As Integer = 0
                     Dim IptCtr As Integer = 0
                     Try
@@ -529,7 +529,7 @@ Partial Public Class frmMain
             '//判斷重新排列
 
 
-            Dim Ftext As Integer = Me.AddSousePno '移除的順序
+            Dim Ftext As Integer = AddSousePno '移除的順序
             Dim iCtr As Integer = 0
             Dim IptCtr As Integer = 0
             Dim idxCtr As Integer = 0

@@ -611,7 +611,7 @@ Partial Public Class frmMain
                         ' are all set.
                         sendKey = "Action<-#->-NG<-##->Code<-#->" & gRealSTcode & "<-##->Ver<-#->P-" & gVer & "<-##->MacAddr<-#->" & gMacAdress _
                             & "<-##->JobTime<-#->" & DateTime.Now.ToString & "<-##->FileName<-#->" & sendZipFname & "<-##->ErrorInfo<-#->ZIP検査エラー:実フォルダの内容数とZIP内のファイル数が一致しません"
-                        Dim rsp As String = Post_data(sendKey)
+                        Post_data(sendKey)
                     End If
 
                     MessageBox.Show("送信用ファイルを正常に処理することができませんでした。" + vbCr + "お手数をおかけいたしますがもう一度商品の登録からお願いいたします。" + vbCr + "この症状が多発する場合は弊社営業担当または技術担当までお問い合わせ下さい。", _
@@ -650,7 +650,7 @@ Partial Public Class frmMain
                             sendKey = ""
                             sendKey = "Action<-#->-NG<-##->Code<-#->" & gRealSTcode & "<-##->Ver<-#->P-" & gVer & "<-##->MacAddr<-#->" & gMacAdress _
                                 & "<-##->JobTime<-#->" & DateTime.Now.ToString & "<-##->FileName<-#->" & sendZipFname & "<-##->ErrorInfo<-#->ZIP検査エラー:プリントレポートが有りません。"
-                            Dim rsp As String = Post_data(sendKey)
+                            Post_data(sendKey)
                         End If
 
                         MessageBox.Show("送信用ファイルを正常に処理することができませんでした。" + vbCr + "お手数をおかけいたしますがもう一度商品の登録からお願いいたします。" + vbCr + "この症状が多発する場合は弊社営業担当または技術担当までお問い合わせ下さい。", _
@@ -698,7 +698,7 @@ Partial Public Class frmMain
                             sendKey = ""
                             sendKey = "Action<-#->ZIP<-##->Code<-#->" & gRealSTcode & "<-##->Ver<-#->P-" & gVer & "<-##->MacAddr<-#->" & gMacAdress _
                                 & "<-##->JobTime<-#->" & DateTime.Now.ToString & "<-##->FileName<-#->" & sendZipFname & "<-##->Info<-#->ZIP検査完了"
-                            Dim rsp As String = Post_data(sendKey)
+                            Post_data(sendKey)
                         End If
 
                     End If

@@ -26,7 +26,7 @@ Partial Public Class frmMain
 
         For int_loop_cnt = 0 To int_array_len - 1
 
-            str_name_next = c_order_New(int_loop_cnt).c_abmName()
+            str_name_next = c_order_New(int_loop_cnt).c_abmName
 
             If tx_ComboBox_ALBM_NM = str_name_next Then
 

@@ -125,11 +125,11 @@ Partial Public Class frmMain
     Private Sub EnumNetworkAdapters()
         Dim quMAC As String = "SELECT * FROM Win32_NetworkAdapterConfiguration WHERE MACAddress is not null"
 
-        Dim query As New Management.ManagementObjectSearcher(quMAC)
+        Dim query As New System.Management.ManagementObjectSearcher(quMAC)
 
-        Dim queryCol As Management.ManagementObjectCollection = query.Get()
+        Dim queryCol As System.Management.ManagementObjectCollection = query.Get()
 
-        Dim mo As Management.ManagementObject
+        Dim mo As System.Management.ManagementObject
         ' If several adapters are IP-enabled, the last one enumerated wins. If none is, gMacAdress
         ' keeps its previous value.
         For Each mo In queryCol
