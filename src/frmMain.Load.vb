@@ -48,6 +48,9 @@ Partial Public Class frmMain
             f.Session.ConnectType = Dart.Ftp.DataConnectType.Passive
         Next
 
+        gStName = ""
+        gStCode = ""
+        gemailAdress = ""
         read_setting()
         gVer = Application.ProductVersion
         Try
