@@ -20,6 +20,13 @@ Public MustInherit Class DbTableAdapterBase
     Private ReadOnly _keyColumn As String
     Private ReadOnly _namedParameters As Boolean
     Private _clearBeforeFill As Boolean = True
+    ' Read once, when the first adapter is made: under Mono, System.Web's HttpUtility (Post_data)
+    ' replaces the configuration system, after which ConfigurationManager lists none of these.
+    Private Shared ReadOnly _connectionStrings As ConnectionStringSettingsCollection
+
+    Shared Sub New()
+        _connectionStrings = ConfigurationManager.ConnectionStrings
+    End Sub
 
     ''' <param name="settingName">Name of the connection-string setting in My.Settings.</param>
     ''' <param name="defaultProvider">Provider used when the configuration names none.</param>
@@ -53,7 +60,7 @@ Public MustInherit Class DbTableAdapterBase
 
     ''' <summary>The provider factory named for the setting in the configuration.</summary>
     Friend Function GetFactory() As DbProviderFactory
-        Dim css As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("DALNOLOR.My.MySettings." & _settingName)
+        Dim css As ConnectionStringSettings = _connectionStrings("DALNOLOR.My.MySettings." & _settingName)
         Dim provider As String = Nothing
         If css IsNot Nothing Then provider = css.ProviderName
         If String.IsNullOrEmpty(provider) Then provider = _defaultProvider
@@ -62,7 +69,7 @@ Public MustInherit Class DbTableAdapterBase
 
     ''' <summary>Opens a new connection with the setting's connection string.</summary>
     Friend Function OpenConnection(ByVal factory As DbProviderFactory) As DbConnection
-        Dim css As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("DALNOLOR.My.MySettings." & _settingName)
+        Dim css As ConnectionStringSettings = _connectionStrings("DALNOLOR.My.MySettings." & _settingName)
         Dim cs As String = Nothing
         If css IsNot Nothing Then cs = css.ConnectionString
         If String.IsNullOrEmpty(cs) Then cs = CStr(My.Settings(_settingName))

@@ -349,10 +349,9 @@ Module Global_Module
     '読み込みcsv display
     '-------------------------------------------------------------
     Public Sub read_csv(ByRef codePath2 As String)
-        ' The file is read twice. The first pass decodes it as Shift_JIS (code page 932), puts
-        ' each non-empty line in lstPN2_3, and uses the count to size st_kind. The second pass
-        ' uses the VB Input statement to split each line into a studio name and code. Any error is
-        ' swallowed by the outer Catch, and a missing file leaves the list box untouched.
+        ' The file is decoded as Shift_JIS (code page 932), each non-empty line goes to lstPN2_3,
+        ' and the count sizes st_kind. Each line is then split into a studio name and code. Any
+        ' error is swallowed by the outer Catch, and a missing file leaves the list box untouched.
         Dim buffer As String
         Dim pRead As System.IO.StreamReader
         Dim tline As Integer
@@ -376,30 +375,23 @@ Module Global_Module
 
             If frmMain.lstPN2_3.Items.Count <> 0 Then
                 tline = frmMain.lstPN2_3.Items.Count
-                ' The array gets one slot per non-empty line, so a line with more than two
-                ' comma-separated fields makes Input run past the last slot. That throws, which
-                ' lands in the inner Catch.
+                ' One slot per non-empty line; each line (already decoded as Shift_JIS above; VB's
+                ' Input would decode with the platform's default code page) gives name, code.
                 ReDim st_kind(tline - 1)
-                ntemp = FreeFile()
-                FileOpen(ntemp, codePath2, OpenMode.Input)
                 stcnt = 0
-                While Not EOF(ntemp)
+                For Each stLine As String In frmMain.lstPN2_3.Items
                     Try
-                        ' Each Input reads one field up to the next comma or line end and strips
-                        ' surrounding quotes. The name must come before the code on every line.
-                        Input(ntemp, st_kind(stcnt).g_StudioName)
-                        Input(ntemp, st_kind(stcnt).g_StudioCode)
+                        ' The name must come before the code on every line; quotes are stripped.
+                        st_kind(stcnt).g_StudioName = stLine.Split(","c)(0).Trim.Trim(""""c)
+                        st_kind(stcnt).g_StudioCode = stLine.Split(","c)(1).Trim.Trim(""""c)
                     Catch ex As System.Exception
                         ' On a parse error stcnt drops to 0, so callers treat the list as empty
-                        ' even though st_kind may hold some rows already read. FileClose still
-                        ' runs after Exit While.
+                        ' even though st_kind may hold some rows already read.
                         stcnt = 0
-                        Exit While
+                        Exit For
                     End Try
                     stcnt += 1
-                End While
-
-                FileClose(ntemp)
+                Next
             End If
 
         Catch sgpEx As Exception

@@ -30,7 +30,7 @@ Partial Public Class frmCustomSet
 
         ' Taken before anything on the form is changed, so it is the album the screen showed when
         ' this load started.
-        Dim Prev_Value As String = ComboBox6.GetItemText(ComboBox6.SelectedItem)
+        Dim Prev_Value As String = ComboBox6.Text
 
         'アルバム名
         bError = True

@@ -374,8 +374,6 @@ Partial Public Class frmCustomSet
         'ALBUM_CODE
         Me.Dbo_CSV_DATA_ALBUM_AL_ALBUM_CODETableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM_CODE)
 
-        'ALBUM
-        Me.Dbo_CSV_DATA_ALBUM_AL_ALBUMTableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM)
 
 
         ' The array must be built before the handlers are attached and before CheckBox_Visible_Off
@@ -401,6 +399,8 @@ Partial Public Class frmCustomSet
             ' which box maps to which slot.
             AddHandler optCheck(i).MouseClick, AddressOf optCheck_MouseClick
         Next i
+        'ALBUM (after optCheck: its rows select ComboBox6, whose handlers clear optCheck)
+        Me.Dbo_CSV_DATA_ALBUM_AL_ALBUMTableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM)
         'テキストボックス空白化
         Me.TextBox1.Text = ""
         'リストボックス横のバーを表示

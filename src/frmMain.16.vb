@@ -325,17 +325,20 @@ MessageBoxButtons.OK)
                     '--------------------------------------
                     'イメージファイルがある場合！
 
-                    If File.Exists(PR_Photo) = True And Directory.Exists(PR_SOUCE) = True Then
+                    ' The extra cuts go with or without a target image (the cuts option of frmPhotoRunOrdervb has none).
+                    If Directory.Exists(PR_SOUCE) = True Then
                         If Directory.Exists(sendFolder & "\photorun") = False Then
                             Directory.CreateDirectory(sendFolder & "\photorun")
 
                         End If
                         Dim Mov_name As String = ""
 
+                        If File.Exists(PR_Photo) = True Then
                         Mov_name = Path.GetFileName(PR_Photo)
                         Mov_name = "PIC_" & Mov_name
                         File.Copy(PR_Photo, sendFolder & "\photorun\" & Mov_name, True)
                         Fn = Fn & Mov_name & vbNewLine
+                        End If
                         Dim PR_Files() = Directory.GetFiles(PR_SOUCE, "*", SearchOption.AllDirectories)
                         If PR_Files.Length > 0 Then
                             For j = 0 To PR_Files.Length - 1

@@ -862,7 +862,7 @@ Partial Public Class frmMain
                 Dim st_zip As New FileStream(rZ, FileMode.Open, FileAccess.Read)
                 ' Entries are only counted, not extracted.
                 Dim zipI As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(st_zip)
-                zipI.Password = "ZIP_PASSWORD_PLACEHOLDER"
+                zipI.Password = "<ZIP_PASSWORD>"
                 Dim zipEntry As ICSharpCode.SharpZipLib.Zip.ZipEntry
                 Dim zipfile As Integer = 0
                 Dim memoCheck As Boolean = False

@@ -839,7 +839,7 @@ Partial Public Class frmMain
                 Dim entry As ZipEntry
 
                 'パスワードを設定(暗号解除用）
-                zf.Password = "ZIP_PASSWORD_PLACEHOLDER"
+                zf.Password = "<ZIP_PASSWORD>"
 
                 Dim count As Integer = 0
                 Dim PRexist As Boolean

@@ -516,7 +516,7 @@ Partial Public Class frmMain
                     If lstPN2_2.Items.Count <> 0 Then
 
                         Dim tarLst As Integer
-                        chackRightChar(Work_temp_Folder)
+                        chackRightChar(sendFolder)
                         gTarDir = DName & file_name & "_mini\"
                         Try
                             If System.IO.Directory.Exists(gTarDir) = True Then

@@ -72,6 +72,8 @@ Partial Public Class frmMain
             DecryptFile(stAuthFileENC, "FILE_PASSWORD_PLACEHOLDER")
             read_Authcsv(stAuthFile)
         End If
+        ' frmregister lists these codes as the ones that may ask for dedicated mode.
+        CustomCode = If(St_Auth Is Nothing, New String() {}, (From a In St_Auth Where a.studioCode <> "" Select a.studioCode).ToArray())
 
         codecs = New Leadtools.Codecs.RasterCodecs()
         _tabPageManager = New TabPageManager(TabControl1)
@@ -100,7 +102,6 @@ Partial Public Class frmMain
             Me.Tb_print_laminateTableAdapter.Fill(Me.Order_set_print.tb_print_laminate)
             Me.Tb_print_size_surface_linkTableAdapter.Fill(Me.Order_set_print.tb_print_size_surface_link)
             Me.Tb_print_size_laminate_linkTableAdapter.Fill(Me.Order_set_print.tb_print_size_laminate_link)
-            Call New order_set_resizeTableAdapters.tb_resize_listTableAdapter().Fill(Me.Order_set_resize.tb_resize_list)
             Call New order_set_resizeTableAdapters.tb_resize_sizeTableAdapter().Fill(Me.Order_set_resize.tb_resize_size)
             Call New order_set_resizeTableAdapters.tb_resize_surfaceTableAdapter().Fill(Me.Order_set_resize.tb_resize_surface)
             Call New order_set_resizeTableAdapters.tb_resize_size_surface_linkTableAdapter().Fill(Me.Order_set_resize.tb_resize_size_surface_link)
@@ -108,6 +109,8 @@ Partial Public Class frmMain
             Call New order_set_resizeTableAdapters.tb_resize_size_goods_linkTableAdapter().Fill(Me.Order_set_resize.tb_resize_size_goods_link)
             Call New order_set_resizeTableAdapters.tb_resize_goods_optionTableAdapter().Fill(Me.Order_set_resize.tb_resize_goods_option)
             Call New order_set_resizeTableAdapters.tb_resize_goods_goods_option_linkTableAdapter().Fill(Me.Order_set_resize.tb_resize_goods_goods_option_link)
+            ' The list last: its binding sets IdTextBox6, whose TextChanged fills the sizes from tb_resize_size.
+            Call New order_set_resizeTableAdapters.tb_resize_listTableAdapter().Fill(Me.Order_set_resize.tb_resize_list)
             Call New order_set_schoolTableAdapters.tb_school_listTableAdapter().Fill(Me.Order_set_school.tb_school_list)
             Call New order_set_schoolTableAdapters.tb_school_sizeTableAdapter().Fill(Me.Order_set_school.tb_school_size)
             Call New order_set_schoolTableAdapters.tb_school_surfaceTableAdapter().Fill(Me.Order_set_school.tb_school_surface)

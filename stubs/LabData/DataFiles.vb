@@ -96,16 +96,16 @@ Public Module DataFiles
                 IdTable(cn, "tb_print_size_laminate_link", "size_id", "laminate_id")
                 Exec(cn, "CREATE TABLE [xml_ver] ([id] INTEGER PRIMARY KEY AUTOINCREMENT, [ver_no] INTEGER, [ver_date] DATETIME)")
                 Rows(cn, "tb_print_list", {"name"},
-                     {1, "ポートレート"}, {2, "デジタルスナップ"})
+                     {1, "ポートレート"}, {2, "デジタルスナップ"}, {3, "ポストカード"})
                 Rows(cn, "tb_print_size", {"list_id", "name", "code", "label"},
                      {1, 1, "六切", "P6G", ""}, {2, 1, "四切", "P4G", "大きいサイズは仕上がりまで3日かかります"},
-                     {3, 2, "L判", "DL", ""}, {4, 2, "2L判", "D2L", ""})
+                     {3, 2, "L判", "DL", ""}, {4, 2, "2L判", "D2L", ""}, {5, 3, "はがき", "PCH", ""})
                 Rows(cn, "tb_print_surface", {"name", "code", "label"},
                      {1, "光沢", "GL", ""}, {2, "ディープマット", "DM", "落ち着いた質感の面です"},
                      {3, "メタリック", "MT", ""}, {4, "絹目", "SL", ""})
                 Rows(cn, "tb_print_laminate", {"name", "code", "label"},
                      {1, "マットラミネート", "LM", ""}, {2, "光沢ラミネート", "LG", "ラミネートは四切以下のみ"})
-                Links(cn, "tb_print_size_surface_link", "size_id", "surface_id", 1, 1, 1, 2, 1, 3, 2, 1, 2, 2, 3, 1, 3, 4, 4, 1, 4, 2, 4, 4)
+                Links(cn, "tb_print_size_surface_link", "size_id", "surface_id", 1, 1, 1, 2, 1, 3, 2, 1, 2, 2, 3, 1, 3, 4, 4, 1, 4, 2, 4, 4, 5, 1)
                 Links(cn, "tb_print_size_laminate_link", "size_id", "laminate_id", 1, 1, 1, 2, 2, 1)
                 Insert(cn, "xml_ver", {"id", "ver_no", "ver_date"}, {1, 3, New DateTime(2024, 4, 1)})
 
@@ -161,8 +161,9 @@ Public Module DataFiles
                 IdTable(cn, "tb_cstm_minibook_link", "cstm_id", "minibook_id")
                 IdTable(cn, "tb_cstm_option_link", "cstm_id", "option_id")
                 IdTable(cn, "tb_minibook_option_link", "minibook_id", "option_id")
+                ' names from the fixed list frmMain_Shown puts in CSTM_Tb_albmNameComboBox (frmMain.11.vb)
                 Rows(cn, "tb_cstm", {"name", "code"},
-                     {1, "フォトブック スタンダード", "CS1"}, {2, "フォトブック プレミアム", "CS2"})
+                     {1, "ジュレ", "CS1"}, {2, "プライム", "CS2"})
                 Rows(cn, "tb_page", {"name", "code"},
                      {1, "20ページ", "20"}, {2, "30ページ", "30"}, {3, "40ページ", "40"})
                 Rows(cn, "tb_minibook", {"name", "code"},
@@ -292,7 +293,8 @@ Public Module DataFiles
     ''' AL_OPT_PAGE_QU / AL_OPT_PAGE_QUA, AL_BOX / AL_BOX_COL, AL_MINI / AL_MINI_COL, AL_ALBUM /
     ''' AL_ALBUM_CODE) comes first, so each section starts at its own marker. Fields that hold
     ''' several values are quoted ("A4,A5"); the loader wraps the leading columns in commas and
-    ''' the later list columns are written wrapped already. 0 stands for "any".
+    ''' the later list columns are written wrapped already. 0 stands for "any" (a cover's page list
+    ''' PG_NM is "0" or a list such as ",20P,30P,", frmMain.48.vb).
     ''' The text is plain ASCII, so it reads the same as Shift_JIS or as UTF-8.</summary>
     Private ReadOnly AlbumSections As String()() = {
         New String() {"CSV_DATA_ALBUM_MAS_SIZE",
@@ -320,9 +322,9 @@ Public Module DataFiles
             "PHOTOBOOK_S,A4,GLOSSY,0,UV_COAT,Laminate,U01",
             "PHOTOBOOK_P,0,PEARL,0,UV_COAT,Laminate,U11"},
         New String() {"CSV_DATA_ALBUM_AL_HYOU",
-            "PHOTOBOOK_S,""A4,A5"",HARD_COVER,"",0,"",Cover,C01",
-            "PHOTOBOOK_S,""A4,A5"",SOFT_COVER,"",0,"",Cover,C02",
-            "PHOTOBOOK_P,0,LEATHER,"",0,"",Cover,C11"},
+            "PHOTOBOOK_S,""A4,A5"",HARD_COVER,0,Cover,C01",
+            "PHOTOBOOK_S,""A4,A5"",SOFT_COVER,0,Cover,C02",
+            "PHOTOBOOK_P,0,LEATHER,0,Cover,C11"},
         New String() {"CSV_DATA_ALBUM_AL_HYOU_AUTOADD",
             "PHOTOBOOK_P,0,LEATHER,GIFT_SLEEVE,A91"},
         New String() {"CSV_DATA_ALBUM_AL_HYOU_COL",

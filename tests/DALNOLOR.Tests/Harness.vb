@@ -18,6 +18,7 @@ Public Module Harness
     Public Sub Ui(body As Action)
         SyncLock work
             If uiThread Is Nothing Then
+                UseTestConfigSettings()
                 uiThread = New Thread(Sub()
                                           For Each a In work.GetConsumingEnumerable()
                                               a()
@@ -41,6 +42,19 @@ Public Module Harness
                  End Sub)
         If Not done.Wait(TimeSpan.FromMinutes(4)) Then Throw New TimeoutException("UI work did not finish")
         If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's settings provider reads the entry program's config (the test runner's), not the test
+    ''' config that carries stubs/app.config: the program's settings are set from the latter, so no
+    ''' test reaches the addresses the code names.
+    ''' </summary>
+    Private Sub UseTestConfigSettings()
+        Dim doc = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
+        For Each el In doc.Descendants("DALNOLOR.My.MySettings").Elements("setting")
+            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
+        Next
+        If Not DALNOLOR.My.MySettings.Default.LabWebUrl.StartsWith("http://127.0.0.1") Then Throw New InvalidOperationException("stand-in settings not applied")
     End Sub
 
     ''' <summary>Pumps messages until cond holds or the time is up.</summary>

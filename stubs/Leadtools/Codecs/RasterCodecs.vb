@@ -121,7 +121,7 @@ Namespace Leadtools.Codecs
 
         Private Shared Function ConvertTo(ByVal source As Bitmap, ByVal pixelFormat As PixelFormat) As Bitmap
             Dim target As New Bitmap(source.Width, source.Height, pixelFormat)
-            target.SetResolution(source.HorizontalResolution, source.VerticalResolution)
+            If source.HorizontalResolution > 0 AndAlso source.VerticalResolution > 0 Then target.SetResolution(source.HorizontalResolution, source.VerticalResolution)
             Using g As Graphics = Graphics.FromImage(target)
                 If pixelFormat = PixelFormat.Format24bppRgb Then g.Clear(Color.White)
                 g.DrawImage(source, New Rectangle(0, 0, source.Width, source.Height), 0, 0, source.Width, source.Height, GraphicsUnit.Pixel)

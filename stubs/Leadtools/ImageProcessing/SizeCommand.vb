@@ -57,7 +57,7 @@ Namespace Leadtools.ImageProcessing
             Dim hasAlpha As Boolean = (source.PixelFormat And PixelFormat.Alpha) = PixelFormat.Alpha
             Dim target As New Bitmap(width, height, If(hasAlpha, PixelFormat.Format32bppArgb, PixelFormat.Format24bppRgb))
             Try
-                target.SetResolution(source.HorizontalResolution, source.VerticalResolution)
+                If source.HorizontalResolution > 0 AndAlso source.VerticalResolution > 0 Then target.SetResolution(source.HorizontalResolution, source.VerticalResolution)
                 Using g As Graphics = Graphics.FromImage(target)
                     g.InterpolationMode = InterpolationModeFor(flags)
                     g.PixelOffsetMode = PixelOffsetMode.Half

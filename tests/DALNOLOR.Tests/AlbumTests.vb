@@ -1,0 +1,173 @@
+Imports System.Xml.Serialization
+Imports ICSharpCode.SharpZipLib.Zip
+
+''' <summary>
+''' The アルバム tab: the album database downloaded from the lab (アルバム用データベースを取得: the album
+''' CSV of the lab web server through Get_AST_DB, Remake_CSV and GetCSV_DATA into ALBUM_DB.mdb, the
+''' tables refilled), the album choices cascading from ALBUM_DBDataSet, and an album order sent (Button1).
+''' The albums are those of the stand-in CSV (stubs/LabData/DataFiles.vb).
+''' </summary>
+<Collection("ui")>
+Public Class AlbumTests
+
+    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
+    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
+
+    <Fact>
+    Public Sub AlbumDatabaseDownloadListsTheLabsAlbumsAndRowsComeBackThroughFill()
+        Ui(Sub()
+               Try
+                   Dim f = StartAs("915001")
+                   Assert.Equal(0, Table(f, "dbo_CSV_DATA_ALBUM_AL_SIZE").Rows.Count)
+                   f.アルバム用データベースを取得ToolStripMenuItem.PerformClick()
+                   Assert.Equal({"PHOTOBOOK_P", "PHOTOBOOK_S"}, f.ComboBox6.Items.Cast(Of String).OrderBy(Function(s) s).ToArray())
+                   ' Remake_CSV/GetCSV_DATA stored the rows in ALBUM_DB.mdb; the Load of the next start fills them back.
+                   CloseMain()
+                   f = StartMain()
+                   Dim sizes = Table(f, "dbo_CSV_DATA_ALBUM_AL_SIZE").Select("ALBM_NM = ',PHOTOBOOK_P,'")
+                   Assert.Equal({"A4", "SQ20"}, sizes.Select(Function(r) CStr(r("SZ_NM"))).OrderBy(Function(s) s).ToArray())
+               Finally
+                   CloseIfOpen()
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChosenAlbumListsOnlyItsOwnSizes()
+        Ui(Sub()
+               Try
+                   Dim f = StartWithAlbums("915002")
+                   Choose(f.ComboBox6, "PHOTOBOOK_S")
+                   Dim sizes = Items(f.ComboBox7)
+                   Assert.Contains(sizes, Function(s) s.StartsWith("A5"))
+                   Assert.DoesNotContain(sizes, Function(s) s.StartsWith("SQUARE20"))
+                   Choose(f.ComboBox6, "PHOTOBOOK_P")
+                   sizes = Items(f.ComboBox7)
+                   Assert.Contains(sizes, Function(s) s.StartsWith("SQUARE20"))
+                   Assert.DoesNotContain(sizes, Function(s) s.StartsWith("A5"))
+               Finally
+                   CloseIfOpen()
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AlbumOrderUploadsReportWithAlbumCoverAndOptionCodes()
+        Dim code = "915003"
+        Dim src = Path.Combine(Path.GetTempPath(), "albumjob_" & Guid.NewGuid().ToString("N").Substring(0, 8), "album_order")
+        Directory.CreateDirectory(src)
+        MakeJpeg(Path.Combine(src, "p01.jpg"), 800, 600)
+        MakeJpeg(Path.Combine(src, "p02.jpg"), 800, 600)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Try
+                   Dim f = StartWithAlbums(code)
+                   Choose(f.ComboBox6, "PHOTOBOOK_S")
+                   f.ComboBox7.SelectedIndex = Array.FindIndex(Items(f.ComboBox7), Function(s) s.StartsWith("A4"))
+                   Choose(f.ComboBox8, "30P")
+                   Choose(f.Hyoushi_nameComboBox, "SOFT_COVER")
+                   Dim checks = Enumerable.Range(1, 12).Select(Function(i) CType(f.Controls.Find("ckOpt_" & i, True)(0), CheckBox)).ToArray()
+                   Dim opt = checks.First(Function(c) c.Visible AndAlso c.Text.Contains("NAME_PRINT"))
+                   opt.Checked = True
+                   Dim data As New DataObject(DataFormats.FileDrop, {src})
+                   CallHandler(f, "ListBox1_DragEnter1", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+                   CallHandler(f, "ListBox1_DragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                   Dim messages As New List(Of String)
+                   WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                                   {"frmOption", Sub(d) Click(d, "Button1")},
+                                   {"FrmAction", Sub(d) Click(d, "Button1")},
+                                   {"MessageBoxForm", Sub(d)
+                                                          Dim fi = d.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                                          messages.Add(If(fi Is Nothing, "?", CStr(fi.GetValue(d))))
+                                                          d.Close()
+                                                      End Sub}},
+                               Sub() f.Button1.PerformClick(), messages)
+                   CloseMain()
+                   Dim zip = Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= started).LastOrDefault()
+                   Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+                   Dim report = ReadReport(zip)
+                   Assert.Contains("UNIT_PRODUCT_CODE=PBS-A4-30" & vbCrLf, report)
+                   Assert.Contains("UNIT_OPTION_LABEL=Cover SOFT_COVER" & vbCrLf & "UNIT_OPTION_ID=C02" & vbCrLf, report)
+                   Assert.Contains("UNIT_OPTION_LABEL=NAME_PRINT" & vbCrLf & "UNIT_OPTION_ID=O01" & vbCrLf, report)
+               Finally
+                   CloseIfOpen()
+               End Try
+           End Sub)
+    End Sub
+
+    ' ---- helpers ----
+
+    ''' <summary>Start, album database fetched by the menu, album tab shown.</summary>
+    Private Shared Function StartWithAlbums(code As String) As DALNOLOR.frmMain
+        Dim f = StartAs(code)
+        f.アルバム用データベースを取得ToolStripMenuItem.PerformClick()
+        f.TabControl1.SelectedTab = f.TabPage5
+        CallHandler(f, "TabControl1_Click", EventArgs.Empty)
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Closes the main window when a test stopped with it open, so the next test starts afresh.</summary>
+    Private Shared Sub CloseIfOpen()
+        If Application.OpenForms.OfType(Of DALNOLOR.frmMain)().Any() Then CloseMain()
+    End Sub
+
+    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
+    End Sub
+
+    Private Shared Function Items(c As ComboBox) As String()
+        Return c.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
+    End Function
+
+    Private Shared Sub Choose(cb As ComboBox, text As String)
+        cb.SelectedIndex = cb.FindStringExact(text)
+        Assert.Equal(text, cb.Text)
+    End Sub
+
+    Private Shared Function ReadReport(zip As String) As String
+        Using zf As New ZipFile(zip)
+            zf.Password = ZipPassword
+            For Each en As ZipEntry In zf
+                If en.IsFile AndAlso Path.GetFileName(en.Name) = "PrintReport.txt" Then
+                    Using s = zf.GetInputStream(en), ms As New MemoryStream()
+                        s.CopyTo(ms)
+                        Return Text.Encoding.GetEncoding(932).GetString(ms.ToArray())
+                    End Using
+                End If
+            Next
+        End Using
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
+    ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
+    ''' </summary>
+    Private Shared Sub UseTestConfigSettings()
+        For Each el In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("setting")
+            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
+        Next
+    End Sub
+
+    Private Shared Function Table(f As DALNOLOR.frmMain, name As String) As Data.DataTable
+        Return f.ALBUM_DBDataSet.Tables(name)
+    End Function
+
+    ''' <summary>Fresh program folder with one studio and the user settings frmregister saves, then the start.</summary>
+    Private Shared Function StartAs(code As String) As DALNOLOR.frmMain
+        UseTestConfigSettings()
+        ' FTP_send keeps its log under Application.StartupPath\log, the test runner's folder here.
+        Try
+            Directory.CreateDirectory(Path.Combine(Application.StartupPath, "log"))
+        Catch ex As IOException
+        End Try
+        FreshProgramFolder()
+        WriteStudios("見本写真館," & code)
+        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}
+        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
+            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
+        End Using
+        Return StartMain()
+    End Function
+End Class

@@ -1,0 +1,198 @@
+Imports System.Xml.Serialization
+Imports ICSharpCode.SharpZipLib.Zip
+
+''' <summary>
+''' The customer-specific CSTM tab (a folder sent as a CSTM product order) and the PhotoRun
+''' application (slideshow with extra cuts) sent with a print order, driven through frmMain as a
+''' studio would. The CSTM tab shows only in dedicated mode: the test starts behind the
+''' authentication with the settings file frmregister leaves after it (UseCustmSP, the key).
+''' </summary>
+<Collection("ui")>
+Public Class CstmPhotoRunTests
+
+    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
+    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
+
+    <Fact>
+    Public Sub CstmOrderUploadsFolderWithReportOfProductAndOptionCodes()
+        Dim code = "917017"
+        Dim src = NewOrderFolder("cstm_order")
+        MakeJpeg(Path.Combine(src, "p01.jpg"), 400, 300)
+        MakeJpeg(Path.Combine(src, "p02.jpg"), 300, 400)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Try
+                   Dim f = StartAs(code, True)
+                   Assert.True(f.TabControl1.TabPages.Contains(f.TabPage7), "CSTM tab shown in dedicated mode")
+                   f.TabControl1.SelectedTab = f.TabPage7
+                   Application.DoEvents()
+                   f.CSTM_Tb_albmNameComboBox.SelectedIndex = f.CSTM_Tb_albmNameComboBox.Items.IndexOf("ジュレ")
+                   f.CSTM_ComboBox23.SelectedIndex = f.CSTM_ComboBox23.Items.IndexOf("20ページ")
+                   f.CSTM_ComboBox1.SelectedIndex = f.CSTM_ComboBox1.Items.IndexOf("ミニブック")
+                   f.CSTM_CheckBox2.Checked = True
+                   f.CSTM_CheckBox1.Checked = True
+                   f.CSTM_ComboBox4.Text = "2"
+                   f.CSTM_ComboBox5.Text = "1"
+                   Drop(f, "CSTM_ListBox1_DragEnter", "CSTM_ListBox1_DragDrop", src)
+                   Dim messages As New List(Of String)
+                   WithDialogs(Answers(), Sub() f.Button9.PerformClick(), messages)
+                   messages.AddRange(f.lstPN2Info.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                   CloseMain()
+                   Dim zip = UploadedZip(code, started)
+                   Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+                   Dim entries = ReadZip(zip)
+                   Assert.Contains("p01.jpg", entries.Keys)
+                   Assert.Contains("p02.jpg", entries.Keys)
+                   Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
+                   Assert.Contains("CUSTOMER_NUMBER=" & code, report)
+                   Assert.Contains("UNIT_PRODUCT_DESCRIPTION=ジュレ各2冊", report)
+                   Assert.Contains("UNIT_PRODUCT_CODE=CS120,11", report)
+                   Assert.Contains("UNIT_OPTION_LABEL=ページ数 20ページ", report)
+                   Assert.Contains("UNIT_OPTION_ID=OPC", report)
+                   Assert.Contains("UNIT_OPTION_ID=OPM", report)
+                   Assert.Contains("PRODUCT_IMAGE_FILE_NAME=p01.jpg", report)
+               Finally
+                   DALNOLOR.Global_Module.gUseCustmSP = False
+                   DALNOLOR.Global_Module.gAuthWord = ""
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintOrderAfterPhotoRunWithTwoExtraCutsCarriesTheCuts()
+        Dim code = "917018"
+        Dim src = NewOrderFolder("print")
+        MakeJpeg(Path.Combine(src, "r1.jpg"), 600, 400)
+        Dim cuts = NewOrderFolder("cuts")
+        MakeJpeg(Path.Combine(cuts, "cut_a.jpg"), 320, 240)
+        MakeJpeg(Path.Combine(cuts, "cut_b.jpg"), 240, 320)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code, False)
+               Assert.Same(f.TabPage1, f.TabControl1.SelectedTab)
+
+               ' フォトランのお申し込み, as the print tab offers it before a product is chosen: slideshow
+               ' with extra cuts, two cuts dropped on the thumbnail browser, 決定
+               Dim thumbs As Integer = -1
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmPhotoRunOrdervb", Sub(d)
+                                              CType(d.Controls.Find("RadioButton1", True)(0), RadioButton).PerformClick()
+                                              Drop(d, "RasterThumbnailBrowser1_DragEnter", "RasterThumbnailBrowser1_DragDrop", Path.Combine(cuts, "cut_a.jpg"), Path.Combine(cuts, "cut_b.jpg"))
+                                              thumbs = CType(d.Controls.Find("ListBox1", True)(0), ListBox).Items.Count
+                                              Click(d, "Button1")
+                                          End Sub}}, Sub() f.Button7.PerformClick())
+               Assert.Equal(2, thumbs)
+               Assert.Equal("フォトランお申し込み 済み", f.Button7.Text)
+
+               ' a postcard print (a PhotoRun product, so the application stays)
+               Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "r1.jpg"))
+               f.cmbPrntCategry.SelectedIndex = f.cmbPrntCategry.Items.IndexOf("ポストカード")
+               f.cmbPrntSize.SelectedIndex = f.cmbPrntSize.Items.IndexOf("はがき")
+               f.cmbPrntSerface.SelectedIndex = f.cmbPrntSerface.Items.IndexOf("光沢")
+               CallHandler(f, "frmMain_KeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
+               f.btnPrntOrderOk.PerformClick()
+               Assert.True(DALNOLOR.Global_Module.sendPhotoRun, "PhotoRun application kept")
+
+               Dim messages As New List(Of String)
+               WithDialogs(Answers(), Sub() f.btnPrintSend.PerformClick(), messages)
+               messages.AddRange(f.lstPN2Info.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+               CloseMain()
+               Dim zip = UploadedZip(code, started)
+               Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Dim entries = ReadZip(zip)
+               Assert.Contains("r1.jpg", entries.Keys)
+               Assert.Contains("photorun/soucefile/cut_a.jpg", entries.Keys)
+               Assert.Contains("photorun/soucefile/cut_b.jpg", entries.Keys)
+               Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
+               Assert.Contains("ORDER_OPTION_LABEL=フォトランデータの作成", report)
+           End Sub)
+        ' a failed run must not leave its application to later tests
+        DALNOLOR.Global_Module.sendPhotoRun = False
+        DALNOLOR.Global_Module.MakePhotoRunData = False
+        DALNOLOR.Global_Module.PR_SOUCE = ""
+    End Sub
+
+    ' ---- helpers ----
+
+    Private Shared Function NewOrderFolder(name As String) As String
+        Dim d = Path.Combine(Path.GetTempPath(), "cstmjob_" & Guid.NewGuid().ToString("N").Substring(0, 8), name)
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' Fresh program folder with one studio and the user settings frmregister saves; with
+    ''' dedicated, the settings also hold what a passed dedicated-mode authentication leaves
+    ''' (frmregister: set_ini, then the restart).
+    ''' </summary>
+    Private Shared Function StartAs(code As String, dedicated As Boolean) As DALNOLOR.frmMain
+        UseTestConfigSettings()
+        ' The lab's addresses must be the stand-ins on this machine before the program may start.
+        Assert.Equal("127.0.0.1", DALNOLOR.My.MySettings.Default.FtpHost)
+        Assert.StartsWith("http://127.0.0.1:", DALNOLOR.My.MySettings.Default.LabWebUrl)
+        FreshProgramFolder()
+        WriteStudios("見本写真館," & code)
+        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0",
+                                                   .UseCustmSP = dedicated, .AuthCher = If(dedicated, "cstm-test-key", "")}
+        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
+            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
+        End Using
+        ' FTP_send writes its log next to the exe and reads it back under Application.StartupPath,
+        ' one folder when the program runs; under the test runner StartupPath is the runner's
+        ' folder, so its log\ is linked to the program's.
+        Directory.CreateDirectory(Path.Combine(AppDir, "log"))
+        Dim runnerLog = Path.Combine(Application.StartupPath, "log")
+        If Path.GetFullPath(Application.StartupPath) <> Path.GetFullPath(AppDir) Then
+            Process.Start("ln", "-sfn """ & Path.Combine(AppDir, "log") & """ """ & runnerLog & """").WaitForExit()
+        End If
+        Return StartMain()
+    End Function
+
+    ''' <summary>
+    ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
+    ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
+    ''' </summary>
+    Private Shared Sub UseTestConfigSettings()
+        For Each el In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("setting")
+            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
+        Next
+    End Sub
+
+    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
+    End Sub
+
+    Private Shared Sub Drop(f As Form, enterHandler As String, dropHandler As String, ParamArray paths As String())
+        Dim data As New DataObject(DataFormats.FileDrop, paths)
+        CallHandler(f, enterHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+        CallHandler(f, dropHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>frmOption OK, FrmAction すぐに送信 (its default), FrmWork left to the program.</summary>
+    Private Shared Function Answers() As Dictionary(Of String, Action(Of Form))
+        Return New Dictionary(Of String, Action(Of Form)) From {
+            {"frmAlert", Sub(d) Click(d, "Button1")},
+            {"frmOption", Sub(d) Click(d, "Button1")},
+            {"FrmAction", Sub(d) Click(d, "Button1")}}
+    End Function
+
+    Private Shared Function UploadedZip(code As String, since As DateTime) As String
+        Return Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= since).OrderBy(Function(p) File.GetLastWriteTime(p)).LastOrDefault()
+    End Function
+
+    Private Shared Function ReadZip(zip As String) As Dictionary(Of String, Byte())
+        Dim entries As New Dictionary(Of String, Byte())
+        Using zf As New ZipFile(zip)
+            zf.Password = ZipPassword
+            For Each en As ZipEntry In zf
+                If Not en.IsFile Then Continue For
+                Using s = zf.GetInputStream(en), ms As New MemoryStream()
+                    s.CopyTo(ms)
+                    entries(en.Name) = ms.ToArray()
+                End Using
+            Next
+        End Using
+        Return entries
+    End Function
+End Class

@@ -1,0 +1,189 @@
+Imports System.Net
+
+''' <summary>
+''' Album presets (custom sets, db\new_custom.xml) and the custom-set editor frmCustomSet, driven from
+''' the album tab of frmMain as a studio would; the staff side (frmEditCustum, frmSendCustom_XML) is
+''' opened directly, as behind the editor's staff-IP gate (the stand-in server's IPCheck answers
+''' 127.0.0.1, so the gate stays shut for the program).
+''' </summary>
+<Collection("ui")>
+Public Class PresetTests
+
+    <Fact>
+    Public Sub PresetSavedInEditorSurvivesRestartAndFillsAlbumControls()
+        Dim name = "PRESET_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ui(Sub()
+               Dim f = StartWithAlbums(True)
+               f.ComboBox6.SelectedIndex = f.ComboBox6.Items.Count - 1
+               Application.DoEvents()
+               Dim album = f.ComboBox6.Text
+               Dim shown = SavePresetThroughEditor(f, name)
+               Assert.Equal(album, shown("ComboBox6"))
+               Assert.NotEqual("", shown("ComboBox7"))
+               Assert.True(File.Exists(PresetFile), "no preset file")
+               CloseMain()
+
+               f = StartWithAlbums(False)
+               Assert.Contains(name, ComboItems(f.ComboBox13))
+               f.ComboBox6.SelectedIndex = 0
+               Application.DoEvents()
+               Assert.NotEqual(album, f.ComboBox6.Text)
+               f.お客様専用商品名で表示ToolStripMenuItem.PerformClick()
+               f.ComboBox13.SelectedIndex = -1
+               f.ComboBox13.SelectedIndex = f.ComboBox13.Items.IndexOf(name)
+               Application.DoEvents()
+               For Each c In PresetCombos
+                   Assert.Equal(c & "=" & shown(c), c & "=" & f.Controls.Find(c, True)(0).Text)
+               Next
+               CloseMain()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SetRegisteredForTheMacComesBackFromTheEditorsFetch()
+        Dim name = "LABSET_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim code = "9" & New Random().Next(10000, 99999).ToString()
+        Ui(Sub()
+               ' The studio's PC makes a preset and is known to the lab under its customer code.
+               Dim f = StartWithAlbums(True)
+               SavePresetThroughEditor(f, name)
+               Dim mac As String = DALNOLOR.Global_Module.gMacAdress
+               Assert.False(String.IsNullOrEmpty(mac), "the PC's MAC address")
+               ReportToLab(code, mac)
+
+               ' Staff: find the customer's PC, then register the preset for that MAC at once.
+               Dim messages As New List(Of String)
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmEditCustum", Sub(ed)
+                                         ed.Controls.Find("txtTcode", True)(0).Text = code
+                                         Click(ed, "Button1")
+                                         Click(ed, "Button3")
+                                     End Sub}}, Sub() Call New DALNOLOR.frmEditCustum().ShowDialog(), messages)
+               Assert.Equal(code, DALNOLOR.Global_Module.TarCSTM_TokuiCode)
+               Dim sentTo As String = ""
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmSendCustom_XML", Sub(s)
+                                             sentTo = s.Controls.Find("TextBox1", True)(0).Text
+                                             Click(s, "Button1")
+                                             Click(s, "Button3")
+                                         End Sub},
+                   {"frmCSTM_Massage", Sub(m) Click(m, "Button1")}}, Sub() Call New DALNOLOR.frmSendCustom_XML().ShowDialog(), messages)
+               Assert.Equal(mac, sentTo)
+               Assert.True(messages.Any(Function(m) m.Contains("送信完了")), "registration: " & String.Join(" | ", messages))
+               CloseMain()
+
+               ' The same PC with its presets gone fetches its set again in the editor (Button5).
+               FreshProgramFolder()
+               WriteStudios("見本写真館,123456")
+               f = StartWithAlbums(False)
+               Assert.Empty(ComboItems(f.ComboBox13))
+               Dim editors = 0
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmCustomSet", Sub(ed)
+                                        editors += 1
+                                        If editors = 1 Then Click(ed, "Button5") Else Click(ed, "Button3")
+                                    End Sub}}, Sub() f.お客様専用商品名を確認ToolStripMenuItem.PerformClick(), messages)
+               Assert.Contains(name, ComboItems(f.ComboBox13))
+               Assert.Contains(name, File.ReadAllText(PresetFile))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheLastPresetRemovesTheFile()
+        Dim name = "LAST_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ui(Sub()
+               Dim f = StartWithAlbums(True)
+               SavePresetThroughEditor(f, name)
+               Assert.True(File.Exists(PresetFile))
+               CloseMain()
+
+               f = StartWithAlbums(False)
+               Assert.Equal({name}, ComboItems(f.ComboBox13))
+               Dim listed As Integer = -1
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmCustomSet", Sub(ed)
+                                        Dim list = CType(ed.Controls.Find("ListBox1", True)(0), ListBox)
+                                        listed = list.Items.Count
+                                        list.SelectedIndex = list.Items.IndexOf(name)
+                                        Click(ed, "Button2")
+                                        Click(ed, "Button3")
+                                    End Sub}}, Sub() f.お客様専用商品名を確認ToolStripMenuItem.PerformClick())
+               Assert.Equal(1, listed)
+               Assert.False(File.Exists(PresetFile), "the preset file is deleted with the last preset")
+               Assert.Empty(ComboItems(f.ComboBox13))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' ---- helpers ----
+
+    Private Shared ReadOnly Property PresetFile As String
+        Get
+            Return Path.Combine(AppDir, "db", "new_custom.xml")
+        End Get
+    End Property
+
+    Private Shared Function ComboItems(c As ComboBox) As String()
+        Return c.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
+    ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
+    ''' </summary>
+    Private Shared Sub UseTestConfigSettings()
+        For Each el In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("setting")
+            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
+        Next
+    End Sub
+
+    ''' <summary>Start (on a fresh folder if asked) and the album tables fetched by the menu, album tab shown.</summary>
+    Private Shared Function StartWithAlbums(fresh As Boolean) As DALNOLOR.frmMain
+        UseTestConfigSettings()
+        If fresh Then
+            FreshProgramFolder()
+            WriteStudios("見本写真館,123456")
+        End If
+        Dim f = StartMain()
+        WithDialogs(New Dictionary(Of String, Action(Of Form)), Sub() f.アルバム用データベースを取得ToolStripMenuItem.PerformClick())
+        f.TabControl1.SelectedTab = f.TabPage5
+        Application.DoEvents()
+        Assert.True(f.ComboBox6.Items.Count > 1, "album names from the album DB")
+        Return f
+    End Function
+
+    ''' <summary>The album choices a preset holds, by the control names frmMain and frmCustomSet share.</summary>
+    Private Shared ReadOnly PresetCombos As String() = {"ComboBox6", "ComboBox7", "ComboBox8", "Hyoushi_nameComboBox", "mensituComboBox", "ComboBox9", "Box_nameComboBox"}
+
+    ''' <summary>
+    ''' Button3 (カスタム登録) on the album tab, then in frmCustomSet: name, 保存する, 閉じる.
+    ''' Returns the album choices the editor showed for the preset.
+    ''' </summary>
+    Private Shared Function SavePresetThroughEditor(f As DALNOLOR.frmMain, name As String) As Dictionary(Of String, String)
+        Dim opened = False
+        Dim shown As New Dictionary(Of String, String)
+        WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+            {"frmCustomSet", Sub(ed)
+                                 opened = True
+                                 For Each c In PresetCombos
+                                     shown(c) = ed.Controls.Find(c, True)(0).Text
+                                 Next
+                                 ed.Controls.Find("TextBox1", True)(0).Text = name
+                                 Click(ed, "Button1")
+                                 Click(ed, "Button3")
+                             End Sub}}, Sub() f.Button3.PerformClick())
+        Assert.True(opened, "Button3 opens frmCustomSet")
+        Assert.Contains(name, ComboItems(f.ComboBox13))
+        Return shown
+    End Function
+
+    ''' <summary>The PC's report to the lab (WinApp), by which the lab knows the PC under its customer code.</summary>
+    Private Shared Sub ReportToLab(code As String, mac As String)
+        Using wc As New WebClient()
+            Dim data = "Action<-#->Start<-##->Code<-#->" & code & "<-##->Ver<-#->test<-##->MacAddr<-#->" & mac
+            wc.UploadValues(DALNOLOR.My.MySettings.Default.LabWebUrl & "/cgi-bin/WebObjects/ProNetAnalyzer.woa/wa/WinApp",
+                            New Specialized.NameValueCollection From {{"data", data}})
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,257 @@
+Imports System.Xml.Serialization
+Imports ICSharpCode.SharpZipLib.Zip
+
+''' <summary>
+''' The プリント tab (one panel per dropped image, a print product applied, sent) and the スクール tab
+''' (the same with a school product), driven through frmMain as a studio would: drop the files,
+''' choose, apply, send, answer the dialogs.
+''' </summary>
+<Collection("ui")>
+Public Class PrintSchoolTests
+
+    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
+    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
+
+    <Fact>
+    Public Sub PrintOrderUploadsBothImagesWithReportOfChosenProductAndStudio()
+        Dim code = "911011"
+        Dim src = NewOrderFolder()
+        MakeJpeg(Path.Combine(src, "p1.jpg"), 600, 400)
+        MakeJpeg(Path.Combine(src, "p2.jpg"), 400, 600)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               SelectTab(f, f.TabPage1)
+               Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "p1.jpg"), Path.Combine(src, "p2.jpg"))
+               Assert.Equal(2, f.orderPanel.Length)
+               File.WriteAllText("/tmp/printjob_dbg.txt", "start " & f.IdTextBox.Text & " " & f.cmbPrntCategry.SelectedIndex & " [" & f.cmbPrntCategry.Text & "] sizes " & f.cmbPrntSize.Items.Count & " " & f.cmbPrntSize.SelectedIndex & vbLf)
+               Pick(f.cmbPrntCategry, "ポートレート")
+               File.AppendAllText("/tmp/printjob_dbg.txt", "cat " & f.IdTextBox.Text & " " & f.cmbPrntCategry.SelectedIndex & " [" & f.cmbPrntCategry.Text & "] sizes " & f.cmbPrntSize.Items.Count & " " & f.cmbPrntSize.SelectedIndex & vbLf)
+               Pick(f.cmbPrntSize, "六切")
+               Pick(f.cmbPrntSerface, "光沢")
+               Pick(f.cmbPrntRami, "マットラミネート")
+               Pick(f.cmbPrntQuantity, "2")
+               SelectAll(f)
+               f.btnPrntOrderOk.PerformClick()
+               File.AppendAllText("/tmp/printjob_dbg.txt", String.Join(vbLf, {f.cmbStName.Text, f.txtStCode.Text, DALNOLOR.gStCode, f.cmbPrntSize.Text, f.cmbPrntSerface.Text, f.orderPanel(0).Label14.Text, f.orderPanel(0).purint_list.tar_sizeCode, f.btnPrntOrderOk.Enabled.ToString, String.Join(";", f.lstPN2_4.Items.Cast(Of Object))}))
+               Dim messages As New List(Of String)
+               WithDialogs(Answers(), Sub() f.btnPrintSend.PerformClick(), messages)
+               CloseMain()
+
+               Dim zip = UploadedZip(code, started)
+               Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Dim entries = ReadZip(zip)
+               Assert.Contains("p1.jpg", entries.Keys)
+               Assert.Contains("p2.jpg", entries.Keys)
+               Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
+               Assert.Contains("CUSTOMER_NUMBER=" & code, report)
+               Assert.Equal(2, CountOf(report, "UNIT_PRODUCT_CODE=P6G,GL" & vbCrLf))
+               Assert.Equal(2, CountOf(report, "UNIT_OPTION_ID=LM" & vbCrLf))
+               Assert.Contains("PRODUCT_IMAGE_FILE_NAME=p2.jpg", report)
+               Assert.True(LabRecorded(code, Path.GetFileNameWithoutExtension(zip)), "the lab server has no record of " & zip)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintSendWithPanelWithoutSizeIsRefusedAndNothingUploaded()
+        Dim code = "911012"
+        Dim src = NewOrderFolder()
+        MakeJpeg(Path.Combine(src, "q1.jpg"), 300, 200)
+        MakeJpeg(Path.Combine(src, "q2.jpg"), 300, 200)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               SelectTab(f, f.TabPage1)
+               Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "q1.jpg"), Path.Combine(src, "q2.jpg"))
+               Pick(f.cmbPrntCategry, "ポートレート")
+               Pick(f.cmbPrntSize, "六切")
+               ' only the first panel gets a product
+               f.lstPN2_4.Items.Clear()
+               f.lstPN2_4.Items.Add(f.orderPanel(0).Name)
+               f.btnPrntOrderOk.PerformClick()
+               Dim messages As New List(Of String)
+               Dim opened As New List(Of String)
+               WithDialogs(Answers(opened), Sub() f.btnPrintSend.PerformClick(), messages)
+               Assert.Contains(messages, Function(m) m.Contains("発注内容が決まってない画像があります。"))
+               Assert.Empty(opened)
+               Assert.Equal(Drawing.Color.Red, f.orderPanel(1).Panel3.BackColor)
+               Assert.NotEqual(Drawing.Color.Red, f.orderPanel(0).Panel3.BackColor)
+               CloseMain()
+               Assert.Null(UploadedZip(code, started))
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SchoolOrderUploadsFilesWithReportOfSchoolProduct()
+        Dim code = "912011"
+        Dim src = NewOrderFolder()
+        MakeJpeg(Path.Combine(src, "s1.jpg"), 500, 700)
+        MakeJpeg(Path.Combine(src, "s2.jpg"), 700, 500)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               SelectTab(f, f.TabPage6)
+               Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "s1.jpg"), Path.Combine(src, "s2.jpg"))
+               Assert.Equal(2, f.orderPanel.Length)
+               ChooseSchool(f)
+               SelectAll(f)
+               f.btnSchool_SetOrder.PerformClick()
+               Dim messages As New List(Of String)
+               WithDialogs(Answers(), Sub() f.btn_school_Send.PerformClick(), messages)
+               CloseMain()
+
+               Dim zip = UploadedZip(code, started)
+               Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Dim entries = ReadZip(zip)
+               Assert.Contains("s1.jpg", entries.Keys)
+               Assert.Contains("s2.jpg", entries.Keys)
+               Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
+               Assert.Contains("CUSTOMER_NUMBER=" & code, report)
+               Assert.Equal(2, CountOf(report, "UNIT_PRODUCT_CODE=S6,SLM,SSG" & vbCrLf))
+               Assert.Contains("UNIT_PRODUCT_DESCRIPTION=卒業アルバム用 3枚", report)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SchoolPanelWithoutSizeTurnsRedAndNothingIsSent()
+        Dim code = "912012"
+        Dim src = NewOrderFolder()
+        MakeJpeg(Path.Combine(src, "t1.jpg"), 300, 200)
+        MakeJpeg(Path.Combine(src, "t2.jpg"), 300, 200)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               SelectTab(f, f.TabPage6)
+               Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "t1.jpg"), Path.Combine(src, "t2.jpg"))
+               ChooseSchool(f)
+               f.lstPN2_4.Items.Clear()
+               f.lstPN2_4.Items.Add(f.orderPanel(1).Name)
+               f.btnSchool_SetOrder.PerformClick()
+               Dim messages As New List(Of String)
+               Dim opened As New List(Of String)
+               WithDialogs(Answers(opened), Sub() f.btn_school_Send.PerformClick(), messages)
+               Assert.Contains(messages, Function(m) m.Contains("発注内容が決まってない画像があります。"))
+               Assert.Empty(opened)
+               Assert.Equal(Drawing.Color.Red, f.orderPanel(0).Panel3.BackColor)
+               Assert.NotEqual(Drawing.Color.Red, f.orderPanel(1).Panel3.BackColor)
+               CloseMain()
+               Assert.Null(UploadedZip(code, started))
+           End Sub)
+    End Sub
+
+    ' ---- helpers ----
+
+    Private Shared Function NewOrderFolder() As String
+        Dim d = Path.Combine(Path.GetTempPath(), "printjob_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' Fresh program folder with two studios (so the send asks which one, frmAlert) and the user
+    ''' settings frmregister saves for the first, then the start.
+    ''' </summary>
+    Private Shared Function StartAs(code As String) As DALNOLOR.frmMain
+        FreshProgramFolder()
+        WriteStudios("見本写真館," & code, "第二写真館,234567")
+        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}
+        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
+            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
+        End Using
+        Return StartMain()
+    End Function
+
+    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
+    End Sub
+
+    Private Shared Sub Drop(f As Form, enterHandler As String, dropHandler As String, ParamArray paths As String())
+        Dim data As New DataObject(DataFormats.FileDrop, paths)
+        CallHandler(f, enterHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+        CallHandler(f, dropHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub SelectTab(f As DALNOLOR.frmMain, page As TabPage)
+        f.TabControl1.SelectedTab = page
+        CallHandler(f, "TabControl1_Click", EventArgs.Empty)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Ctrl+A on the main window (KeyPreview) selects every panel.</summary>
+    Private Shared Sub SelectAll(f As DALNOLOR.frmMain)
+        CallHandler(f, "frmMain_KeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
+    End Sub
+
+    ''' <summary>スクール: 卒業アルバム用, 六切, 光沢, 3 prints.</summary>
+    Private Shared Sub ChooseSchool(f As DALNOLOR.frmMain)
+        Pick(f.cmbSchool_ctgry, "卒業アルバム用")
+        Pick(f.cmbSchool_Size, "六切")
+        Pick(f.cmbSchool_srfc, "光沢")
+        Pick(f.cmbSchool_Qntity, "3")
+    End Sub
+
+    ''' <summary>
+    ''' Chooses an entry of a list as a click on it does. These lists are editable and the start
+    ''' writes prompts (サイズをお選びください …) into them; on Windows a text that is not an entry
+    ''' leaves no entry chosen, so the list is put back to that state before the entry is chosen.
+    ''' </summary>
+    Private Shared Sub Pick(c As ComboBox, item As String)
+        Dim i = c.FindStringExact(item)
+        Assert.True(i >= 0, c.Name & " does not offer " & item)
+        If c.SelectedIndex = i AndAlso c.Text = item Then Return
+        If c.SelectedIndex = i Then c.SelectedIndex = -1
+        c.SelectedIndex = i
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>frmAlert 送信する, frmOption OK, FrmAction すぐに送信 (its default); FrmWork is left to the program.</summary>
+    Private Shared Function Answers(Optional opened As List(Of String) = Nothing) As Dictionary(Of String, Action(Of Form))
+        Dim answer = Function(button As String) New Action(Of Form)(Sub(d)
+                                                                        If opened IsNot Nothing Then opened.Add(d.GetType().Name)
+                                                                        Click(d, button)
+                                                                    End Sub)
+        Return New Dictionary(Of String, Action(Of Form)) From {
+            {"frmAlert", Sub(d)
+                             File.AppendAllText("/tmp/printjob_dbg.txt", vbLf & "alert " & CType(d.Controls.Find("ComboBox1", True)(0), ComboBox).SelectedIndex & " " & CType(d.Controls.Find("ComboBox1", True)(0), ComboBox).Items.Count)
+                             answer("Button1")(d)
+                         End Sub},
+            {"frmOption", answer("Button1")},
+            {"FrmAction", answer("Button1")}}
+    End Function
+
+    Private Shared Function UploadedZip(code As String, since As DateTime) As String
+        Return Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= since).OrderBy(Function(p) File.GetLastWriteTime(p)).LastOrDefault()
+    End Function
+
+    ''' <summary>True when the lab web server's log holds this studio's FTP-done report naming the zip.</summary>
+    Private Shared Function LabRecorded(code As String, zipName As String) As Boolean
+        Dim log = Path.Combine(LabRoot, "server", "winapp.log")
+        If Not File.Exists(log) Then Return False
+        Return File.ReadAllLines(log, Text.Encoding.UTF8).Any(Function(l) l.Contains("Action<-#->FTP<-##->Code<-#->" & code & "<-##->") AndAlso l.Contains("FileName<-#->" & zipName & ".zip"))
+    End Function
+
+    Private Shared Function ReadZip(zip As String) As Dictionary(Of String, Byte())
+        Dim entries As New Dictionary(Of String, Byte())
+        Using zf As New ZipFile(zip)
+            zf.Password = ZipPassword
+            For Each en As ZipEntry In zf
+                If Not en.IsFile Then Continue For
+                Using s = zf.GetInputStream(en), ms As New MemoryStream()
+                    s.CopyTo(ms)
+                    entries(en.Name) = ms.ToArray()
+                End Using
+            Next
+        End Using
+        Return entries
+    End Function
+
+    Private Shared Function CountOf(text As String, part As String) As Integer
+        Dim n = 0, i = text.IndexOf(part)
+        While i >= 0
+            n += 1
+            i = text.IndexOf(part, i + part.Length)
+        End While
+        Return n
+    End Function
+End Class

@@ -1,0 +1,215 @@
+Imports System.Xml.Serialization
+Imports System.Xml.Linq
+Imports ICSharpCode.SharpZipLib.Zip
+
+''' <summary>
+''' The リサイズ tab (a folder sent as a resize order, or resized only) and the その他 tab (a folder sent
+''' as it is), driven through frmMain as a studio would: drop the folder, choose, click.
+''' </summary>
+<Collection("ui")>
+Public Class ResizeEtcTests
+
+    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
+    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
+
+    <Fact>
+    Public Sub ResizeOrderUploadsBothImagesAtTheChosenSizeWithReport()
+        Dim code = "913013"
+        Dim src = NewOrderFolder("rsz_send")
+        MakeJpeg(Path.Combine(src, "a.jpg"), 3000, 2000)
+        MakeJpeg(Path.Combine(src, "b.jpg"), 2000, 3000)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               ChooseResize(f, src)
+               Dim messages As New List(Of String)
+               WithDialogs(Answers(), Sub() f.btnRszSend.PerformClick(), messages)
+               CloseMain()
+               Dim zip = UploadedZip(code, started)
+               Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Dim entries = ReadZip(zip)
+               Assert.Contains("a.jpg", entries.Keys)
+               Assert.Contains("b.jpg", entries.Keys)
+               Assert.Equal(New Drawing.Size(2250, 1500), JpegSize(entries("a.jpg")))
+               Assert.Equal(New Drawing.Size(1500, 2250), JpegSize(entries("b.jpg")))
+               Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
+               Assert.Contains("R2L,GN,ON,SG", report)
+               Assert.True(LabHeard(zip, "Info<-#->ZIP検査完了", started), "the zip check passed and was reported to the lab")
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResizeOnlyWritesTheResizedImagesToTheChosenFolderAndUploadsNothing()
+        Dim code = "913014"
+        Dim src = NewOrderFolder("rsz_only")
+        MakeJpeg(Path.Combine(src, "c.jpg"), 3000, 2000)
+        Directory.CreateDirectory(Path.Combine(src, "sub"))
+        MakeJpeg(Path.Combine(src, "sub", "d.jpg"), 2000, 3000)
+        Dim outDir = NewOrderFolder("out")
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               ChooseResize(f, src)
+               Dim replies = Answers()
+               ' The output folder dialog: the studio picks outDir and presses OK.
+               replies.Add("DialogForm", Sub(d)
+                                             f.FolderBrowserDialog1.SelectedPath = outDir
+                                             d.DialogResult = DialogResult.OK
+                                         End Sub)
+               WithDialogs(replies, Sub() f.btnRszROnly.PerformClick())
+               CloseMain()
+           End Sub)
+        Dim mini = Path.Combine(outDir, "rsz_only_mini")
+        Using img = Drawing.Image.FromFile(Path.Combine(mini, "c.jpg"))
+            Assert.Equal(New Drawing.Size(2250, 1500), img.Size)
+        End Using
+        Using img = Drawing.Image.FromFile(Path.Combine(mini, "sub", "d.jpg"))
+            Assert.Equal(New Drawing.Size(1500, 2250), img.Size)
+        End Using
+        Assert.Null(UploadedZip(code, started))
+    End Sub
+
+    <Fact>
+    Public Sub OtherOrderUploadsTheFolderTreeWithReportAndChecksumAndClearsTheMemo()
+        Dim code = "914014"
+        Dim src = NewOrderFolder("etc_send")
+        File.WriteAllText(Path.Combine(src, "memo.txt"), "表紙の色は青")
+        Directory.CreateDirectory(Path.Combine(src, "inner"))
+        MakeJpeg(Path.Combine(src, "inner", "e.jpg"), 640, 480)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               SelectTab(f, f.TabPage2)
+               Drop(f, "lstEtcMain_DragEnter1", "lstEtcMain_DragDrop1", src)
+               f.txtEtc_Memo.Text = "そのまま焼いてください"
+               f.ETC_CheckBox18.Checked = True
+               Dim messages As New List(Of String)
+               WithDialogs(Answers(), Sub() f.btnEtcSend.PerformClick(), messages)
+               Dim memoAfter = f.txtEtc_Memo.Text
+               CloseMain()
+               Assert.Equal("", memoAfter)
+               Dim zip = UploadedZip(code, started)
+               Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Dim entries = ReadZip(zip)
+               Assert.Equal({"CheckSum.txt", "PrintReport.txt", "inner/e.jpg", "memo.txt"},
+                            entries.Keys.OrderBy(Function(k) k, StringComparer.Ordinal).ToArray())
+               Assert.Equal(File.ReadAllBytes(Path.Combine(src, "inner", "e.jpg")), entries("inner/e.jpg"))
+               Assert.Contains("そのまま焼いてください", Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt")))
+               Assert.True(LabHeard(zip, "Info<-#->ZIP検査完了", started), "the zip check passed and was reported to the lab")
+           End Sub)
+    End Sub
+
+    ' ---- helpers ----
+
+    Private Shared Function NewOrderFolder(name As String) As String
+        Dim d = Path.Combine(Path.GetTempPath(), "dalnolor_order_" & Guid.NewGuid().ToString("N").Substring(0, 8), name)
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
+    ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
+    ''' </summary>
+    Private Shared Sub UseTestConfigSettings()
+        For Each el In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("setting")
+            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
+        Next
+    End Sub
+
+    ''' <summary>Fresh program folder with one studio and the user settings frmregister saves, then the start.</summary>
+    Private Shared Function StartAs(code As String) As DALNOLOR.frmMain
+        UseTestConfigSettings()
+        FreshProgramFolder()
+        WriteStudios("見本写真館," & code)
+        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}
+        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
+            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
+        End Using
+        ' FTP_send writes MPut.log next to the exe and encrypts it under Application.StartupPath, one
+        ' folder when the program runs; under the test runner StartupPath is the runner's folder, so
+        ' its log\ is linked to the program's.
+        Directory.CreateDirectory(Path.Combine(AppDir, "log"))
+        Dim runnerLog = Path.Combine(Application.StartupPath, "log")
+        If Path.GetFullPath(Application.StartupPath) <> Path.GetFullPath(AppDir) Then
+            Process.Start("ln", "-sfn """ & Path.Combine(AppDir, "log") & """ """ & runnerLog & """").WaitForExit()
+        End If
+        Return StartMain()
+    End Function
+
+    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
+    End Sub
+
+    Private Shared Sub Drop(f As Form, enterHandler As String, dropHandler As String, ParamArray paths As String())
+        Dim data As New DataObject(DataFormats.FileDrop, paths)
+        CallHandler(f, enterHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+        CallHandler(f, dropHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    Private Shared Sub SelectTab(f As DALNOLOR.frmMain, page As TabPage)
+        f.TabControl1.SelectedTab = page
+        CallHandler(f, "TabControl1_Click", EventArgs.Empty)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>リサイズ tab: データリサイズ, 2L (1500px), トリミングなし, 製本なし, 光沢, the folder dropped.</summary>
+    Private Shared Sub ChooseResize(f As DALNOLOR.frmMain, folder As String)
+        SelectTab(f, f.TabPage3)
+        Choose(f.cmbRszCategory, "データリサイズ")
+        Choose(f.cmbRszSize, "2L (1500px)")
+        Choose(f.cmbRszOption, "トリミングなし")
+        Choose(f.cmbRszOption2, "製本なし")
+        Choose(f.cmbRszSurface, "光沢")
+        Drop(f, "lstpic_DragEnter1", "lstpic_DragDrop", folder)
+    End Sub
+
+    ''' <summary>frmOption OK, FrmAction すぐに送信 (its default), FrmWork left to the program.</summary>
+    Private Shared Function Answers() As Dictionary(Of String, Action(Of Form))
+        Return New Dictionary(Of String, Action(Of Form)) From {
+            {"frmAlert", Sub(d) Click(d, "Button1")},
+            {"frmOption", Sub(d) Click(d, "Button1")},
+            {"FrmAction", Sub(d) Click(d, "Button1")}}
+    End Function
+
+    ''' <summary>Picks the item from the list, so its SelectedIndexChanged runs even where it was the selected one.</summary>
+    Private Shared Sub Choose(cb As ComboBox, text As String)
+        cb.SelectedIndex = -1
+        cb.SelectedIndex = cb.FindStringExact(text)
+        Assert.Equal(text, cb.Text)
+    End Sub
+
+    Private Shared Function UploadedZip(code As String, since As DateTime) As String
+        Return Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= since).OrderBy(Function(p) File.GetLastWriteTime(p)).LastOrDefault()
+    End Function
+
+    ''' <summary>True when the lab web server's log holds, since the given time, a report naming the zip with the text.</summary>
+    Private Shared Function LabHeard(zip As String, said As String, since As DateTime) As Boolean
+        Dim log = Path.Combine(LabRoot, "server", "winapp.log")
+        Dim name = Path.GetFileNameWithoutExtension(zip)
+        Return File.Exists(log) AndAlso File.ReadAllLines(log, Text.Encoding.UTF8).Any(
+            Function(l) l.Contains("FileName<-#->" & name) AndAlso l.Contains(said) AndAlso
+                        DateTime.ParseExact(l.Substring(0, 19), "yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) >= since)
+    End Function
+
+    Private Shared Function ReadZip(zip As String) As Dictionary(Of String, Byte())
+        Dim entries As New Dictionary(Of String, Byte())
+        Using zf As New ZipFile(zip)
+            zf.Password = ZipPassword
+            For Each en As ZipEntry In zf
+                If Not en.IsFile Then Continue For
+                Using s = zf.GetInputStream(en), ms As New MemoryStream()
+                    s.CopyTo(ms)
+                    entries(en.Name) = ms.ToArray()
+                End Using
+            Next
+        End Using
+        Return entries
+    End Function
+
+    Private Shared Function JpegSize(bytes As Byte()) As Drawing.Size
+        Using ms As New MemoryStream(bytes), img = Drawing.Image.FromStream(ms)
+            Return img.Size
+        End Using
+    End Function
+End Class
