@@ -821,11 +821,8 @@ Partial Public Class frmMain
                     Try
                         frmCustomSetEdit.Close()
                         ReLoadXML = True
-                        Try
-                            frmCustomSetEdit.Dispose()
-                        Catch ex As Exception
-
-                        End Try
+                        ' The closed editor is not disposed here: this runs from its own Button5, and
+                        ' disposing the running dialog makes the new editor's menu fail to open.
 
                         frmCustomSetEdit = New frmCustomSet
                         frmCustomSetEdit.ShowDialog(Me)

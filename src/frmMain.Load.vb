@@ -52,6 +52,9 @@ Partial Public Class frmMain
         gStCode = ""
         gemailAdress = ""
         read_setting()
+        ' The code the lab's records carry: the part before "-", as a studio choice sets it.
+        gRealSTcode = If(gStCode, "")
+        If gRealSTcode.IndexOf("-") > 0 Then gRealSTcode = gRealSTcode.Substring(0, gRealSTcode.IndexOf("-")).Trim()
         gVer = Application.ProductVersion
         Try
             EnumNetworkAdapters()
@@ -96,12 +99,13 @@ Partial Public Class frmMain
         'データベース
         Try
             Me.Xml_verTableAdapter.Fill(Me.Order_set_print.xml_ver)
-            Me.Tb_print_listTableAdapter.Fill(Me.Order_set_print.tb_print_list)
             Me.Tb_print_sizeTableAdapter.Fill(Me.Order_set_print.tb_print_size)
             Me.Tb_print_surfaceTableAdapter.Fill(Me.Order_set_print.tb_print_surface)
             Me.Tb_print_laminateTableAdapter.Fill(Me.Order_set_print.tb_print_laminate)
             Me.Tb_print_size_surface_linkTableAdapter.Fill(Me.Order_set_print.tb_print_size_surface_link)
             Me.Tb_print_size_laminate_linkTableAdapter.Fill(Me.Order_set_print.tb_print_size_laminate_link)
+            ' The list last: its first id reaches IdTextBox, whose TextChanged fills the sizes.
+            Me.Tb_print_listTableAdapter.Fill(Me.Order_set_print.tb_print_list)
             Call New order_set_resizeTableAdapters.tb_resize_sizeTableAdapter().Fill(Me.Order_set_resize.tb_resize_size)
             Call New order_set_resizeTableAdapters.tb_resize_surfaceTableAdapter().Fill(Me.Order_set_resize.tb_resize_surface)
             Call New order_set_resizeTableAdapters.tb_resize_size_surface_linkTableAdapter().Fill(Me.Order_set_resize.tb_resize_size_surface_link)
@@ -111,12 +115,12 @@ Partial Public Class frmMain
             Call New order_set_resizeTableAdapters.tb_resize_goods_goods_option_linkTableAdapter().Fill(Me.Order_set_resize.tb_resize_goods_goods_option_link)
             ' The list last: its binding sets IdTextBox6, whose TextChanged fills the sizes from tb_resize_size.
             Call New order_set_resizeTableAdapters.tb_resize_listTableAdapter().Fill(Me.Order_set_resize.tb_resize_list)
-            Call New order_set_schoolTableAdapters.tb_school_listTableAdapter().Fill(Me.Order_set_school.tb_school_list)
             Call New order_set_schoolTableAdapters.tb_school_sizeTableAdapter().Fill(Me.Order_set_school.tb_school_size)
             Call New order_set_schoolTableAdapters.tb_school_surfaceTableAdapter().Fill(Me.Order_set_school.tb_school_surface)
             Call New order_set_schoolTableAdapters.tb_school_laminateTableAdapter().Fill(Me.Order_set_school.tb_school_laminate)
             Call New order_set_schoolTableAdapters.tb_school_size_surface_linkTableAdapter().Fill(Me.Order_set_school.tb_school_size_surface_link)
             Call New order_set_schoolTableAdapters.tb_school_size_laminate_linkTableAdapter().Fill(Me.Order_set_school.tb_school_size_laminate_link)
+            Call New order_set_schoolTableAdapters.tb_school_listTableAdapter().Fill(Me.Order_set_school.tb_school_list)
             Call New order_set_customTableAdapters.tb_cstmTableAdapter().Fill(Me.Order_set_custom.tb_cstm)
             Call New order_set_customTableAdapters.tb_pageTableAdapter().Fill(Me.Order_set_custom.tb_page)
             Call New order_set_customTableAdapters.tb_minibookTableAdapter().Fill(Me.Order_set_custom.tb_minibook)

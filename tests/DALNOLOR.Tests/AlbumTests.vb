@@ -140,28 +140,12 @@ Public Class AlbumTests
         Return ""
     End Function
 
-    ''' <summary>
-    ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
-    ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
-    ''' </summary>
-    Private Shared Sub UseTestConfigSettings()
-        For Each el In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("setting")
-            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
-        Next
-    End Sub
-
     Private Shared Function Table(f As DALNOLOR.frmMain, name As String) As Data.DataTable
         Return f.ALBUM_DBDataSet.Tables(name)
     End Function
 
     ''' <summary>Fresh program folder with one studio and the user settings frmregister saves, then the start.</summary>
     Private Shared Function StartAs(code As String) As DALNOLOR.frmMain
-        UseTestConfigSettings()
-        ' FTP_send keeps its log under Application.StartupPath\log, the test runner's folder here.
-        Try
-            Directory.CreateDirectory(Path.Combine(Application.StartupPath, "log"))
-        Catch ex As IOException
-        End Try
         FreshProgramFolder()
         WriteStudios("見本写真館," & code)
         Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}

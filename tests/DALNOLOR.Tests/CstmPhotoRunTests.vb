@@ -67,49 +67,54 @@ Public Class CstmPhotoRunTests
         MakeJpeg(Path.Combine(cuts, "cut_a.jpg"), 320, 240)
         MakeJpeg(Path.Combine(cuts, "cut_b.jpg"), 240, 320)
         Dim started = DateTime.Now.AddSeconds(-2)
-        Ui(Sub()
-               Dim f = StartAs(code, False)
-               Assert.Same(f.TabPage1, f.TabControl1.SelectedTab)
+        Try
+            Ui(Sub()
+                   Dim f = StartAs(code, False)
+                   Assert.Same(f.TabPage1, f.TabControl1.SelectedTab)
 
-               ' フォトランのお申し込み, as the print tab offers it before a product is chosen: slideshow
-               ' with extra cuts, two cuts dropped on the thumbnail browser, 決定
-               Dim thumbs As Integer = -1
-               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
-                   {"frmPhotoRunOrdervb", Sub(d)
-                                              CType(d.Controls.Find("RadioButton1", True)(0), RadioButton).PerformClick()
-                                              Drop(d, "RasterThumbnailBrowser1_DragEnter", "RasterThumbnailBrowser1_DragDrop", Path.Combine(cuts, "cut_a.jpg"), Path.Combine(cuts, "cut_b.jpg"))
-                                              thumbs = CType(d.Controls.Find("ListBox1", True)(0), ListBox).Items.Count
-                                              Click(d, "Button1")
-                                          End Sub}}, Sub() f.Button7.PerformClick())
-               Assert.Equal(2, thumbs)
-               Assert.Equal("フォトランお申し込み 済み", f.Button7.Text)
+                   ' フォトランのお申し込み, as the print tab offers it before a product is chosen: slideshow
+                   ' with extra cuts, two cuts dropped on the thumbnail browser, 決定
+                   Dim thumbs As Integer = -1
+                   WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                       {"frmPhotoRunOrdervb", Sub(d)
+                                                  CType(d.Controls.Find("RadioButton1", True)(0), RadioButton).PerformClick()
+                                                  Drop(d, "RasterThumbnailBrowser1_DragEnter", "RasterThumbnailBrowser1_DragDrop", Path.Combine(cuts, "cut_a.jpg"), Path.Combine(cuts, "cut_b.jpg"))
+                                                  thumbs = CType(d.Controls.Find("ListBox1", True)(0), ListBox).Items.Count
+                                                  Click(d, "Button1")
+                                              End Sub}}, Sub() f.Button7.PerformClick())
+                   Assert.Equal(2, thumbs)
+                   Assert.Equal("フォトランお申し込み 済み", f.Button7.Text)
 
-               ' a postcard print (a PhotoRun product, so the application stays)
-               Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "r1.jpg"))
-               f.cmbPrntCategry.SelectedIndex = f.cmbPrntCategry.Items.IndexOf("ポストカード")
-               f.cmbPrntSize.SelectedIndex = f.cmbPrntSize.Items.IndexOf("はがき")
-               f.cmbPrntSerface.SelectedIndex = f.cmbPrntSerface.Items.IndexOf("光沢")
-               CallHandler(f, "frmMain_KeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
-               f.btnPrntOrderOk.PerformClick()
-               Assert.True(DALNOLOR.Global_Module.sendPhotoRun, "PhotoRun application kept")
+                   ' a postcard print (a PhotoRun product, so the application stays)
+                   Dim messages As New List(Of String)
+                   WithDialogs(Answers(), Sub()
+                                              Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "r1.jpg"))
+                                              f.cmbPrntCategry.SelectedIndex = f.cmbPrntCategry.FindStringExact("ポストカード")
+                                              f.cmbPrntSize.SelectedIndex = f.cmbPrntSize.FindStringExact("はがき")
+                                              f.cmbPrntSerface.SelectedIndex = f.cmbPrntSerface.FindStringExact("光沢")
+                                              CallHandler(f, "frmMain_KeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
+                                              f.btnPrntOrderOk.PerformClick()
+                                          End Sub, messages)
+                   Assert.True(DALNOLOR.Global_Module.sendPhotoRun, "PhotoRun application kept; messages: " & String.Join(" | ", messages))
 
-               Dim messages As New List(Of String)
-               WithDialogs(Answers(), Sub() f.btnPrintSend.PerformClick(), messages)
-               messages.AddRange(f.lstPN2Info.Items.Cast(Of Object).Select(Function(o) o.ToString()))
-               CloseMain()
-               Dim zip = UploadedZip(code, started)
-               Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
-               Dim entries = ReadZip(zip)
-               Assert.Contains("r1.jpg", entries.Keys)
-               Assert.Contains("photorun/soucefile/cut_a.jpg", entries.Keys)
-               Assert.Contains("photorun/soucefile/cut_b.jpg", entries.Keys)
-               Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
-               Assert.Contains("ORDER_OPTION_LABEL=フォトランデータの作成", report)
-           End Sub)
-        ' a failed run must not leave its application to later tests
-        DALNOLOR.Global_Module.sendPhotoRun = False
-        DALNOLOR.Global_Module.MakePhotoRunData = False
-        DALNOLOR.Global_Module.PR_SOUCE = ""
+                   WithDialogs(Answers(), Sub() f.btnPrintSend.PerformClick(), messages)
+                   messages.AddRange(f.lstPN2Info.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                   CloseMain()
+                   Dim zip = UploadedZip(code, started)
+                   Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+                   Dim entries = ReadZip(zip)
+                   Assert.Contains("r1.jpg", entries.Keys)
+                   Assert.Contains("photorun/soucefile/cut_a.jpg", entries.Keys)
+                   Assert.Contains("photorun/soucefile/cut_b.jpg", entries.Keys)
+                   Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
+                   Assert.Contains("ORDER_OPTION_LABEL=フォトランデータの作成", report)
+               End Sub)
+        Finally
+            ' a failed run must not leave its application to later tests
+            DALNOLOR.Global_Module.sendPhotoRun = False
+            DALNOLOR.Global_Module.MakePhotoRunData = False
+            DALNOLOR.Global_Module.PR_SOUCE = ""
+        End Try
     End Sub
 
     ' ---- helpers ----
@@ -126,10 +131,6 @@ Public Class CstmPhotoRunTests
     ''' (frmregister: set_ini, then the restart).
     ''' </summary>
     Private Shared Function StartAs(code As String, dedicated As Boolean) As DALNOLOR.frmMain
-        UseTestConfigSettings()
-        ' The lab's addresses must be the stand-ins on this machine before the program may start.
-        Assert.Equal("127.0.0.1", DALNOLOR.My.MySettings.Default.FtpHost)
-        Assert.StartsWith("http://127.0.0.1:", DALNOLOR.My.MySettings.Default.LabWebUrl)
         FreshProgramFolder()
         WriteStudios("見本写真館," & code)
         Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0",
@@ -137,26 +138,8 @@ Public Class CstmPhotoRunTests
         Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
             Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
         End Using
-        ' FTP_send writes its log next to the exe and reads it back under Application.StartupPath,
-        ' one folder when the program runs; under the test runner StartupPath is the runner's
-        ' folder, so its log\ is linked to the program's.
-        Directory.CreateDirectory(Path.Combine(AppDir, "log"))
-        Dim runnerLog = Path.Combine(Application.StartupPath, "log")
-        If Path.GetFullPath(Application.StartupPath) <> Path.GetFullPath(AppDir) Then
-            Process.Start("ln", "-sfn """ & Path.Combine(AppDir, "log") & """ """ & runnerLog & """").WaitForExit()
-        End If
         Return StartMain()
     End Function
-
-    ''' <summary>
-    ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
-    ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
-    ''' </summary>
-    Private Shared Sub UseTestConfigSettings()
-        For Each el In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("setting")
-            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
-        Next
-    End Sub
 
     Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
         f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})

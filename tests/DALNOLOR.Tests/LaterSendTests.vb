@@ -34,7 +34,8 @@ Public Class LaterSendTests
                                              d.txtUser.Text = "lab"
                                              d.txtPass.Text = "lab-stand-in"
                                              d.CheckBox1.Checked = True
-                                             d.cmdPut.PerformClick()
+                                             ' Posted, so the answers to the dialogs it opens can run.
+                                             d.BeginInvoke(New Action(Sub() d.cmdPut.PerformClick()))
                                          End Sub},
                                {"MessageBoxForm", AnswerYes("DALNOLOR")}},
                            Sub() f.オーダーを全て送信ToolStripMenuItem.PerformClick())
@@ -96,8 +97,10 @@ Public Class LaterSendTests
                                                   Next
                                                   d.CheckBox1.Checked = True
                                                   d.FolderBrowserDialog1.SelectedPath = dl
-                                                  d.Button1.PerformClick()
-                                                  d.Button2.PerformClick()
+                                                  d.BeginInvoke(New Action(Sub()
+                                                                               d.Button1.PerformClick()
+                                                                               d.Button2.PerformClick()
+                                                                           End Sub))
                                               End Sub},
                                {"DialogForm", ChooseFolder(dl)}},
                            Sub() StartMain())

@@ -54,22 +54,26 @@ Public Class PresetTests
                ' Staff: find the customer's PC, then register the preset for that MAC at once.
                Dim messages As New List(Of String)
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
-                   {"frmEditCustum", Sub(ed)
-                                         ed.Controls.Find("txtTcode", True)(0).Text = code
-                                         Click(ed, "Button1")
-                                         Click(ed, "Button3")
-                                     End Sub}}, Sub() Call New DALNOLOR.frmEditCustum().ShowDialog(), messages)
+                   {"frmEditCustum", Sub(ed) Later(ed, Sub()
+                                                               ed.Controls.Find("txtTcode", True)(0).Text = code
+                                                               Click(ed, "Button1")
+                                                               Click(ed, "Button3")
+                                                           End Sub)},
+                   {"frmSelectCSTM_Reserve", Sub(r) Click(r, "Button1")},
+                   {"MessageBoxForm", Answer(messages)}}, Sub() Call New DALNOLOR.frmEditCustum().ShowDialog())
                Assert.Equal(code, DALNOLOR.Global_Module.TarCSTM_TokuiCode)
                Dim sentTo As String = ""
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
-                   {"frmSendCustom_XML", Sub(s)
-                                             sentTo = s.Controls.Find("TextBox1", True)(0).Text
-                                             Click(s, "Button1")
-                                             Click(s, "Button3")
-                                         End Sub},
-                   {"frmCSTM_Massage", Sub(m) Click(m, "Button1")}}, Sub() Call New DALNOLOR.frmSendCustom_XML().ShowDialog(), messages)
+                   {"frmSendCustom_XML", Sub(s) Later(s, Sub()
+                                                                 sentTo = s.Controls.Find("TextBox1", True)(0).Text
+                                                                 Click(s, "Button1")
+                                                                 Click(s, "Button3")
+                                                             End Sub)},
+                   {"frmCSTM_Massage", Sub(m) Click(m, "Button1")},
+                   {"MessageBoxForm", Answer(messages)}}, Sub() Call New DALNOLOR.frmSendCustom_XML().ShowDialog())
                Assert.Equal(mac, sentTo)
-               Assert.True(messages.Any(Function(m) m.Contains("送信完了")), "registration: " & String.Join(" | ", messages))
+               Dim labSet = Path.Combine(LabRoot, "server", "machines", New String(mac.ToUpperInvariant().Where(Function(ch) Char.IsLetterOrDigit(ch)).ToArray()), "custom.xml")
+               Assert.True(File.Exists(labSet) AndAlso File.ReadAllText(labSet).Contains(name), "the lab holds the set as the PC's current set")
                CloseMain()
 
                ' The same PC with its presets gone fetches its set again in the editor (Button5).
@@ -81,8 +85,11 @@ Public Class PresetTests
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
                    {"frmCustomSet", Sub(ed)
                                         editors += 1
-                                        If editors = 1 Then Click(ed, "Button5") Else Click(ed, "Button3")
-                                    End Sub}}, Sub() f.お客様専用商品名を確認ToolStripMenuItem.PerformClick(), messages)
+                                        Dim button = If(editors = 1, "Button5", "Button3")
+                                        Later(ed, Sub() Click(ed, button))
+                                    End Sub},
+                   {"MessageBoxForm", Answer(messages)}}, Sub() f.お客様専用商品名を確認ToolStripMenuItem.PerformClick())
+               Assert.True(editors >= 2, "the fetch reopens the editor with the fetched set")
                Assert.Contains(name, ComboItems(f.ComboBox13))
                Assert.Contains(name, File.ReadAllText(PresetFile))
                CloseMain()
@@ -102,13 +109,14 @@ Public Class PresetTests
                Assert.Equal({name}, ComboItems(f.ComboBox13))
                Dim listed As Integer = -1
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
-                   {"frmCustomSet", Sub(ed)
-                                        Dim list = CType(ed.Controls.Find("ListBox1", True)(0), ListBox)
-                                        listed = list.Items.Count
-                                        list.SelectedIndex = list.Items.IndexOf(name)
-                                        Click(ed, "Button2")
-                                        Click(ed, "Button3")
-                                    End Sub}}, Sub() f.お客様専用商品名を確認ToolStripMenuItem.PerformClick())
+                   {"frmCustomSet", Sub(ed) Later(ed, Sub()
+                                                              Dim list = CType(ed.Controls.Find("ListBox1", True)(0), ListBox)
+                                                              listed = list.Items.Count
+                                                              list.SelectedIndex = list.Items.IndexOf(name)
+                                                              Click(ed, "Button2")
+                                                              Click(ed, "Button3")
+                                                          End Sub)},
+                   {"MessageBoxForm", Answer(New List(Of String))}}, Sub() f.お客様専用商品名を確認ToolStripMenuItem.PerformClick())
                Assert.Equal(1, listed)
                Assert.False(File.Exists(PresetFile), "the preset file is deleted with the last preset")
                Assert.Empty(ComboItems(f.ComboBox13))
@@ -128,19 +136,8 @@ Public Class PresetTests
         Return c.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
     End Function
 
-    ''' <summary>
-    ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
-    ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
-    ''' </summary>
-    Private Shared Sub UseTestConfigSettings()
-        For Each el In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("setting")
-            DALNOLOR.My.MySettings.Default(el.Attribute("name").Value) = el.Element("value").Value
-        Next
-    End Sub
-
     ''' <summary>Start (on a fresh folder if asked) and the album tables fetched by the menu, album tab shown.</summary>
     Private Shared Function StartWithAlbums(fresh As Boolean) As DALNOLOR.frmMain
-        UseTestConfigSettings()
         If fresh Then
             FreshProgramFolder()
             WriteStudios("見本写真館,123456")
@@ -176,6 +173,23 @@ Public Class PresetTests
         Assert.True(opened, "Button3 opens frmCustomSet")
         Assert.Contains(name, ComboItems(f.ComboBox13))
         Return shown
+    End Function
+
+    ''' <summary>
+    ''' Runs an answer after the dialog's Shown, from its own message loop, so that the message boxes
+    ''' and dialogs it opens are answered in turn.
+    ''' </summary>
+    Private Shared Sub Later(f As Form, body As Action)
+        f.BeginInvoke(body)
+    End Sub
+
+    ''' <summary>Answers a message box with its Yes button where it has one (else closes it) and notes its text.</summary>
+    Private Shared Function Answer(messages As List(Of String)) As Action(Of Form)
+        Return Sub(m)
+                   messages.Add(String.Join(" ", m.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & m.Text)
+                   Dim yes = m.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes)
+                   If yes IsNot Nothing Then Later(m, Sub() yes.PerformClick()) Else m.Close()
+               End Sub
     End Function
 
     ''' <summary>The PC's report to the lab (WinApp), by which the lab knows the PC under its customer code.</summary>

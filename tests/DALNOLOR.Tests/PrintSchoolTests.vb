@@ -24,16 +24,13 @@ Public Class PrintSchoolTests
                SelectTab(f, f.TabPage1)
                Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "p1.jpg"), Path.Combine(src, "p2.jpg"))
                Assert.Equal(2, f.orderPanel.Length)
-               File.WriteAllText("/tmp/printjob_dbg.txt", "start " & f.IdTextBox.Text & " " & f.cmbPrntCategry.SelectedIndex & " [" & f.cmbPrntCategry.Text & "] sizes " & f.cmbPrntSize.Items.Count & " " & f.cmbPrntSize.SelectedIndex & vbLf)
                Pick(f.cmbPrntCategry, "ポートレート")
-               File.AppendAllText("/tmp/printjob_dbg.txt", "cat " & f.IdTextBox.Text & " " & f.cmbPrntCategry.SelectedIndex & " [" & f.cmbPrntCategry.Text & "] sizes " & f.cmbPrntSize.Items.Count & " " & f.cmbPrntSize.SelectedIndex & vbLf)
                Pick(f.cmbPrntSize, "六切")
                Pick(f.cmbPrntSerface, "光沢")
                Pick(f.cmbPrntRami, "マットラミネート")
                Pick(f.cmbPrntQuantity, "2")
                SelectAll(f)
                f.btnPrntOrderOk.PerformClick()
-               File.AppendAllText("/tmp/printjob_dbg.txt", String.Join(vbLf, {f.cmbStName.Text, f.txtStCode.Text, DALNOLOR.gStCode, f.cmbPrntSize.Text, f.cmbPrntSerface.Text, f.orderPanel(0).Label14.Text, f.orderPanel(0).purint_list.tar_sizeCode, f.btnPrntOrderOk.Enabled.ToString, String.Join(";", f.lstPN2_4.Items.Cast(Of Object))}))
                Dim messages As New List(Of String)
                WithDialogs(Answers(), Sub() f.btnPrintSend.PerformClick(), messages)
                CloseMain()
@@ -212,10 +209,7 @@ Public Class PrintSchoolTests
                                                                         Click(d, button)
                                                                     End Sub)
         Return New Dictionary(Of String, Action(Of Form)) From {
-            {"frmAlert", Sub(d)
-                             File.AppendAllText("/tmp/printjob_dbg.txt", vbLf & "alert " & CType(d.Controls.Find("ComboBox1", True)(0), ComboBox).SelectedIndex & " " & CType(d.Controls.Find("ComboBox1", True)(0), ComboBox).Items.Count)
-                             answer("Button1")(d)
-                         End Sub},
+            {"frmAlert", answer("Button1")},
             {"frmOption", answer("Button1")},
             {"FrmAction", answer("Button1")}}
     End Function

@@ -27,6 +27,15 @@ Public Class UserSettingsTests
                End Sub
     End Function
 
+    ' Quit records of the lab web server carrying the studio code.
+    Private Shared Function QuitCount(code As String) As Integer
+        Dim log = Path.Combine(LabRoot, "server", "winapp.log")
+        If Not File.Exists(log) Then Return 0
+        Using r As New StreamReader(New FileStream(log, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Return r.ReadToEnd().Split({vbLf}, StringSplitOptions.None).Count(Function(l) l.Contains("Action<-#->Quit<-##->Code<-#->" & code & "<-##->"))
+        End Using
+    End Function
+
     <Fact>
     Public Sub RegisterRefusesMalformedMailAndKeepsValidEntryOverRestart()
         Ui(Sub()
@@ -58,7 +67,9 @@ Public Class UserSettingsTests
                Assert.NotEqual("", mac)
                Assert.Contains("試験写真館", f.Text)
                Assert.Equal("4321", f.txtStCode.Text)
+               Dim quits = QuitCount("4321")
                CloseMain()
+               Assert.True(WaitFor(Function() QuitCount("4321") = quits + 1, 10), "Quit reported with the code")
 
                f = StartMain()
                Dim back As String() = Nothing
@@ -72,6 +83,7 @@ Public Class UserSettingsTests
                Assert.Equal({"試験写真館", "4321", "studio@example.jp"}, back)
                Assert.Equal("試験写真館", f.cmbStName.Text)
                CloseMain()
+               Assert.True(WaitFor(Function() QuitCount("4321") = quits + 2, 10), "Quit reported with the code after a restart")
            End Sub)
     End Sub
 
