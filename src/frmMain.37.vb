@@ -568,7 +568,7 @@ Partial Public Class frmMain
 
                 ' This must match the password the archive was written with. Otherwise reading the
                 ' entries throws, and the Catch below resets the screen without a message.
-                z.Password = "YOUR_ZIP_PASSWORD"
+                z.Password = "<ZIP_PASSWORD>"
                 Dim entry As ICSharpCode.SharpZipLib.Zip.ZipEntry
                 Dim tmCt As Integer = 0
                 Dim tmpresult As Boolean = False

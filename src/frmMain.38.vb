@@ -326,7 +326,7 @@ Partial Public Class frmMain
 
     Private Sub btnSchool_SetOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSchool_SetOrder.Click
 
-        If cmbPrntCategry.Text = "カテゴリーをお選びください" Then
+        If cmbSchool_ctgry.Text = "カテゴリーをお選びください" Then
             MsgBox("発注内容が決まっていません。ご確認ください。", MsgBoxStyle.Information, "注意")
             Exit Sub
         End If

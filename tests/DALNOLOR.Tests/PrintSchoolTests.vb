@@ -20,23 +20,29 @@ Public Class PrintSchoolTests
         MakeJpeg(Path.Combine(src, "p2.jpg"), 400, 600)
         Dim started = DateTime.Now.AddSeconds(-2)
         Ui(Sub()
-               Dim f = StartAs(code)
-               SelectTab(f, f.TabPage1)
-               Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "p1.jpg"), Path.Combine(src, "p2.jpg"))
-               Assert.Equal(2, f.orderPanel.Length)
-               Pick(f.cmbPrntCategry, "ポートレート")
-               Pick(f.cmbPrntSize, "六切")
-               Pick(f.cmbPrntSerface, "光沢")
-               Pick(f.cmbPrntRami, "マットラミネート")
-               Pick(f.cmbPrntQuantity, "2")
-               SelectAll(f)
-               f.btnPrntOrderOk.PerformClick()
                Dim messages As New List(Of String)
-               WithDialogs(Answers(), Sub() f.btnPrintSend.PerformClick(), messages)
-               CloseMain()
+               Dim opened As New List(Of String)
+               Dim f = StartAs(code)
+               Try
+                   SelectTab(f, f.TabPage1)
+                   Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "p1.jpg"), Path.Combine(src, "p2.jpg"))
+                   Assert.Equal(2, f.orderPanel.Length)
+                   Pick(f.cmbPrntCategry, "ポートレート")
+                   Pick(f.cmbPrntSize, "六切")
+                   Pick(f.cmbPrntSerface, "光沢")
+                   Pick(f.cmbPrntRami, "マットラミネート")
+                   Pick(f.cmbPrntQuantity, "2")
+                   SelectAll(f)
+                   Apply(f.btnPrntOrderOk)
+                   WithDialogs(Answers(messages, opened), Sub() f.btnPrintSend.PerformClick())
+               Finally
+                   CloseMain()
+               End Try
 
                Dim zip = UploadedZip(code, started)
                Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Assert.Equal({"frmAlert", "frmOption", "FrmAction"}, opened)
+               Assert.Contains(messages, Function(m) m.Contains("送信完了"))
                Dim entries = ReadZip(zip)
                Assert.Contains("p1.jpg", entries.Keys)
                Assert.Contains("p2.jpg", entries.Keys)
@@ -57,23 +63,26 @@ Public Class PrintSchoolTests
         MakeJpeg(Path.Combine(src, "q2.jpg"), 300, 200)
         Dim started = DateTime.Now.AddSeconds(-2)
         Ui(Sub()
-               Dim f = StartAs(code)
-               SelectTab(f, f.TabPage1)
-               Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "q1.jpg"), Path.Combine(src, "q2.jpg"))
-               Pick(f.cmbPrntCategry, "ポートレート")
-               Pick(f.cmbPrntSize, "六切")
-               ' only the first panel gets a product
-               f.lstPN2_4.Items.Clear()
-               f.lstPN2_4.Items.Add(f.orderPanel(0).Name)
-               f.btnPrntOrderOk.PerformClick()
                Dim messages As New List(Of String)
                Dim opened As New List(Of String)
-               WithDialogs(Answers(opened), Sub() f.btnPrintSend.PerformClick(), messages)
-               Assert.Contains(messages, Function(m) m.Contains("発注内容が決まってない画像があります。"))
-               Assert.Empty(opened)
-               Assert.Equal(Drawing.Color.Red, f.orderPanel(1).Panel3.BackColor)
-               Assert.NotEqual(Drawing.Color.Red, f.orderPanel(0).Panel3.BackColor)
-               CloseMain()
+               Dim f = StartAs(code)
+               Try
+                   SelectTab(f, f.TabPage1)
+                   Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "q1.jpg"), Path.Combine(src, "q2.jpg"))
+                   Pick(f.cmbPrntCategry, "ポートレート")
+                   Pick(f.cmbPrntSize, "六切")
+                   ' only the first panel gets a product
+                   f.lstPN2_4.Items.Clear()
+                   f.lstPN2_4.Items.Add(f.orderPanel(0).Name)
+                   Apply(f.btnPrntOrderOk)
+                   WithDialogs(Answers(messages, opened), Sub() f.btnPrintSend.PerformClick())
+                   Assert.Contains(messages, Function(m) m.Contains("発注内容が決まってない画像があります。"))
+                   Assert.Empty(opened)
+                   Assert.Equal(Drawing.Color.Red, f.orderPanel(1).Panel3.BackColor)
+                   Assert.NotEqual(Drawing.Color.Red, f.orderPanel(0).Panel3.BackColor)
+               Finally
+                   CloseMain()
+               End Try
                Assert.Null(UploadedZip(code, started))
            End Sub)
     End Sub
@@ -86,19 +95,25 @@ Public Class PrintSchoolTests
         MakeJpeg(Path.Combine(src, "s2.jpg"), 700, 500)
         Dim started = DateTime.Now.AddSeconds(-2)
         Ui(Sub()
-               Dim f = StartAs(code)
-               SelectTab(f, f.TabPage6)
-               Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "s1.jpg"), Path.Combine(src, "s2.jpg"))
-               Assert.Equal(2, f.orderPanel.Length)
-               ChooseSchool(f)
-               SelectAll(f)
-               f.btnSchool_SetOrder.PerformClick()
                Dim messages As New List(Of String)
-               WithDialogs(Answers(), Sub() f.btn_school_Send.PerformClick(), messages)
-               CloseMain()
+               Dim opened As New List(Of String)
+               Dim f = StartAs(code)
+               Try
+                   SelectTab(f, f.TabPage6)
+                   Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "s1.jpg"), Path.Combine(src, "s2.jpg"))
+                   Assert.Equal(2, f.orderPanel.Length)
+                   ChooseSchool(f)
+                   SelectAll(f)
+                   Apply(f.btnSchool_SetOrder)
+                   WithDialogs(Answers(messages, opened), Sub() f.btn_school_Send.PerformClick())
+               Finally
+                   CloseMain()
+               End Try
 
                Dim zip = UploadedZip(code, started)
                Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Assert.Equal({"frmAlert", "frmOption", "FrmAction"}, opened)
+               Assert.Contains(messages, Function(m) m.Contains("送信完了"))
                Dim entries = ReadZip(zip)
                Assert.Contains("s1.jpg", entries.Keys)
                Assert.Contains("s2.jpg", entries.Keys)
@@ -117,21 +132,24 @@ Public Class PrintSchoolTests
         MakeJpeg(Path.Combine(src, "t2.jpg"), 300, 200)
         Dim started = DateTime.Now.AddSeconds(-2)
         Ui(Sub()
-               Dim f = StartAs(code)
-               SelectTab(f, f.TabPage6)
-               Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "t1.jpg"), Path.Combine(src, "t2.jpg"))
-               ChooseSchool(f)
-               f.lstPN2_4.Items.Clear()
-               f.lstPN2_4.Items.Add(f.orderPanel(1).Name)
-               f.btnSchool_SetOrder.PerformClick()
                Dim messages As New List(Of String)
                Dim opened As New List(Of String)
-               WithDialogs(Answers(opened), Sub() f.btn_school_Send.PerformClick(), messages)
-               Assert.Contains(messages, Function(m) m.Contains("発注内容が決まってない画像があります。"))
-               Assert.Empty(opened)
-               Assert.Equal(Drawing.Color.Red, f.orderPanel(0).Panel3.BackColor)
-               Assert.NotEqual(Drawing.Color.Red, f.orderPanel(1).Panel3.BackColor)
-               CloseMain()
+               Dim f = StartAs(code)
+               Try
+                   SelectTab(f, f.TabPage6)
+                   Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "t1.jpg"), Path.Combine(src, "t2.jpg"))
+                   ChooseSchool(f)
+                   f.lstPN2_4.Items.Clear()
+                   f.lstPN2_4.Items.Add(f.orderPanel(1).Name)
+                   Apply(f.btnSchool_SetOrder)
+                   WithDialogs(Answers(messages, opened), Sub() f.btn_school_Send.PerformClick())
+                   Assert.Contains(messages, Function(m) m.Contains("発注内容が決まってない画像があります。"))
+                   Assert.Empty(opened)
+                   Assert.Equal(Drawing.Color.Red, f.orderPanel(0).Panel3.BackColor)
+                   Assert.NotEqual(Drawing.Color.Red, f.orderPanel(1).Panel3.BackColor)
+               Finally
+                   CloseMain()
+               End Try
                Assert.Null(UploadedZip(code, started))
            End Sub)
     End Sub
@@ -175,6 +193,13 @@ Public Class PrintSchoolTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Applies the chosen product to the selected panels; the button must take it without a word.</summary>
+    Private Shared Sub Apply(button As Button)
+        Dim messages As New List(Of String)
+        WithDialogs(Answers(messages, New List(Of String)), Sub() button.PerformClick())
+        Assert.True(messages.Count = 0, button.Name & ": " & String.Join(" | ", messages))
+    End Sub
+
     ''' <summary>Ctrl+A on the main window (KeyPreview) selects every panel.</summary>
     Private Shared Sub SelectAll(f As DALNOLOR.frmMain)
         CallHandler(f, "frmMain_KeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
@@ -202,13 +227,23 @@ Public Class PrintSchoolTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>frmAlert 送信する, frmOption OK, FrmAction すぐに送信 (its default); FrmWork is left to the program.</summary>
-    Private Shared Function Answers(Optional opened As List(Of String) = Nothing) As Dictionary(Of String, Action(Of Form))
+    ''' <summary>
+    ''' frmAlert 送信する (the studio it preselects), frmOption OK, FrmAction すぐに送信 (its default);
+    ''' FrmWork is left to the program. The dialogs opened go to opened, the message boxes' texts to
+    ''' messages (Mono paints a message box's text, so it is read from the box's fields).
+    ''' </summary>
+    Private Shared Function Answers(messages As List(Of String), opened As List(Of String)) As Dictionary(Of String, Action(Of Form))
         Dim answer = Function(button As String) New Action(Of Form)(Sub(d)
-                                                                        If opened IsNot Nothing Then opened.Add(d.GetType().Name)
+                                                                        opened.Add(d.GetType().Name)
                                                                         Click(d, button)
                                                                     End Sub)
         Return New Dictionary(Of String, Action(Of Form)) From {
+            {"MessageBoxForm", Sub(box)
+                                   Dim texts = box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                                       Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(box)))
+                                   messages.Add(String.Join(" ", texts) & " " & box.Text)
+                                   box.Close()
+                               End Sub},
             {"frmAlert", answer("Button1")},
             {"frmOption", answer("Button1")},
             {"FrmAction", answer("Button1")}}
