@@ -89,12 +89,25 @@ Public Module Harness
 
     ''' <summary>The program's main window as its start shows it (My.Forms.frmMain).</summary>
     Public Function StartMain() As DALNOLOR.frmMain
+        NewProcessGlobals()
         Dim f = DALNOLOR.My.MyProject.Forms.frmMain
         f.Show()
         WaitFor(Function() f.Visible, 10)
         Application.DoEvents()
         Return f
     End Function
+
+    ''' <summary>
+    ''' Each start is a new process for the program: its module globals go back to what the process
+    ''' begins with (defaults, then the module's own initializers).
+    ''' </summary>
+    Private Sub NewProcessGlobals()
+        Dim t = GetType(DALNOLOR.Global_Module)
+        For Each fi In t.GetFields(Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            If Not fi.IsLiteral AndAlso Not fi.IsInitOnly Then fi.SetValue(Nothing, If(fi.FieldType.IsValueType, Activator.CreateInstance(fi.FieldType), Nothing))
+        Next
+        If t.TypeInitializer IsNot Nothing Then t.TypeInitializer.Invoke(Nothing, Nothing)
+    End Sub
 
     ''' <summary>Closes the main window through its FormClosing, answering its questions with No.</summary>
     Public Sub CloseMain()
