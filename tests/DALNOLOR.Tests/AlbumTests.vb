@@ -10,9 +10,6 @@ Imports ICSharpCode.SharpZipLib.Zip
 <Collection("ui")>
 Public Class AlbumTests
 
-    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
-    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
-
     <Fact>
     Public Sub AlbumDatabaseDownloadListsTheLabsAlbumsAndRowsComeBackThroughFill()
         Ui(Sub()
@@ -38,11 +35,11 @@ Public Class AlbumTests
                Try
                    Dim f = StartWithAlbums("915002")
                    Choose(f.ComboBox6, "PHOTOBOOK_S")
-                   Dim sizes = Items(f.ComboBox7)
+                   Dim sizes = ComboItems(f.ComboBox7)
                    Assert.Contains(sizes, Function(s) s.StartsWith("A5"))
                    Assert.DoesNotContain(sizes, Function(s) s.StartsWith("SQUARE20"))
                    Choose(f.ComboBox6, "PHOTOBOOK_P")
-                   sizes = Items(f.ComboBox7)
+                   sizes = ComboItems(f.ComboBox7)
                    Assert.Contains(sizes, Function(s) s.StartsWith("SQUARE20"))
                    Assert.DoesNotContain(sizes, Function(s) s.StartsWith("A5"))
                Finally
@@ -63,7 +60,7 @@ Public Class AlbumTests
                Try
                    Dim f = StartWithAlbums(code)
                    Choose(f.ComboBox6, "PHOTOBOOK_S")
-                   f.ComboBox7.SelectedIndex = Array.FindIndex(Items(f.ComboBox7), Function(s) s.StartsWith("A4"))
+                   f.ComboBox7.SelectedIndex = Array.FindIndex(ComboItems(f.ComboBox7), Function(s) s.StartsWith("A4"))
                    Choose(f.ComboBox8, "30P")
                    Choose(f.Hyoushi_nameComboBox, "SOFT_COVER")
                    Dim checks = Enumerable.Range(1, 12).Select(Function(i) CType(f.Controls.Find("ckOpt_" & i, True)(0), CheckBox)).ToArray()
@@ -101,28 +98,13 @@ Public Class AlbumTests
     Private Shared Function StartWithAlbums(code As String) As DALNOLOR.frmMain
         Dim f = StartAs(code)
         f.アルバム用データベースを取得ToolStripMenuItem.PerformClick()
-        f.TabControl1.SelectedTab = f.TabPage5
-        CallHandler(f, "TabControl1_Click", EventArgs.Empty)
-        Application.DoEvents()
+        SelectTab(f, f.TabPage5)
         Return f
     End Function
 
     ''' <summary>Closes the main window when a test stopped with it open, so the next test starts afresh.</summary>
     Private Shared Sub CloseIfOpen()
         If Application.OpenForms.OfType(Of DALNOLOR.frmMain)().Any() Then CloseMain()
-    End Sub
-
-    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
-        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
-    End Sub
-
-    Private Shared Function Items(c As ComboBox) As String()
-        Return c.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
-    End Function
-
-    Private Shared Sub Choose(cb As ComboBox, text As String)
-        cb.SelectedIndex = cb.FindStringExact(text)
-        Assert.Equal(text, cb.Text)
     End Sub
 
     Private Shared Function ReadReport(zip As String) As String
@@ -142,16 +124,5 @@ Public Class AlbumTests
 
     Private Shared Function Table(f As DALNOLOR.frmMain, name As String) As Data.DataTable
         Return f.ALBUM_DBDataSet.Tables(name)
-    End Function
-
-    ''' <summary>Fresh program folder with one studio and the user settings frmregister saves, then the start.</summary>
-    Private Shared Function StartAs(code As String) As DALNOLOR.frmMain
-        FreshProgramFolder()
-        WriteStudios("見本写真館," & code)
-        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}
-        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
-            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
-        End Using
-        Return StartMain()
     End Function
 End Class

@@ -10,9 +10,6 @@ Imports ICSharpCode.SharpZipLib.Zip
 <Collection("ui")>
 Public Class CstmPhotoRunTests
 
-    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
-    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
-
     <Fact>
     Public Sub CstmOrderUploadsFolderWithReportOfProductAndOptionCodes()
         Dim code = "917017"
@@ -116,66 +113,4 @@ Public Class CstmPhotoRunTests
             DALNOLOR.Global_Module.PR_SOUCE = ""
         End Try
     End Sub
-
-    ' ---- helpers ----
-
-    Private Shared Function NewOrderFolder(name As String) As String
-        Dim d = Path.Combine(Path.GetTempPath(), "cstmjob_" & Guid.NewGuid().ToString("N").Substring(0, 8), name)
-        Directory.CreateDirectory(d)
-        Return d
-    End Function
-
-    ''' <summary>
-    ''' Fresh program folder with one studio and the user settings frmregister saves; with
-    ''' dedicated, the settings also hold what a passed dedicated-mode authentication leaves
-    ''' (frmregister: set_ini, then the restart).
-    ''' </summary>
-    Private Shared Function StartAs(code As String, dedicated As Boolean) As DALNOLOR.frmMain
-        FreshProgramFolder()
-        WriteStudios("見本写真館," & code)
-        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0",
-                                                   .UseCustmSP = dedicated, .AuthCher = If(dedicated, "cstm-test-key", "")}
-        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
-            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
-        End Using
-        Return StartMain()
-    End Function
-
-    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
-        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
-    End Sub
-
-    Private Shared Sub Drop(f As Form, enterHandler As String, dropHandler As String, ParamArray paths As String())
-        Dim data As New DataObject(DataFormats.FileDrop, paths)
-        CallHandler(f, enterHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
-        CallHandler(f, dropHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>frmOption OK, FrmAction すぐに送信 (its default), FrmWork left to the program.</summary>
-    Private Shared Function Answers() As Dictionary(Of String, Action(Of Form))
-        Return New Dictionary(Of String, Action(Of Form)) From {
-            {"frmAlert", Sub(d) Click(d, "Button1")},
-            {"frmOption", Sub(d) Click(d, "Button1")},
-            {"FrmAction", Sub(d) Click(d, "Button1")}}
-    End Function
-
-    Private Shared Function UploadedZip(code As String, since As DateTime) As String
-        Return Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= since).OrderBy(Function(p) File.GetLastWriteTime(p)).LastOrDefault()
-    End Function
-
-    Private Shared Function ReadZip(zip As String) As Dictionary(Of String, Byte())
-        Dim entries As New Dictionary(Of String, Byte())
-        Using zf As New ZipFile(zip)
-            zf.Password = ZipPassword
-            For Each en As ZipEntry In zf
-                If Not en.IsFile Then Continue For
-                Using s = zf.GetInputStream(en), ms As New MemoryStream()
-                    s.CopyTo(ms)
-                    entries(en.Name) = ms.ToArray()
-                End Using
-            Next
-        End Using
-        Return entries
-    End Function
 End Class

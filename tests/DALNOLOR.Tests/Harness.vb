@@ -1,4 +1,6 @@
 Imports System.Threading
+Imports System.Xml.Serialization
+Imports ICSharpCode.SharpZipLib.Zip
 
 ''' <summary>
 ''' Runs the program's forms for the tests: one UI thread for the whole run, a fresh program folder
@@ -10,6 +12,8 @@ Public Module Harness
     Public ReadOnly LabRoot As String = "/tmp/dalnolor-lab"
     Public ReadOnly AppDir As String = Path.GetDirectoryName(GetType(DALNOLOR.frmMain).Assembly.Location)
     Public ReadOnly UploadDir As String = Path.Combine(LabRoot, "ftp/ntordrsw/upload")
+    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
+    Public Const ZipPassword As String = "<ZIP_PASSWORD>"
 
     Private uiThread As Thread
     Private ReadOnly work As New System.Collections.Concurrent.BlockingCollection(Of Action)
@@ -163,4 +167,109 @@ Public Module Harness
             b.Save(file, Drawing.Imaging.ImageFormat.Jpeg)
         End Using
     End Sub
+
+    ''' <summary>Fresh program folder with the studio (and otherStudio, a "name,code" line, when given) and the user settings frmregister saves; with dedicated, also what a passed dedicated-mode authentication leaves (frmregister: set_ini, then the restart).</summary>
+    Public Sub StudioFolder(code As String, Optional dedicated As Boolean = False, Optional otherStudio As String = Nothing)
+        FreshProgramFolder()
+        If otherStudio Is Nothing Then WriteStudios("見本写真館," & code) Else WriteStudios("見本写真館," & code, otherStudio)
+        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}
+        If dedicated Then
+            st.UseCustmSP = True
+            st.AuthCher = "cstm-test-key"
+        End If
+        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
+            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
+        End Using
+    End Sub
+
+    ''' <summary>StudioFolder (same arguments), then the start.</summary>
+    Public Function StartAs(code As String, Optional dedicated As Boolean = False, Optional otherStudio As String = Nothing) As DALNOLOR.frmMain
+        StudioFolder(code, dedicated, otherStudio)
+        Return StartMain()
+    End Function
+
+    ''' <summary>Makes a new empty order folder under the temp folder (name, when given, is its last part).</summary>
+    Public Function NewOrderFolder(Optional name As String = "") As String
+        Dim d = Path.Combine(Path.GetTempPath(), "dalnolor_order_" & Guid.NewGuid().ToString("N").Substring(0, 8), name)
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>Calls the form's event handler of that name with the form as sender.</summary>
+    Public Sub CallHandler(f As Form, name As String, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
+    End Sub
+
+    ''' <summary>Drops the paths (FileDrop) through the form's DragEnter and DragDrop handlers.</summary>
+    Public Sub Drop(f As Form, enterHandler As String, dropHandler As String, ParamArray paths As String())
+        Dim data As New DataObject(DataFormats.FileDrop, paths)
+        CallHandler(f, enterHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+        CallHandler(f, dropHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Shows the main window's tab page as a click on its tab does.</summary>
+    Public Sub SelectTab(f As DALNOLOR.frmMain, page As TabPage)
+        f.TabControl1.SelectedTab = page
+        CallHandler(f, "TabControl1_Click", EventArgs.Empty)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The texts of a list's entries.</summary>
+    Public Function ComboItems(c As ComboBox) As String()
+        Return c.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
+    End Function
+
+    ''' <summary>Chooses the list's entry; with reselect through no entry first, so its SelectedIndexChanged runs even where it was the chosen one.</summary>
+    Public Sub Choose(cb As ComboBox, text As String, Optional reselect As Boolean = False)
+        If reselect Then cb.SelectedIndex = -1
+        cb.SelectedIndex = cb.FindStringExact(text)
+        Assert.Equal(text, cb.Text)
+    End Sub
+
+    ''' <summary>
+    ''' frmAlert 送信する (the studio it preselects), frmOption OK, FrmAction すぐに送信 (its default);
+    ''' FrmWork is left to the program. When given, the dialogs opened go to opened and the message
+    ''' boxes' texts to messages (Mono paints a message box's text, so it is read from the box's fields).
+    ''' </summary>
+    Public Function Answers(Optional messages As List(Of String) = Nothing, Optional opened As List(Of String) = Nothing) As Dictionary(Of String, Action(Of Form))
+        Dim answer = Function(button As String) New Action(Of Form)(Sub(d)
+                                                                        If opened IsNot Nothing Then opened.Add(d.GetType().Name)
+                                                                        Click(d, button)
+                                                                    End Sub)
+        Dim replies As New Dictionary(Of String, Action(Of Form)) From {
+            {"frmAlert", answer("Button1")},
+            {"frmOption", answer("Button1")},
+            {"FrmAction", answer("Button1")}}
+        If messages IsNot Nothing Then
+            replies("MessageBoxForm") = Sub(box)
+                                            Dim texts = box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                                                Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(box)))
+                                            messages.Add(String.Join(" ", texts) & " " & box.Text)
+                                            box.Close()
+                                        End Sub
+        End If
+        Return replies
+    End Function
+
+    ''' <summary>The studio's newest zip in the lab's upload folder written since the given time, or Nothing.</summary>
+    Public Function UploadedZip(code As String, since As DateTime) As String
+        Return Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= since).OrderBy(Function(p) File.GetLastWriteTime(p)).LastOrDefault()
+    End Function
+
+    ''' <summary>The file entries of an order zip (ZipPassword), by entry name.</summary>
+    Public Function ReadZip(zip As String) As Dictionary(Of String, Byte())
+        Dim entries As New Dictionary(Of String, Byte())
+        Using zf As New ZipFile(zip)
+            zf.Password = ZipPassword
+            For Each en As ZipEntry In zf
+                If Not en.IsFile Then Continue For
+                Using s = zf.GetInputStream(en), ms As New MemoryStream()
+                    s.CopyTo(ms)
+                    entries(en.Name) = ms.ToArray()
+                End Using
+            Next
+        End Using
+        Return entries
+    End Function
 End Module

@@ -132,10 +132,6 @@ Public Class PresetTests
         End Get
     End Property
 
-    Private Shared Function ComboItems(c As ComboBox) As String()
-        Return c.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
-    End Function
-
     ''' <summary>Start (on a fresh folder if asked) and the album tables fetched by the menu, album tab shown.</summary>
     Private Shared Function StartWithAlbums(fresh As Boolean) As DALNOLOR.frmMain
         If fresh Then

@@ -9,9 +9,6 @@ Imports ICSharpCode.SharpZipLib.Zip
 <Collection("ui")>
 Public Class PrintSchoolTests
 
-    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
-    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
-
     <Fact>
     Public Sub PrintOrderUploadsBothImagesWithReportOfChosenProductAndStudio()
         Dim code = "911011"
@@ -22,7 +19,7 @@ Public Class PrintSchoolTests
         Ui(Sub()
                Dim messages As New List(Of String)
                Dim opened As New List(Of String)
-               Dim f = StartAs(code)
+               Dim f = StartAs(code, False, "第二写真館,234567")
                Try
                    SelectTab(f, f.TabPage1)
                    Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "p1.jpg"), Path.Combine(src, "p2.jpg"))
@@ -65,7 +62,7 @@ Public Class PrintSchoolTests
         Ui(Sub()
                Dim messages As New List(Of String)
                Dim opened As New List(Of String)
-               Dim f = StartAs(code)
+               Dim f = StartAs(code, False, "第二写真館,234567")
                Try
                    SelectTab(f, f.TabPage1)
                    Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "q1.jpg"), Path.Combine(src, "q2.jpg"))
@@ -97,7 +94,7 @@ Public Class PrintSchoolTests
         Ui(Sub()
                Dim messages As New List(Of String)
                Dim opened As New List(Of String)
-               Dim f = StartAs(code)
+               Dim f = StartAs(code, False, "第二写真館,234567")
                Try
                    SelectTab(f, f.TabPage6)
                    Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "s1.jpg"), Path.Combine(src, "s2.jpg"))
@@ -134,7 +131,7 @@ Public Class PrintSchoolTests
         Ui(Sub()
                Dim messages As New List(Of String)
                Dim opened As New List(Of String)
-               Dim f = StartAs(code)
+               Dim f = StartAs(code, False, "第二写真館,234567")
                Try
                    SelectTab(f, f.TabPage6)
                    Drop(f, "lst_Sclool_DragEnter", "lst_Sclool_DragDrop", Path.Combine(src, "t1.jpg"), Path.Combine(src, "t2.jpg"))
@@ -155,43 +152,6 @@ Public Class PrintSchoolTests
     End Sub
 
     ' ---- helpers ----
-
-    Private Shared Function NewOrderFolder() As String
-        Dim d = Path.Combine(Path.GetTempPath(), "printjob_" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(d)
-        Return d
-    End Function
-
-    ''' <summary>
-    ''' Fresh program folder with two studios (so the send asks which one, frmAlert) and the user
-    ''' settings frmregister saves for the first, then the start.
-    ''' </summary>
-    Private Shared Function StartAs(code As String) As DALNOLOR.frmMain
-        FreshProgramFolder()
-        WriteStudios("見本写真館," & code, "第二写真館,234567")
-        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}
-        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
-            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
-        End Using
-        Return StartMain()
-    End Function
-
-    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
-        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
-    End Sub
-
-    Private Shared Sub Drop(f As Form, enterHandler As String, dropHandler As String, ParamArray paths As String())
-        Dim data As New DataObject(DataFormats.FileDrop, paths)
-        CallHandler(f, enterHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
-        CallHandler(f, dropHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub SelectTab(f As DALNOLOR.frmMain, page As TabPage)
-        f.TabControl1.SelectedTab = page
-        CallHandler(f, "TabControl1_Click", EventArgs.Empty)
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>Applies the chosen product to the selected panels; the button must take it without a word.</summary>
     Private Shared Sub Apply(button As Button)
@@ -227,52 +187,11 @@ Public Class PrintSchoolTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>
-    ''' frmAlert 送信する (the studio it preselects), frmOption OK, FrmAction すぐに送信 (its default);
-    ''' FrmWork is left to the program. The dialogs opened go to opened, the message boxes' texts to
-    ''' messages (Mono paints a message box's text, so it is read from the box's fields).
-    ''' </summary>
-    Private Shared Function Answers(messages As List(Of String), opened As List(Of String)) As Dictionary(Of String, Action(Of Form))
-        Dim answer = Function(button As String) New Action(Of Form)(Sub(d)
-                                                                        opened.Add(d.GetType().Name)
-                                                                        Click(d, button)
-                                                                    End Sub)
-        Return New Dictionary(Of String, Action(Of Form)) From {
-            {"MessageBoxForm", Sub(box)
-                                   Dim texts = box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-                                       Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(box)))
-                                   messages.Add(String.Join(" ", texts) & " " & box.Text)
-                                   box.Close()
-                               End Sub},
-            {"frmAlert", answer("Button1")},
-            {"frmOption", answer("Button1")},
-            {"FrmAction", answer("Button1")}}
-    End Function
-
-    Private Shared Function UploadedZip(code As String, since As DateTime) As String
-        Return Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= since).OrderBy(Function(p) File.GetLastWriteTime(p)).LastOrDefault()
-    End Function
-
     ''' <summary>True when the lab web server's log holds this studio's FTP-done report naming the zip.</summary>
     Private Shared Function LabRecorded(code As String, zipName As String) As Boolean
         Dim log = Path.Combine(LabRoot, "server", "winapp.log")
         If Not File.Exists(log) Then Return False
         Return File.ReadAllLines(log, Text.Encoding.UTF8).Any(Function(l) l.Contains("Action<-#->FTP<-##->Code<-#->" & code & "<-##->") AndAlso l.Contains("FileName<-#->" & zipName & ".zip"))
-    End Function
-
-    Private Shared Function ReadZip(zip As String) As Dictionary(Of String, Byte())
-        Dim entries As New Dictionary(Of String, Byte())
-        Using zf As New ZipFile(zip)
-            zf.Password = ZipPassword
-            For Each en As ZipEntry In zf
-                If Not en.IsFile Then Continue For
-                Using s = zf.GetInputStream(en), ms As New MemoryStream()
-                    s.CopyTo(ms)
-                    entries(en.Name) = ms.ToArray()
-                End Using
-            Next
-        End Using
-        Return entries
     End Function
 
     Private Shared Function CountOf(text As String, part As String) As Integer

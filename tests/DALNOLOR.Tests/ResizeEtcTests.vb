@@ -9,9 +9,6 @@ Imports ICSharpCode.SharpZipLib.Zip
 <Collection("ui")>
 Public Class ResizeEtcTests
 
-    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
-    Private Const ZipPassword As String = "<ZIP_PASSWORD>"
-
     <Fact>
     Public Sub ResizeOrderUploadsBothImagesAtTheChosenSizeWithReport()
         Dim code = "913013"
@@ -101,12 +98,6 @@ Public Class ResizeEtcTests
 
     ' ---- helpers ----
 
-    Private Shared Function NewOrderFolder(name As String) As String
-        Dim d = Path.Combine(Path.GetTempPath(), "dalnolor_order_" & Guid.NewGuid().ToString("N").Substring(0, 8), name)
-        Directory.CreateDirectory(d)
-        Return d
-    End Function
-
     ''' <summary>
     ''' The test host's My.Settings: Mono's settings provider reads the entry program's config, not the
     ''' test domain's, so the stand-in addresses of the test config are put in as the program reads them.
@@ -120,12 +111,7 @@ Public Class ResizeEtcTests
     ''' <summary>Fresh program folder with one studio and the user settings frmregister saves, then the start.</summary>
     Private Shared Function StartAs(code As String) As DALNOLOR.frmMain
         UseTestConfigSettings()
-        FreshProgramFolder()
-        WriteStudios("見本写真館," & code)
-        Dim st As New DALNOLOR.appClass_New With {.StName = "見本写真館", .StCode = code, .emailAdress = "studio@example.com", .MacAdress = "00AA11BB22CC", .password = "", .FukuroNo = "0"}
-        Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Create)
-            Call New XmlSerializer(GetType(DALNOLOR.appClass_New)).Serialize(fs, st)
-        End Using
+        StudioFolder(code)
         ' FTP_send writes MPut.log next to the exe and encrypts it under Application.StartupPath, one
         ' folder when the program runs; under the test runner StartupPath is the runner's folder, so
         ' its log\ is linked to the program's.
@@ -137,51 +123,16 @@ Public Class ResizeEtcTests
         Return StartMain()
     End Function
 
-    Private Shared Sub CallHandler(f As Form, name As String, e As EventArgs)
-        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
-    End Sub
-
-    Private Shared Sub Drop(f As Form, enterHandler As String, dropHandler As String, ParamArray paths As String())
-        Dim data As New DataObject(DataFormats.FileDrop, paths)
-        CallHandler(f, enterHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
-        CallHandler(f, dropHandler, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-    End Sub
-
-    Private Shared Sub SelectTab(f As DALNOLOR.frmMain, page As TabPage)
-        f.TabControl1.SelectedTab = page
-        CallHandler(f, "TabControl1_Click", EventArgs.Empty)
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>リサイズ tab: データリサイズ, 2L (1500px), トリミングなし, 製本なし, 光沢, the folder dropped.</summary>
     Private Shared Sub ChooseResize(f As DALNOLOR.frmMain, folder As String)
         SelectTab(f, f.TabPage3)
-        Choose(f.cmbRszCategory, "データリサイズ")
-        Choose(f.cmbRszSize, "2L (1500px)")
-        Choose(f.cmbRszOption, "トリミングなし")
-        Choose(f.cmbRszOption2, "製本なし")
-        Choose(f.cmbRszSurface, "光沢")
+        Choose(f.cmbRszCategory, "データリサイズ", True)
+        Choose(f.cmbRszSize, "2L (1500px)", True)
+        Choose(f.cmbRszOption, "トリミングなし", True)
+        Choose(f.cmbRszOption2, "製本なし", True)
+        Choose(f.cmbRszSurface, "光沢", True)
         Drop(f, "lstpic_DragEnter1", "lstpic_DragDrop", folder)
     End Sub
-
-    ''' <summary>frmOption OK, FrmAction すぐに送信 (its default), FrmWork left to the program.</summary>
-    Private Shared Function Answers() As Dictionary(Of String, Action(Of Form))
-        Return New Dictionary(Of String, Action(Of Form)) From {
-            {"frmAlert", Sub(d) Click(d, "Button1")},
-            {"frmOption", Sub(d) Click(d, "Button1")},
-            {"FrmAction", Sub(d) Click(d, "Button1")}}
-    End Function
-
-    ''' <summary>Picks the item from the list, so its SelectedIndexChanged runs even where it was the selected one.</summary>
-    Private Shared Sub Choose(cb As ComboBox, text As String)
-        cb.SelectedIndex = -1
-        cb.SelectedIndex = cb.FindStringExact(text)
-        Assert.Equal(text, cb.Text)
-    End Sub
-
-    Private Shared Function UploadedZip(code As String, since As DateTime) As String
-        Return Directory.GetFiles(UploadDir, code & "_*.zip").Where(Function(p) File.GetLastWriteTime(p) >= since).OrderBy(Function(p) File.GetLastWriteTime(p)).LastOrDefault()
-    End Function
 
     ''' <summary>True when the lab web server's log holds, since the given time, a report naming the zip with the text.</summary>
     Private Shared Function LabHeard(zip As String, said As String, since As DateTime) As Boolean
@@ -190,21 +141,6 @@ Public Class ResizeEtcTests
         Return File.Exists(log) AndAlso File.ReadAllLines(log, Text.Encoding.UTF8).Any(
             Function(l) l.Contains("FileName<-#->" & name) AndAlso l.Contains(said) AndAlso
                         DateTime.ParseExact(l.Substring(0, 19), "yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) >= since)
-    End Function
-
-    Private Shared Function ReadZip(zip As String) As Dictionary(Of String, Byte())
-        Dim entries As New Dictionary(Of String, Byte())
-        Using zf As New ZipFile(zip)
-            zf.Password = ZipPassword
-            For Each en As ZipEntry In zf
-                If Not en.IsFile Then Continue For
-                Using s = zf.GetInputStream(en), ms As New MemoryStream()
-                    s.CopyTo(ms)
-                    entries(en.Name) = ms.ToArray()
-                End Using
-            Next
-        End Using
-        Return entries
     End Function
 
     Private Shared Function JpegSize(bytes As Byte()) As Drawing.Size
