@@ -17,7 +17,7 @@ Partial Public Class FrmWork
         strTmp = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
         chackRightChar(strTmp)
-        strTmp = DName + "ajax-loader.gif"
+        strTmp = IO.Path.Combine(strTmp, "ajax-loader.gif")
         ' Image.FromFile throws if the animation file is missing.
         PictureBox1.Image = Image.FromFile(strTmp)
     End Sub

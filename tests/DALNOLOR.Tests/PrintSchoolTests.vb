@@ -32,6 +32,7 @@ Public Class PrintSchoolTests
                    SelectAll(f)
                    Apply(f.btnPrntOrderOk)
                    WithDialogs(Answers(messages, opened), Sub() f.btnPrintSend.PerformClick())
+                   Assert.True(Not f.IsDisposed AndAlso f.Visible, "the main window closed with the send")
                Finally
                    CloseMain()
                End Try
