@@ -19,6 +19,7 @@ Partial Public Class frmMain
         stsetFile = DName & "db\studio.csv"
         CustumSPpath = DName & "db\custom_sp.txt"
         custum_xml = DName & "db\new_custom.xml"
+        EditCustom_XML = DName & "db\edit_custom.xml"
         NullDB = DName & "db\NullDB.mdb"
         InsTemp = DName & "temp"
         Work_temp_Folder = DName & "temp\work"
@@ -51,16 +52,24 @@ Partial Public Class frmMain
         gStName = ""
         gStCode = ""
         gemailAdress = ""
-        read_setting()
-        ' The code the lab's records carry: the part before "-", as a studio choice sets it.
-        gRealSTcode = If(gStCode, "")
-        If gRealSTcode.IndexOf("-") > 0 Then gRealSTcode = gRealSTcode.Substring(0, gRealSTcode.IndexOf("-")).Trim()
         gVer = Application.ProductVersion
+        ' WMI's address first, so that the one saved by frmregister (without colons) wins.
         Try
             EnumNetworkAdapters()
         Catch ex As Exception
             lstInfo.Items.Add(ex.Message)
         End Try
+        read_setting()
+        ' The code the lab's records carry: the part before "-", as a studio choice sets it.
+        gRealSTcode = If(gStCode, "")
+        If gRealSTcode.IndexOf("-") > 0 Then gRealSTcode = gRealSTcode.Substring(0, gRealSTcode.IndexOf("-")).Trim()
+        ' The name display mode as its two menu handlers (frmMain.33.vb) set it, without their preset loading.
+        Dim custamMode As Boolean = (gOperationMode = "custam")
+        velnovik商品名で表示ToolStripMenuItem.Checked = Not custamMode
+        お客様専用商品名で表示ToolStripMenuItem.Checked = custamMode
+        Button3.Enabled = Not custamMode
+        ComboBox13.Visible = custamMode
+        If Not custamMode Then ComboBox6.Visible = True
 
         '店舗一覧
         read_csv(stsetFile)
@@ -156,9 +165,15 @@ Partial Public Class frmMain
             Me.Dbo_CSV_DATA_ALBUM_AL_BOXTableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BOX)
             Me.Dbo_CSV_DATA_ALBUM_AL_BASE_COLTableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BASE_COL)
             Me.Dbo_CSV_DATA_ALBUM_AL_ALBUM_CODETableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM_CODE)
+            ' The album list as the album download fills it (frmMain.33.vb); Shown restores the last choice.
+            For Each r As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUMRow In Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM.Select("ALBM_NM LIKE '*'", SortPater)
+                If CheckSameItem(ComboBox6, r.ALBM_NM) = False Then ComboBox6.Items.Add(r.ALBM_NM)
+            Next
         Catch ex As Exception
             lstInfo.Items.Add(ex.Message)
         End Try
+        ' The catalogue addresses that the last album download saved (read by Form8).
+        If File.Exists(Temp_CSVfile & "\CSV_DATA_ALBUM_MAS_CATALOG.csv") Then read_URL_csv(Temp_CSVfile & "\CSV_DATA_ALBUM_MAS_CATALOG.csv")
 
         resd_custumsetting_New()
         Inisial_downlod_list()
@@ -254,6 +269,10 @@ Partial Public Class frmMain
         ETC_CheckBox18.Checked = Not st.c_delete_memo
         gInnerPassWd = st.innerpasswd
         TarCSTM_TokuiCode = st.c_edit_custom_Tcode
+        If gStCode <> "" Then
+            txtStCode.Text = gStCode
+            Me.Text = "PRO-NET for Windows Ver:" & Application.ProductVersion & "  " & gStName & "様用"
+        End If
     End Sub
 
 End Class

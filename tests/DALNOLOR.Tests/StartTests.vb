@@ -5,18 +5,20 @@ Public Class StartTests
     <Fact>
     Public Sub StartFillsStudiosAndPrintCategoriesAndKeepsChoicesOverRestart()
         Ui(Sub()
-               FreshProgramFolder()
-               WriteStudios("見本写真館,123456", "第二写真館,234567")
-               Dim f = StartMain()
+               Dim f = StartAs("1234", False, "第二写真館,2345")
                Assert.Equal(2, f.cmbStName.Items.Count)
                Assert.True(f.cmbPrntCategry.Items.Count > 0, "print categories from db_print_new")
                f.cmbPrntCategry.SelectedIndex = f.cmbPrntCategry.Items.Count - 1
                Dim category As String = f.cmbPrntCategry.Text
+               f.アルバム用データベースを取得ToolStripMenuItem.PerformClick()
                CloseMain()
                Assert.True(File.Exists(Path.Combine(AppDir, "db", "setting.xml")))
 
                f = StartMain()
                Assert.Equal(category, f.cmbPrntCategry.Text)
+               Assert.Equal("00AA11BB22CC", DALNOLOR.Global_Module.gMacAdress)
+               Assert.Equal("1234", f.txtStCode.Text)
+               Assert.Equal({"PHOTOBOOK_P", "PHOTOBOOK_S"}, f.ComboBox6.Items.Cast(Of String).OrderBy(Function(s) s).ToArray())
                CloseMain()
            End Sub)
     End Sub
