@@ -1022,7 +1022,7 @@ Partial Public Class frmMain
             'ミニブック関連
             Dim opflag As Integer = 0
             opflag = 0
-            If MinibookComboBox.Text <> "-" And MinibookComboBox.Text <> "" And MinibookComboBox.Text <> "-" Then
+            If MinibookComboBox.Visible = True And MinibookComboBox.Text <> "-" And MinibookComboBox.Text <> "" And MinibookComboBox.Text <> "-" Then
 
                 ' An empty, 0 or non-numeric quantity counts as 1 for choosing the code, but the
                 ' quantity is written as typed.

@@ -458,7 +458,7 @@ Partial Public Class frmMain
             Me.Dbo_CSV_DATA_ALBUM_AL_ALBUM_CODETableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM_CODE)
 
         Catch ex As Exception
-            File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file)
+            File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file, True)
 
             lstInfo.Items.Add(ex.Message)
             Ftp1.Abort()
@@ -468,7 +468,7 @@ Partial Public Class frmMain
 
         ' If no DB file is present after the fills, the backup is copied back.
         If Not File.Exists(g_dbPath & "\" & g_db_file) Then
-            File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file)
+            File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file, True)
 
         End If
 

@@ -3079,6 +3079,7 @@ Partial Class frmMain
         '
         Me.ast_txt.Multiline = True
         Me.ast_txt.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.ast_txt.WordWrap = False
         Me.ast_txt.Location = New System.Drawing.Point(6, 434)
         Me.ast_txt.Name = "ast_txt"
         Me.ast_txt.Size = New System.Drawing.Size(80, 36)

@@ -102,6 +102,9 @@ Partial Public Class frmMain
             AddHandler optCheck(i).CheckedChanged, AddressOf optCheck_CheckedChanged
             AddHandler optCheck(i).Click, AddressOf optCheck_Click
         Next
+        ' The album list's prompt, which the send checks for (frmMain.39.vb); set once the option
+        ' arrays that its TextChanged handler clears exist.
+        ComboBox6.Text = "アルバムをお選び下さい"
         AddHandler System.Net.NetworkInformation.NetworkChange.NetworkAvailabilityChanged, AddressOf NetworkChange_NetworkAvailabilityChanged
         netwoek_Ok = System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
 

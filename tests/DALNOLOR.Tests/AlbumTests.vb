@@ -16,6 +16,7 @@ Public Class AlbumTests
                Try
                    Dim f = StartAs("915001")
                    Assert.Equal(0, Table(f, "dbo_CSV_DATA_ALBUM_AL_SIZE").Rows.Count)
+                   SelectTab(f, f.TabPage5)
                    f.アルバム用データベースを取得ToolStripMenuItem.PerformClick()
                    Assert.Equal({"PHOTOBOOK_P", "PHOTOBOOK_S"}, f.ComboBox6.Items.Cast(Of String).OrderBy(Function(s) s).ToArray())
                    ' Remake_CSV/GetCSV_DATA stored the rows in ALBUM_DB.mdb; the Load of the next start fills them back.
@@ -23,6 +24,28 @@ Public Class AlbumTests
                    f = StartMain()
                    Dim sizes = Table(f, "dbo_CSV_DATA_ALBUM_AL_SIZE").Select("ALBM_NM = ',PHOTOBOOK_P,'")
                    Assert.Equal({"A4", "SQ20"}, sizes.Select(Function(r) CStr(r("SZ_NM"))).OrderBy(Function(s) s).ToArray())
+               Finally
+                   CloseIfOpen()
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AlbumSendWithNoAlbumChosenIsRefusedBeforeAnyDialog()
+        Dim src = NewOrderFolder("album_order")
+        MakeJpeg(Path.Combine(src, "p01.jpg"), 800, 600)
+        Ui(Sub()
+               Try
+                   Dim f = StartAs("915004")
+                   SelectTab(f, f.TabPage5)
+                   Dim data As New DataObject(DataFormats.FileDrop, {src})
+                   CallHandler(f, "ListBox1_DragEnter1", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+                   CallHandler(f, "ListBox1_DragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                   Dim messages As New List(Of String)
+                   Dim opened As New List(Of String)
+                   WithDialogs(Answers(messages, opened), Sub() f.Button1.PerformClick())
+                   Assert.Contains(messages, Function(m) m.Contains("先にアルバムの種類をお選び下さい。"))
+                   Assert.Empty(opened)
                Finally
                    CloseIfOpen()
                End Try
