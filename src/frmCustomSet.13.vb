@@ -218,7 +218,11 @@ Partial Public Class frmCustomSet
 
         End If
 
+        ' The editor is closed and opened anew by this call; its FormClosing must not save the
+        ' on-screen preset over the fetched set.
+        WorkNow = True
         frmMain.resd_custumsetting_DL()
+        WorkNow = False
 
     End Sub
 

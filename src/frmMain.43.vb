@@ -670,6 +670,11 @@ Partial Public Class frmMain
 
             If ftpTransOk = True Then
                 ToolStripStatusLabel1.Text = "処理完了。"
+                ' The PhotoRun application belongs to this order only, as after a print send.
+                sendPhotoRun = False
+                PR_Move = ""
+                PR_Photo = ""
+                CSTM_PHOTRUN.Text = "フォトランのお申し込み"
 
             ElseIf FtpCnectErr Then
                 MsgBox("FTPの接続に失敗しました。再度ファイルの登録からお願いいたします。", MsgBoxStyle.Information, "注意")
@@ -773,12 +778,12 @@ Partial Public Class frmMain
 
         If sendPhotoRun = True Then
 
-            Button2.Text = "フォトランファイル登録済み"
+            CSTM_PHOTRUN.Text = "フォトランファイル登録済み"
             Button7.Text = "フォトランファイル登録済み"
 
         Else
 
-            Button2.Text = "フォトランのお申し込み"
+            CSTM_PHOTRUN.Text = "フォトランのお申し込み"
             Button7.Text = "フォトランのお申し込み"
 
         End If

@@ -4258,6 +4258,7 @@ Partial Class frmMain
         '
         'CSTM_Code_sampleTextBox
         '
+        Me.CSTM_Code_sampleTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Tb_cstmBindingSource, "code_sample", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.CSTM_Code_sampleTextBox.Location = New System.Drawing.Point(300, 110)
         Me.CSTM_Code_sampleTextBox.Name = "CSTM_Code_sampleTextBox"
         Me.CSTM_Code_sampleTextBox.Size = New System.Drawing.Size(56, 19)
@@ -4265,6 +4266,7 @@ Partial Class frmMain
         '
         'CSTM_Code_increaseTextBox1
         '
+        Me.CSTM_Code_increaseTextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Tb_minibookBindingSource, "code_increase", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.CSTM_Code_increaseTextBox1.Location = New System.Drawing.Point(420, 110)
         Me.CSTM_Code_increaseTextBox1.Name = "CSTM_Code_increaseTextBox1"
         Me.CSTM_Code_increaseTextBox1.Size = New System.Drawing.Size(56, 19)
@@ -4610,6 +4612,7 @@ Partial Class frmMain
         '
         'CSTM_Code_sampleTextBox1
         '
+        Me.CSTM_Code_sampleTextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Tb_minibookBindingSource, "code_sample", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.CSTM_Code_sampleTextBox1.Location = New System.Drawing.Point(6, 156)
         Me.CSTM_Code_sampleTextBox1.Name = "CSTM_Code_sampleTextBox1"
         Me.CSTM_Code_sampleTextBox1.Size = New System.Drawing.Size(56, 19)
@@ -4632,6 +4635,7 @@ Partial Class frmMain
         '
         'CSTM_Code_increaseTextBox
         '
+        Me.CSTM_Code_increaseTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Tb_cstmBindingSource, "code_increase", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.CSTM_Code_increaseTextBox.Location = New System.Drawing.Point(360, 110)
         Me.CSTM_Code_increaseTextBox.Name = "CSTM_Code_increaseTextBox"
         Me.CSTM_Code_increaseTextBox.Size = New System.Drawing.Size(56, 19)

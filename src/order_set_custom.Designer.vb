@@ -195,6 +195,9 @@ Partial Public Class order_set_custom
             MyBase.Columns.Add(Me.columnname)
             Me.columncode = New Global.System.Data.DataColumn("code", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columncode)
+            ' The extra-copy and sample codes, read through the CSTM tab's bound text boxes.
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("code_increase", GetType(String), Nothing, Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("code_sample", GetType(String), Nothing, Global.System.Data.MappingType.Element))
             Me.columnid.AutoIncrement = True
             Me.columnid.AutoIncrementSeed = 1
             Me.columnid.AutoIncrementStep = 1
@@ -454,6 +457,9 @@ Partial Public Class order_set_custom
             MyBase.Columns.Add(Me.columnname)
             Me.columncode = New Global.System.Data.DataColumn("code", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columncode)
+            ' The extra-copy and sample codes, read through the CSTM tab's bound text boxes.
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("code_increase", GetType(String), Nothing, Global.System.Data.MappingType.Element))
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("code_sample", GetType(String), Nothing, Global.System.Data.MappingType.Element))
             Me.columnid.AutoIncrement = True
             Me.columnid.AutoIncrementSeed = 1
             Me.columnid.AutoIncrementStep = 1

@@ -153,21 +153,21 @@ Public Module DataFiles
                 Links(cn, "tb_school_size_laminate_link", "size_id", "laminate_id", 1, 1, 1, 2, 2, 1)
 
                 ' customer-specific (CSTM) products
-                IdTable(cn, "tb_cstm", "name", "code")
+                IdTable(cn, "tb_cstm", "name", "code", "code_increase", "code_sample")
                 IdTable(cn, "tb_page", "name", "code")
-                IdTable(cn, "tb_minibook", "name", "code")
+                IdTable(cn, "tb_minibook", "name", "code", "code_increase", "code_sample")
                 IdTable(cn, "tb_option", "name", "code", "code_sample")
                 IdTable(cn, "tb_cstm_page_link", "cstm_id", "page_id")
                 IdTable(cn, "tb_cstm_minibook_link", "cstm_id", "minibook_id")
                 IdTable(cn, "tb_cstm_option_link", "cstm_id", "option_id")
                 IdTable(cn, "tb_minibook_option_link", "minibook_id", "option_id")
                 ' names from the fixed list frmMain_Shown puts in CSTM_Tb_albmNameComboBox (frmMain.11.vb)
-                Rows(cn, "tb_cstm", {"name", "code"},
-                     {1, "ジュレ", "CS1"}, {2, "プライム", "CS2"})
+                Rows(cn, "tb_cstm", {"name", "code", "code_increase", "code_sample"},
+                     {1, "ジュレ", "CS1", "CS1P", "CS1S"}, {2, "プライム", "CS2", Nothing, Nothing})
                 Rows(cn, "tb_page", {"name", "code"},
                      {1, "20ページ", "20"}, {2, "30ページ", "30"}, {3, "40ページ", "40"})
-                Rows(cn, "tb_minibook", {"name", "code"},
-                     {1, "ミニブック", "MB1"}, {2, "ミニブック(2冊)", "MB2"})
+                Rows(cn, "tb_minibook", {"name", "code", "code_increase", "code_sample"},
+                     {1, "ミニブック", "MB1", "MB1P", "MB1S"}, {2, "ミニブック(2冊)", "MB2", Nothing, Nothing})
                 Rows(cn, "tb_option", {"name", "code", "code_sample"},
                      {1, "化粧箱", "OPB", Nothing}, {2, "名入れ", "OPN", "OPN-S"},
                      {3, "色校正", "OPC", Nothing}, {4, "同じ表紙", "OPM", Nothing})

@@ -28,8 +28,10 @@ Public Class CstmPhotoRunTests
                    f.CSTM_ComboBox1.SelectedIndex = f.CSTM_ComboBox1.Items.IndexOf("ミニブック")
                    f.CSTM_CheckBox2.Checked = True
                    f.CSTM_CheckBox1.Checked = True
-                   f.CSTM_ComboBox4.Text = "2"
+                   f.CSTM_ComboBox4.Text = "3"
                    f.CSTM_ComboBox5.Text = "1"
+                   ' ジュレ and ミニブック have sample codes: their sample options are offered
+                   Assert.True(f.CSTM_CheckBox12.Enabled AndAlso f.CSTM_CheckBox13.Enabled, "sample options enabled")
                    Drop(f, "CSTM_ListBox1_DragEnter", "CSTM_ListBox1_DragDrop", src)
                    Dim messages As New List(Of String)
                    WithDialogs(Answers(), Sub() f.Button9.PerformClick(), messages)
@@ -42,8 +44,9 @@ Public Class CstmPhotoRunTests
                    Assert.Contains("p02.jpg", entries.Keys)
                    Dim report = Text.Encoding.GetEncoding(932).GetString(entries("PrintReport.txt"))
                    Assert.Contains("CUSTOMER_NUMBER=" & code, report)
-                   Assert.Contains("UNIT_PRODUCT_DESCRIPTION=ジュレ各2冊", report)
-                   Assert.Contains("UNIT_PRODUCT_CODE=CS120,11", report)
+                   Assert.Contains("UNIT_PRODUCT_DESCRIPTION=ジュレ各3冊", report)
+                   Assert.Contains("UNIT_PRODUCT_CODE=CS120,11" & vbCrLf & "UNIT_QUANTITY=1" & vbCrLf, report)
+                   Assert.Contains("UNIT_OPTION_LABEL=2冊目以上" & vbCrLf & "UNIT_OPTION_ID=CS1P20,11" & vbCrLf & "UUNIT_OPTION_TEXT=" & vbCrLf & "UNIT_QUANTITY=2" & vbCrLf, report)
                    Assert.Contains("UNIT_OPTION_LABEL=ページ数 20ページ", report)
                    Assert.Contains("UNIT_OPTION_ID=OPC", report)
                    Assert.Contains("UNIT_OPTION_ID=OPM", report)

@@ -44,9 +44,10 @@ Public Class PresetTests
         Dim name = "LABSET_" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim code = "9" & New Random().Next(10000, 99999).ToString()
         Ui(Sub()
-               ' The studio's PC makes a preset and is known to the lab under its customer code.
+               ' The studio's PC makes two presets and is known to the lab under its customer code.
                Dim f = StartWithAlbums(True)
                SavePresetThroughEditor(f, name)
+               SavePresetThroughEditor(f, name & "_2")
                Dim mac As String = DALNOLOR.Global_Module.gMacAdress
                Assert.False(String.IsNullOrEmpty(mac), "the PC's MAC address")
                ReportToLab(code, mac)
@@ -76,21 +77,35 @@ Public Class PresetTests
                Assert.True(File.Exists(labSet) AndAlso File.ReadAllText(labSet).Contains(name), "the lab holds the set as the PC's current set")
                CloseMain()
 
-               ' The same PC with its presets gone fetches its set again in the editor (Button5).
+               ' The same PC, its presets gone and another one saved since, fetches its set again in the editor (Button5).
                FreshProgramFolder()
                WriteStudios("見本写真館,123456")
                f = StartWithAlbums(False)
-               Assert.Empty(ComboItems(f.ComboBox13))
+               SavePresetThroughEditor(f, "OLD_" & name)
                Dim editors = 0
+               Dim reopened As String() = {}
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
                    {"frmCustomSet", Sub(ed)
                                         editors += 1
-                                        Dim button = If(editors = 1, "Button5", "Button3")
-                                        Later(ed, Sub() Click(ed, button))
+                                        If editors > 1 Then
+                                            Later(ed, Sub()
+                                                          Dim list = CType(ed.Controls.Find("ListBox1", True)(0), ListBox)
+                                                          reopened = list.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
+                                                          Click(ed, "Button3")
+                                                      End Sub)
+                                            Return
+                                        End If
+                                        ' the saved preset shown, then the fetch
+                                        Later(ed, Sub()
+                                                      CType(ed.Controls.Find("ListBox1", True)(0), ListBox).SelectedIndex = 0
+                                                      CallHandler(ed, "ListBox1_Click", EventArgs.Empty)
+                                                      Click(ed, "Button5")
+                                                  End Sub)
                                     End Sub},
                    {"MessageBoxForm", Answer(messages)}}, Sub() f.お客様専用商品名を確認ToolStripMenuItem.PerformClick())
                Assert.True(editors >= 2, "the fetch reopens the editor with the fetched set")
-               Assert.Contains(name, ComboItems(f.ComboBox13))
+               Assert.Equal({name, name & "_2"}, reopened)
+               Assert.Equal({name, name & "_2"}, ComboItems(f.ComboBox13))
                Assert.Contains(name, File.ReadAllText(PresetFile))
                CloseMain()
            End Sub)
