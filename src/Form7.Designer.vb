@@ -175,7 +175,7 @@ Partial Class Form7
         Me.txtPass.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPass.Size = New System.Drawing.Size(96, 19)
         Me.txtPass.TabIndex = 3
-        Me.txtPass.Text = "YOUR_FTP_PASSWORD"
+        Me.txtPass.Text = My.Settings.FtpPassword
         '
         'lblUser
         '
@@ -191,7 +191,7 @@ Partial Class Form7
         Me.txtUser.Name = "txtUser"
         Me.txtUser.Size = New System.Drawing.Size(96, 19)
         Me.txtUser.TabIndex = 2
-        Me.txtUser.Text = "ftpuser"
+        Me.txtUser.Text = My.Settings.FtpUser
         '
         'lblHost
         '
@@ -207,7 +207,7 @@ Partial Class Form7
         Me.txtHost.Name = "txtHost"
         Me.txtHost.Size = New System.Drawing.Size(96, 19)
         Me.txtHost.TabIndex = 0
-        Me.txtHost.Text = "203.0.113.10"
+        Me.txtHost.Text = My.Settings.FtpHost
         '
         'Label2
         '

@@ -342,16 +342,21 @@ Public Class Form7
 
         allftpsend = True
 
-        If CheckBox1.Checked Then
-            If ListBox1.Items.Count <> 0 Then
-                For i As Integer = 0 To (ListBox1.Items.Count) - 1
-                    Dim stFile As String = ListBox1.Items(i)
-                    File.Delete(stFile)
-                Next
+        ' The zips are deleted and the send reported done only when every upload went through.
+        If ftpTransOk Then
+            If CheckBox1.Checked Then
+                If ListBox1.Items.Count <> 0 Then
+                    For i As Integer = 0 To (ListBox1.Items.Count) - 1
+                        Dim stFile As String = ListBox1.Items(i)
+                        File.Delete(stFile)
+                    Next
+                End If
             End If
-        End If
 
-        MsgBox("ファイル送信完了。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "お知らせ")
+            MsgBox("ファイル送信完了。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "お知らせ")
+        Else
+            MsgBox("FTPの送信に失敗しました。", MsgBoxStyle.Information, "お知らせ")
+        End If
         Me.Close()
 
         If deleteMemo_etc = True Then

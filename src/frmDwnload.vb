@@ -190,7 +190,7 @@ Public Class frmDwnload
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        If Me.Text = "閉じる" Then
+        If Me.Button2.Text = "閉じる" Then
             Me.Close()
         Else
             Aborted = True

@@ -26,19 +26,28 @@ Public Class LaterSendTests
                Dim sizes = zips.Select(Function(z) New FileInfo(z).Length).ToArray()
 
                Dim listed As Integer = -1
-               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
-                               {"Form7", Sub(w)
-                                             Dim d = CType(w, DALNOLOR.Form7)
-                                             listed = d.ListBox1.Items.Count
-                                             d.txtHost.Text = "127.0.0.1"
-                                             d.txtUser.Text = "lab"
-                                             d.txtPass.Text = "lab-stand-in"
-                                             d.CheckBox1.Checked = True
-                                             ' Posted, so the answers to the dialogs it opens can run.
-                                             d.BeginInvoke(New Action(Sub() d.cmdPut.PerformClick()))
-                                         End Sub},
-                               {"MessageBoxForm", AnswerYes("DALNOLOR")}},
-                           Sub() f.オーダーを全て送信ToolStripMenuItem.PerformClick())
+               Dim sendAll = Sub()
+                                 WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                                                 {"Form7", Sub(w)
+                                                               Dim d = CType(w, DALNOLOR.Form7)
+                                                               listed = d.ListBox1.Items.Count
+                                                               d.CheckBox1.Checked = True
+                                                               ' Posted, so the answers to the dialogs it opens can run.
+                                                               d.BeginInvoke(New Action(Sub() d.cmdPut.PerformClick()))
+                                                           End Sub},
+                                                 {"MessageBoxForm", AnswerYes("DALNOLOR")}},
+                                             Sub() f.オーダーを全て送信ToolStripMenuItem.PerformClick())
+                             End Sub
+               ' A send the lab refuses (wrong password) leaves the zips where they are.
+               Dim password = DALNOLOR.My.MySettings.Default.FtpPassword
+               DALNOLOR.My.MySettings.Default("FtpPassword") = "wrong-password"
+               Try
+                   sendAll()
+               Finally
+                   DALNOLOR.My.MySettings.Default("FtpPassword") = password
+               End Try
+               Assert.True(zips.All(Function(z) File.Exists(z)), "a failed send keeps the zips")
+               sendAll()
                Assert.Equal(2, listed)
                For i = 0 To 1
                    Dim z = zips(i)
@@ -88,6 +97,7 @@ Public Class LaterSendTests
 
                Directory.CreateDirectory(dl)
                Dim offered As New List(Of String)
+               Dim abortedOnClose As Boolean = True
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
                                {"MessageBoxForm", AnswerYes("ダウンロード")},
                                {"frmDwnload", Sub(w)
@@ -100,11 +110,13 @@ Public Class LaterSendTests
                                                   d.BeginInvoke(New Action(Sub()
                                                                                d.Button1.PerformClick()
                                                                                d.Button2.PerformClick()
+                                                                               abortedOnClose = DALNOLOR.Global_Module.Aborted
                                                                            End Sub))
                                               End Sub},
                                {"DialogForm", ChooseFolder(dl)}},
                            Sub() StartMain())
                Assert.Equal({"delivery_0001.zip+"}, offered.ToArray())
+               Assert.False(abortedOnClose, "閉じる after the download is no cancel")
                Assert.True(File.Exists(Path.Combine(dl, "readme.txt")), "delivery unzipped")
                Assert.False(File.Exists(Path.Combine(dl, "delivery_0001.zip")), "zip removed after unzip")
                Assert.Contains("delivery_0001.zip", File.ReadAllLines(Path.Combine(AppDir, "log", "Fixd.dat")))
