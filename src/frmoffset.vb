@@ -7,8 +7,8 @@ Public Class frmoffset
     Dim chengeItems As Boolean = False
     Dim DeleteItem As Boolean = False
     Private Sub frmoffset_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' With no entries the main window is left as it was.
-        If st_kind.Length = 0 Then
+        ' With no entries (none read yet: Nothing) the main window is left as it was.
+        If st_kind Is Nothing OrElse st_kind.Length = 0 Then
 
         Else
             frmMain.txtStCode.Text = ""
@@ -32,6 +32,8 @@ Public Class frmoffset
                 ' An out-of-range selectitem lands here, e.g. three entries, the last (index 2)
                 ' deleted, two remain, so index 2 fails and the first entry is used instead.
                 selectitem = 0
+                frmMain.txtStCode.Text = st_kind(selectitem).g_StudioCode
+                frmMain.cmbStName.Text = st_kind(selectitem).g_StudioName
             End Try
             'パスの選定
             If st_kind(selectitem).g_StudioCode = "9701" Or st_kind(selectitem).g_StudioCode = "9702" Or st_kind(selectitem).g_StudioCode = "9707" Or st_kind(selectitem).g_StudioCode = "9711" Or st_kind(selectitem).g_StudioCode = "9712" Or _
@@ -78,7 +80,7 @@ Public Class frmoffset
             read_csv(stsetFile)
         End If
 
-        If st_kind.Length = 0 Then
+        If st_kind Is Nothing OrElse st_kind.Length = 0 Then
         
         Else
             ' ListBox1 (names), ListBox2 (codes) and st_kind share one index; every change
@@ -201,6 +203,8 @@ Public Class frmoffset
                                 MessageBox.Show("パスワードが違います。この得意先コードの使用はできません。")
                                 gInnerPassWd = ""
                                 gUseOffice = False
+                                setting_ok = False
+                                Exit Sub
                             End If
 
                         End If
@@ -284,7 +288,7 @@ Public Class frmoffset
                 Next
                 chengeItems = True
             Else
-                Dim Len As Integer = st_kind.Length
+                Dim Len As Integer = If(st_kind Is Nothing, 0, st_kind.Length)
                 ' The upper bound becomes the old length, so the array grows by one: with 3
                 ' entries, the new one goes to index 3.
                 ReDim Preserve st_kind(Len)
@@ -345,7 +349,7 @@ Public Class frmoffset
         Catch ex As Exception
 
         End Try
-        Dim Len As Integer = st_kind.Length
+        Dim Len As Integer = If(st_kind Is Nothing, 0, st_kind.Length)
         ReDim Preserve st_kind(Len)
         st_kind(Len).g_StudioName = TextBox2.Text
         st_kind(Len).g_StudioCode = TextBox1.Text

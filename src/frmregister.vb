@@ -84,6 +84,8 @@ Public Class frmregister
                         MessageBox.Show("パスワードが違います。この得意先コードの使用はできません。")
                         Global_Module.gInnerPassWd = ""
                         Global_Module.gUseOffice = False
+                        setting_ok = False
+                        Exit Sub
 
                     End If
                 Case Else
@@ -116,6 +118,7 @@ Public Class frmregister
                             tmp_char = St_Code.Substring(0, 1)
                             If tmp_char = "G" Then
                                 Global_Module.gStCode = St_Code
+                                Global_Module.gRealSTcode = Global_Module.gStCode
                                 Global_Module.outsourcing = True
                             Else
                                 MessageBox.Show("コードは4桁以内です。確認して下さい。")

@@ -44,16 +44,23 @@ Public Class UserSettingsTests
                Dim f = StartMain()
                Dim messages As New List(Of String)
                Dim openAfterBadMail As Boolean = False
+               Dim openAfterNoPassword As Boolean = False
                Dim mac As String = ""
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmPasswd", Sub(d) Click(d, "Button2")},
                    {"frmregister", Sub(d)
                                        Dim r = CType(d, DALNOLOR.frmregister)
                                        mac = r.TextBox4.Text
                                        r.TextBox1.Text = "試験写真館"
-                                       r.TextBox2.Text = "4321"
-                                       r.TextBox3.Text = "studio@@example"
+                                       r.TextBox2.Text = "9701"
+                                       r.TextBox3.Text = "studio@example.jp"
                                        ' clicked from the dialog's own loop, so its message box is answered too
                                        r.BeginInvoke(Sub()
+                                                         ' an office code, its password cancelled
+                                                         r.Button1.PerformClick()
+                                                         openAfterNoPassword = r.Visible AndAlso Not r.IsDisposed
+                                                         r.TextBox2.Text = "4321"
+                                                         r.TextBox3.Text = "studio@@example"
                                                          r.Button1.PerformClick()
                                                          openAfterBadMail = r.Visible AndAlso Not r.IsDisposed
                                                          r.TextBox3.Text = "studio@example.jp"
@@ -64,6 +71,8 @@ Public Class UserSettingsTests
                    Sub() f.ユーザー設定ToolStripMenuItem.PerformClick())
                Assert.True(messages.Any(Function(m) m.Contains("メールアドレスが不適切です。")), String.Join("|", messages))
                Assert.True(openAfterBadMail, "frmregister stays open after a malformed e-mail")
+               Assert.True(messages.Any(Function(m) m.Contains("パスワードが違います。")), String.Join("|", messages))
+               Assert.True(openAfterNoPassword, "frmregister stays open after the office code's password was cancelled")
                Assert.NotEqual("", mac)
                Assert.Contains("試験写真館", f.Text)
                Assert.Equal("4321", f.txtStCode.Text)
@@ -119,6 +128,48 @@ Public Class UserSettingsTests
                Assert.Equal("3456", f.txtStCode.Text)
                Assert.Contains("第三写真館", f.Text)
                Assert.False(f.pnl_inner.Visible)
+               CloseMain()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StudioListStartsEmptyAndDeletingTheChosenStudioShowsTheOther()
+        Ui(Sub()
+               FreshProgramFolder()
+               Dim f = StartMain()
+               ' no studio read yet: 追加, then キャンセル
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmoffset", Sub(d)
+                                     Dim o = CType(d, DALNOLOR.frmoffset)
+                                     o.BeginInvoke(Sub()
+                                                       o.TextBox2.Text = "見本写真館"
+                                                       o.TextBox1.Text = "1234"
+                                                       o.Button2.PerformClick()
+                                                       o.Button4.PerformClick()
+                                                   End Sub)
+                                 End Sub}},
+                   Sub() f.複数ユーザー設定ToolStripMenuItem.PerformClick())
+               Assert.Equal({"見本写真館"}, ComboItems(f.cmbStName))
+               CloseMain()
+
+               WriteStudios("見本写真館,1234", "第二写真館,2345")
+               f = StartMain()
+               f.cmbStName.SelectedIndex = 1
+               Application.DoEvents()
+               Assert.Equal("2345", f.txtStCode.Text)
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {
+                   {"frmoffset", Sub(d)
+                                     Dim o = CType(d, DALNOLOR.frmoffset)
+                                     o.BeginInvoke(Sub()
+                                                       o.ListBox1.SelectedIndex = 1
+                                                       o.Button1.PerformClick()
+                                                       o.Button4.PerformClick()
+                                                   End Sub)
+                                 End Sub},
+                   {"MessageBoxForm", MessageAnswer(New List(Of String))}},
+                   Sub() f.複数ユーザー設定ToolStripMenuItem.PerformClick())
+               Assert.Equal("1234", f.txtStCode.Text)
+               Assert.Equal("見本写真館", f.cmbStName.Text)
                CloseMain()
            End Sub)
     End Sub
