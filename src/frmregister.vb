@@ -84,6 +84,8 @@ Public Class frmregister
                         MessageBox.Show("パスワードが違います。この得意先コードの使用はできません。")
                         Global_Module.gInnerPassWd = ""
                         Global_Module.gUseOffice = False
+                        ' The earlier code goes back into the box, which FormClosed takes on any close.
+                        TextBox2.Text = Global_Module.gStCode
                         setting_ok = False
                         Exit Sub
 

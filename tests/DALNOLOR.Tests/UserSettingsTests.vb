@@ -58,7 +58,7 @@ Public Class UserSettingsTests
                                        r.BeginInvoke(Sub()
                                                          ' an office code, its password cancelled
                                                          r.Button1.PerformClick()
-                                                         openAfterNoPassword = r.Visible AndAlso Not r.IsDisposed
+                                                         openAfterNoPassword = r.Visible AndAlso Not r.IsDisposed AndAlso r.TextBox2.Text <> "9701"
                                                          r.TextBox2.Text = "4321"
                                                          r.TextBox3.Text = "studio@@example"
                                                          r.Button1.PerformClick()
@@ -72,7 +72,7 @@ Public Class UserSettingsTests
                Assert.True(messages.Any(Function(m) m.Contains("メールアドレスが不適切です。")), String.Join("|", messages))
                Assert.True(openAfterBadMail, "frmregister stays open after a malformed e-mail")
                Assert.True(messages.Any(Function(m) m.Contains("パスワードが違います。")), String.Join("|", messages))
-               Assert.True(openAfterNoPassword, "frmregister stays open after the office code's password was cancelled")
+               Assert.True(openAfterNoPassword, "frmregister stays open without the office code after its password was cancelled")
                Assert.NotEqual("", mac)
                Assert.Contains("試験写真館", f.Text)
                Assert.Equal("4321", f.txtStCode.Text)
