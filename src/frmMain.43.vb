@@ -675,6 +675,7 @@ Partial Public Class frmMain
                 PR_Move = ""
                 PR_Photo = ""
                 CSTM_PHOTRUN.Text = "フォトランのお申し込み"
+                Button7.Text = "フォトランのお申し込み"
 
             ElseIf FtpCnectErr Then
                 MsgBox("FTPの接続に失敗しました。再度ファイルの登録からお願いいたします。", MsgBoxStyle.Information, "注意")

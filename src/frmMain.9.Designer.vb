@@ -4711,6 +4711,7 @@ Partial Class frmMain
         '
         Me.CSTM_ComboBox18.FormattingEnabled = True
         Me.CSTM_ComboBox18.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10"})
+        Me.CSTM_ComboBox18.Text = "0"
         Me.CSTM_ComboBox18.Location = New System.Drawing.Point(116, 42)
         Me.CSTM_ComboBox18.Name = "CSTM_ComboBox18"
         Me.CSTM_ComboBox18.Size = New System.Drawing.Size(60, 20)
@@ -4738,6 +4739,7 @@ Partial Class frmMain
         '
         Me.CSTM_ComboBox4.FormattingEnabled = True
         Me.CSTM_ComboBox4.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10"})
+        Me.CSTM_ComboBox4.Text = "0"
         Me.CSTM_ComboBox4.Location = New System.Drawing.Point(240, 28)
         Me.CSTM_ComboBox4.Name = "CSTM_ComboBox4"
         Me.CSTM_ComboBox4.Size = New System.Drawing.Size(60, 20)
@@ -4772,6 +4774,7 @@ Partial Class frmMain
         '
         Me.CSTM_ComboBox19.FormattingEnabled = True
         Me.CSTM_ComboBox19.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10"})
+        Me.CSTM_ComboBox19.Text = "0"
         Me.CSTM_ComboBox19.Location = New System.Drawing.Point(210, 42)
         Me.CSTM_ComboBox19.Name = "CSTM_ComboBox19"
         Me.CSTM_ComboBox19.Size = New System.Drawing.Size(60, 20)
@@ -4816,6 +4819,7 @@ Partial Class frmMain
         '
         Me.CSTM_ComboBox5.FormattingEnabled = True
         Me.CSTM_ComboBox5.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10"})
+        Me.CSTM_ComboBox5.Text = "0"
         Me.CSTM_ComboBox5.Location = New System.Drawing.Point(40, 42)
         Me.CSTM_ComboBox5.Name = "CSTM_ComboBox5"
         Me.CSTM_ComboBox5.Size = New System.Drawing.Size(60, 20)

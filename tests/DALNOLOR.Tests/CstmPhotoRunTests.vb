@@ -29,7 +29,6 @@ Public Class CstmPhotoRunTests
                    f.CSTM_CheckBox2.Checked = True
                    f.CSTM_CheckBox1.Checked = True
                    f.CSTM_ComboBox4.Text = "3"
-                   f.CSTM_ComboBox5.Text = "1"
                    ' ジュレ and ミニブック have sample codes: their sample options are offered
                    Assert.True(f.CSTM_CheckBox12.Enabled AndAlso f.CSTM_CheckBox13.Enabled, "sample options enabled")
                    Drop(f, "CSTM_ListBox1_DragEnter", "CSTM_ListBox1_DragDrop", src)
@@ -48,6 +47,8 @@ Public Class CstmPhotoRunTests
                    Assert.Contains("UNIT_PRODUCT_CODE=CS120,11" & vbCrLf & "UNIT_QUANTITY=1" & vbCrLf, report)
                    Assert.Contains("UNIT_OPTION_LABEL=2冊目以上" & vbCrLf & "UNIT_OPTION_ID=CS1P20,11" & vbCrLf & "UUNIT_OPTION_TEXT=" & vbCrLf & "UNIT_QUANTITY=2" & vbCrLf, report)
                    Assert.Contains("UNIT_OPTION_LABEL=ページ数 20ページ", report)
+                   ' the mini-book's extra and sample copies left as the tab starts: none
+                   Assert.DoesNotContain("UNIT_QUANTITY=" & vbCrLf, report)
                    Assert.Contains("UNIT_OPTION_ID=OPC", report)
                    Assert.Contains("UNIT_OPTION_ID=OPM", report)
                    Assert.Contains("PRODUCT_IMAGE_FILE_NAME=p01.jpg", report)
