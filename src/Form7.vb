@@ -109,6 +109,7 @@ Public Class Form7
                 CheckFtpF = False
             End If
         Catch ex As Exception
+            CheckFtpF = False
             frmMain.lstInfo.Items.Add(DateTime.Now & " ; FTPファイルの情報取得に失敗しました。")
             frmMain.lstInfo.Items.Add(ex.Message)
         End Try
@@ -302,7 +303,7 @@ Public Class Form7
             F_time.Stop()
             Second = F_time.ElapsedMilliseconds
             Second = Second / 1000
-            If gStCode <> "" And gVer <> "" And gMacAdress <> "" Then
+            If ftpTransOk And gStCode <> "" And gVer <> "" And gMacAdress <> "" Then
                 Dim vstr As String = Environment.OSVersion.VersionString
                 sendKey = ""
                 sendKey = "Action<-#->FTP<-##->Code<-#->" + gRealSTcode + "<-##->Ver<-#->P-" + gVer + "<-##->MacAddr<-#->" + gMacAdress + "<-##->JobTime<-#->" + Second.ToString + "<-##-><-##->FileName<-#->" + uploadedFilename
@@ -317,7 +318,7 @@ Public Class Form7
             End If
 
             DtimeStr = Format(Today(), "yyMMdd")
-            TimeStr = Format(TimeOfDay(), "hhmmss")
+            TimeStr = Format(TimeOfDay(), "HHmmss")
 
             If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\log\MPut.log.enc") Then
                 Dim fn As String
@@ -340,7 +341,7 @@ Public Class Form7
             End Try
         End If
 
-        allftpsend = True
+        allftpsend = ftpTransOk
 
         ' The zips are deleted and the send reported done only when every upload went through.
         If ftpTransOk Then
@@ -489,25 +490,28 @@ Public Class Form7
         Dim cryptoTransform As ICryptoTransform = crypto.CreateDecryptor()
 
         Dim cryptoStream As New CryptoStream(fileStream, cryptoTransform, CryptoStreamMode.Read)
+        Dim writer As StreamWriter = Nothing
+        Try
+            ' 新しい名称をつける
+            Dim newFileName As String
+            If fileName.ToLower().EndsWith(".enc") Then
+                newFileName = fileName.Substring(0, fileName.Length - 4)
+            Else
+                newFileName = fileName & ".dec"
 
-        ' 新しい名称をつける
-        Dim newFileName As String
-        If fileName.ToLower().EndsWith(".enc") Then
-            newFileName = fileName.Substring(0, fileName.Length - 4)
-        Else
-            newFileName = fileName & ".dec"
+            End If
+            writer = New StreamWriter(newFileName, False, System.Text.Encoding.GetEncoding("sjis"))
+            Dim reader As New StreamReader(cryptoStream, System.Text.Encoding.GetEncoding("sjis"))
 
-        End If
-        Dim writer As New StreamWriter(newFileName, False, System.Text.Encoding.GetEncoding("sjis"))
-        Dim reader As New StreamReader(cryptoStream, System.Text.Encoding.GetEncoding("sjis"))
+            writer.Write(reader.ReadToEnd())
+            writer.Flush()
 
-        writer.Write(reader.ReadToEnd())
-        writer.Flush()
-
-        reader.Close()
-        writer.Close()
-        cryptoStream.Close()
-        fileStream.Close()
+            reader.Close()
+        Finally
+            If writer IsNot Nothing Then writer.Close()
+            fileStream.Close()
+            cryptoStream.Close()
+        End Try
 
     End Sub
 
