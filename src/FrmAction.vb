@@ -68,11 +68,8 @@ Public Class FrmAction
             Me.Close()
 
         ElseIf (nextAction = "保存") Then
-            ' A folder picked with Button3 wins; otherwise TextBox1 holds the default or typed
-            ' path.
-            If (saveOnlySendFolder = "") Then
-                saveOnlySendFolder = TextBox1.Text
-            End If
+            ' TextBox1 holds the default, typed or picked path.
+            saveOnlySendFolder = TextBox1.Text
             zipOnly = True
             Me.Close()
 
@@ -86,16 +83,16 @@ Public Class FrmAction
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        ' Cleared first so that cancelling the dialog lets Button1 fall back to TextBox1.Text.
         saveOnlySendFolder = ""
         '「フォルダの参照」ダイアログボックスを作成する
-        Dim fbd As New FolderBrowserDialog
-        fbd.Description = "ファイルを保存するフォルダを指定してください。"
-        fbd.RootFolder = Environment.SpecialFolder.Desktop
-        fbd.ShowNewFolderButton = True
-        If fbd.ShowDialog(Me) = DialogResult.OK Then
-            saveOnlySendFolder = fbd.SelectedPath
-            TextBox1.Text = saveOnlySendFolder
-        End If
+        Using fbd As New FolderBrowserDialog
+            fbd.Description = "ファイルを保存するフォルダを指定してください。"
+            fbd.RootFolder = Environment.SpecialFolder.Desktop
+            fbd.ShowNewFolderButton = True
+            If fbd.ShowDialog(Me) = DialogResult.OK Then
+                saveOnlySendFolder = fbd.SelectedPath
+                TextBox1.Text = saveOnlySendFolder
+            End If
+        End Using
     End Sub
 End Class
