@@ -4,6 +4,8 @@ Imports System.Reflection
 
 Partial Public Class FrmWork
 
+    Private loaderImage As Image
+
 	Private Sub FrmWork_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The shared instance is Nothing until a FrmWork loads, then refers to the most recently
@@ -19,7 +21,14 @@ Partial Public Class FrmWork
         chackRightChar(strTmp)
         strTmp = IO.Path.Combine(strTmp, "ajax-loader.gif")
         ' Image.FromFile throws if the animation file is missing.
-        PictureBox1.Image = Image.FromFile(strTmp)
+        loaderImage = Image.FromFile(strTmp)
+        PictureBox1.Image = loaderImage
+    End Sub
+
+    Private Sub ReleaseLoaderImage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        If loaderImage IsNot Nothing Then
+            loaderImage.Dispose()
+        End If
     End Sub
 
 #Region "Properties"
