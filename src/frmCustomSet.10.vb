@@ -240,14 +240,16 @@ Partial Public Class frmCustomSet
                 'XMLﾊﾞｯｸｱｯﾌﾟも更新
                 IO.File.Copy(custum_xml, custum_xml_backup, True)
             Catch ex As Exception
+                '閉じる
+                fs.Close()
+
                 'もしXML書き込みに失敗していたら
                 If IO.File.Exists(custum_xml_backup) Then
                     MessageBox.Show("カスタム設定の書き込みに失敗しました。起動時のバックアップファイルを読み込みます。")
                     IO.File.Copy(custum_xml_backup, custum_xml, True)
+                Else
+                    MessageBox.Show("カスタム設定の書き込みに失敗しました。")
                 End If
-
-                '閉じる
-                fs.Close()
                 ' The form closes after a failed write, but the reload below still runs.
                 Me.Close()
             End Try
@@ -347,8 +349,20 @@ Partial Public Class frmCustomSet
             Dim Cnt_OP2 As Integer = 0
             ' Cnt_OP2 counts only visible checkboxes, so the visible ones are packed into option
             ' slots from 0 upward. Example: if boxes 0 and 2 are visible and box 1 is hidden, box
-            ' 2 goes into slot 1. Slots from the visible count up to 11 are not written here and
-            ' keep whatever the entry held before. optCheck must hold at least 12 boxes.
+            ' 2 goes into slot 1. All slots are cleared to "" first, so slots from the visible
+            ' count up to 11 end up empty. optCheck must hold at least 12 boxes.
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_0 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_1 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_2 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_3 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_4 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_5 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_6 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_7 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_8 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_9 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_10 = ""
+            c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_11 = ""
             For Cnt_OP = 0 To 11
                 '見えるときだけ（デザイン参照）
                 If optCheck(Cnt_OP).Visible = True Then
