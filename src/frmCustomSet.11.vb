@@ -198,8 +198,8 @@ Partial Public Class frmCustomSet
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
         ListBox1.Refresh()
         TextBox1.Text = ""
-        ' The remaining list count sets the size of the array written to the file, so it must
-        ' equal the number of presets that pass the filter below.
+        ' The remaining list count decides whether the file is rewritten or deleted. The array
+        ' written to the file is sized by the presets that pass the filter below.
         add_custumcnt = ListBox1.Items.Count
 
         Dim i As Integer
@@ -215,7 +215,7 @@ Partial Public Class frmCustomSet
             ' point leaves a partial file, which the catch path replaces with the backup.
             Dim fs As New FileStream(custum_xml, FileMode.Create)
             Try
-                Dim tomii(add_custumcnt - 1) As CustumClass_New
+                Dim tomii(len - 1) As CustumClass_New
                 Dim j As Integer = 0
                 'フォームごとのデータをメモリに格納（カスタム設定なので）
                 For i = 0 To c_order_New.Length - 1
@@ -264,6 +264,7 @@ Partial Public Class frmCustomSet
 
                 Next i
 
+                ReDim Preserve tomii(j - 1)
                 xo.Serialize(fs, tomii)
                 fs.Close()
                 fs.Dispose()
