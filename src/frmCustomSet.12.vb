@@ -350,9 +350,8 @@ Partial Public Class frmCustomSet
         namepage = ComboBox8.Text
         namepage = "," & Replace(namepage, "'", "''") & ","
         Dim nameHyousi As String
-        ' This is read before the cover list below is cleared and refilled. So the cover colour,
-        ' template, option and spine colour queries use the cover text as it stood before this
-        ' call, not the item the cover step may pick.
+        ' This is read again after the cover list below is cleared and refilled. So the cover
+        ' colour, template, option and spine colour queries use the item the cover step picks.
         nameHyousi = Hyoushi_nameComboBox.Text
         nameHyousi = "," & Replace(nameHyousi, "'", "''") & ","
         Try
@@ -404,6 +403,8 @@ Partial Public Class frmCustomSet
         Catch ex As Exception
             frmMain.lstInfo.Items.Add(ex.Message)
         End Try
+        nameHyousi = Hyoushi_nameComboBox.Text
+        nameHyousi = "," & Replace(nameHyousi, "'", "''") & ","
 
         Try
             If Not Str_ALBM_NM = "" And Not Str_ALBM_SZ = "" Then
@@ -616,9 +617,9 @@ Partial Public Class frmCustomSet
                     cnt10 = 0
 
                     ' Options go into the twelve checkboxes optCheck(0) to optCheck(11). The inner
-                    ' scan stops a name already shown from being shown twice. Each option lands in
-                    ' the checkbox with the same index as its row. So a skipped duplicate or a
-                    ' blank name leaves that checkbox hidden instead of moving later options up.
+                    ' scan stops a name already shown from being shown twice. Each new option lands
+                    ' in the next free checkbox, so a skipped duplicate or a blank name leaves no
+                    ' gap, and options beyond the twelfth are not shown.
                     For cnt10 = 0 To CSV_DATA_ALBUM_AL_OPTRow.Length - 1
 
                         If Not CSV_DATA_ALBUM_AL_OPTRow(cnt10).ALBM_OPTION_NM = "" Then
@@ -633,9 +634,10 @@ Partial Public Class frmCustomSet
                                     End If
                                 End If
                             Next
-                            If tf_opt = False Then
-                                optCheck(cnt10).Visible = True
-                                optCheck(cnt10).Text = CSV_DATA_ALBUM_AL_OPTRow(cnt10).ALBM_OPTION_NM
+                            If tf_opt = False And j <= 11 Then
+                                optCheck(j).Visible = True
+                                optCheck(j).Text = CSV_DATA_ALBUM_AL_OPTRow(cnt10).ALBM_OPTION_NM
+                                j += 1
                             End If
                         End If
                     Next
