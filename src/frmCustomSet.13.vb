@@ -102,24 +102,27 @@ Partial Public Class frmCustomSet
             req.ContentLength = bs.Length
             req.Timeout = 5000
             'データをPOSTするための Stream を取得
-            Dim reqStream As System.IO.Stream = req.GetRequestStream()
+            Using reqStream As System.IO.Stream = req.GetRequestStream()
 
-            'ポスト送信するデータをStreamに書き込む
-            reqStream.Write(bs, 0, bs.Length)
-            reqStream.Close()
+                'ポスト送信するデータをStreamに書き込む
+                reqStream.Write(bs, 0, bs.Length)
+                reqStream.Close()
+            End Using
 
 
             'サーバーからの応答を受信するためのWebResponseを取得
-            Dim res As System.Net.WebResponse = req.GetResponse()
+            Using res As System.Net.WebResponse = req.GetResponse()
 
-            '応答データを受信するためのStreamを取得
-            Dim resStream As System.IO.Stream = res.GetResponseStream()
+                '応答データを受信するためのStreamを取得
+                Dim resStream As System.IO.Stream = res.GetResponseStream()
 
-            'テキストで受信restに格納
-            Dim sr As StreamReader = New StreamReader(resStream, enc)
-            EditCustomXML = sr.ReadToEnd
+                'テキストで受信restに格納
+                Using sr As StreamReader = New StreamReader(resStream, enc)
+                    EditCustomXML = sr.ReadToEnd
 
-            sr.Close()
+                    sr.Close()
+                End Using
+            End Using
         Catch ex As Exception
 
         End Try
@@ -156,9 +159,9 @@ Partial Public Class frmCustomSet
             Dim X_MLDoc As New XmlDocument()
             X_MLDoc.XmlResolver = Nothing
             'XML        ドキュメントを読み込む
-            X_MLDoc.Load(DName + "db\temp_custom.xml")
 
             Try
+                X_MLDoc.Load(DName + "db\temp_custom.xml")
                 Dim targ_Root As XmlElement = X_MLDoc.DocumentElement
                 Dim tergElement As XmlElement = targ_Root.FirstChild
                 Dim targ_time As DateTime = tergElement.ChildNodes(0).InnerText
