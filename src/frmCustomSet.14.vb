@@ -704,6 +704,7 @@ Partial Public Class frmCustomSet
                         If dr13(tmp).ALBM_OPTION_NM <> "" Then
                             Dim num_compar As Integer = 0
                             Dim chMatched As Boolean = False
+                            Dim freeSlot As Integer = -1
 
                             num_compar = 0
                             ' Scans slots 0 to 11 for a visible checkbox already showing this
@@ -714,15 +715,17 @@ Partial Public Class frmCustomSet
                                         chMatched = True
                                         Exit Do
                                     End If
+                                ElseIf freeSlot < 0 Then
+                                    freeSlot = num_compar
                                 End If
                                 num_compar += 1
                             Loop Until num_compar > 11
 
-                            ' The slot used is the row's own index, not the next free one. A
-                            ' skipped duplicate or blank name therefore leaves its slot hidden.
-                            If chMatched = False Then
-                                optCheck(tmp).Visible = True
-                                optCheck(tmp).Text = dr13(tmp).ALBM_OPTION_NM
+                            ' The slot used is the first hidden one. When all twelve slots are
+                            ' in use the name is not shown.
+                            If chMatched = False And freeSlot >= 0 Then
+                                optCheck(freeSlot).Visible = True
+                                optCheck(freeSlot).Text = dr13(tmp).ALBM_OPTION_NM
                             End If
                         End If
                     Next
