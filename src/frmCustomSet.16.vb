@@ -4,12 +4,13 @@ Partial Public Class frmCustomSet
 
     Private Sub frmCustomSet_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        ' Setting Cancel does not stop this handler, so the save steps below still run while the
+        ' Setting Cancel does not stop this handler by itself, so it returns here while the
         ' name equals this fixed text.
         If TextBox1.Text = "新規登録" Then
             MessageBox.Show("商品名を入力して下さい。")
             TextBox1.Focus()
             e.Cancel = True
+            Exit Sub
         End If
 
         ' While WorkNow is True, every check is skipped and the form closes.
@@ -21,9 +22,9 @@ Partial Public Class frmCustomSet
                     Dim cntr As Integer
                     Dim EE As Boolean
                     EE = False
-                    ' ErrCntr must hold at least 20 entries here; any non-empty entry blocks
-                    ' saving. A Nothing entry counts as empty in VB string comparison.
-                    For cntr = 0 To 19
+                    ' Any non-empty entry of ErrCntr blocks saving. A Nothing entry counts as
+                    ' empty in VB string comparison.
+                    For cntr = 0 To ErrCntr.Length - 1
                         If ErrCntr(cntr) <> "" Then
                             EE = True
                         End If
