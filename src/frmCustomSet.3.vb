@@ -17,9 +17,9 @@ Partial Public Class frmCustomSet
         Dim bError As Boolean = True
 
         ' Both are reset before the empty-order exit below, so an empty load leaves no failures
-        ' from the previous order behind. New String(20) gives 21 slots (0 to 20); a 22nd recorded
-        ' failure would throw IndexOutOfRangeException.
-        ErrCntr = New String(20) {}
+        ' from the previous order behind. New String(26) gives 27 slots (0 to 26), one for each
+        ' field below that can record a failure.
+        ErrCntr = New String(26) {}
         ErrCnt = 0
 
         ' With no orders loaded, the controls keep whatever they already show and nothing is
@@ -48,8 +48,8 @@ Partial Public Class frmCustomSet
                         ' SelectedIndexChanged. When the saved album is already selected, the
                         ' selection is first moved to another item (0, or 1 when the match is item
                         ' 0) and then set back. This makes the change event fire again for the
-                        ' same album. It needs a second item when the match is the first one.
-                        If Prev_Value = colVal Then
+                        ' same album. With a single item there is nothing to move to, so it is skipped.
+                        If Prev_Value = colVal AndAlso ComboBox6.Items.Count > 1 Then
                             If loop_index > 0 Then
                                 ComboBox6.SelectedIndex = 0
                             Else
@@ -259,7 +259,7 @@ Partial Public Class frmCustomSet
             ' An unmatched option is cleared in the order, and no checkbox is changed.
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_0 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_0
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -286,7 +286,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_1 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_1
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -313,7 +313,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_2 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_2
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -340,7 +340,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_3 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_3
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -367,7 +367,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_4 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_4
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -394,7 +394,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_5 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_5
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -421,7 +421,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_6 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_6
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -448,7 +448,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_7 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_7
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -475,7 +475,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_8 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_8
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -502,7 +502,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_9 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_9
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -529,7 +529,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_10 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_10
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -556,7 +556,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_11 = ""
-                ErrCntr(ErrCnt) = c_order_New(index).c_ALBUM_AL_OPT_ALBM_OPTION_NM_11
+                ErrCntr(ErrCnt) = colName
                 ErrCnt = ErrCnt + 1
             End If
         End If
@@ -691,7 +691,6 @@ Partial Public Class frmCustomSet
             For loop_index = 0 To ComboBox11.Items.Count - 1
                 colVal = ComboBox11.GetItemText(ComboBox11.Items(loop_index))
                 If colName = colVal Then
-                    c_order_New(index).c_ALBUM_AL_BOX_COL_BOX_OPTION = ""
                     ComboBox11.SelectedIndex = loop_index
                     bError = False
                     Exit For
@@ -699,6 +698,7 @@ Partial Public Class frmCustomSet
             Next
             If bError = True Then
                 ComboBox11.Text = colName
+                c_order_New(index).c_ALBUM_AL_BOX_COL_BOX_OPTION = ""
                 ErrCntr(ErrCnt) = "ComboBox11"
                 ErrCnt = ErrCnt + 1
             End If
