@@ -52,7 +52,7 @@ Partial Public Class frmCustomSet
 
                         Else
                             ' Only the displayed name is trimmed. The stored c_abmName keeps its
-                            ' spaces, which matters for the name match further down.
+                            ' spaces, so the name match further down trims it too.
                             albName = albName.Trim
 
                             ListBox1.Items.Add(albName)
@@ -77,19 +77,18 @@ Partial Public Class frmCustomSet
                     '----------------------------------------------------------------------
                     '最後に登録したアルバムを再表示
                     '----------------------------------------------------------------------
-                    ListBox1.SelectedIndex = c_order_New.Length - 1
-                    ' Selecting index c_order_New.Length - 1 assumes one list item per entry. If
-                    ' an earlier blank entry was skipped, the setter throws and this Try ends
-                    ' without loading anything.
+                    ListBox1.SelectedIndex = ListBox1.Items.Count - 1
+                    ' The last list item is selected, since skipped blank entries make the list
+                    ' shorter than c_order_New.
                     TextBox1.Text = ListBox1.SelectedItem
 
                     Dim albNm As String = ""
                     For m = 0 To c_order_New.Length - 1
-                        albNm = c_order_New(m).c_abmName
+                        albNm = Trim(c_order_New(m).c_abmName)
+                        If albNm = "" AndAlso m = c_order_New.Length - 1 Then albNm = "新規登録"
 
-                        ' TextBox1 holds the trimmed name or "新規登録". An entry with surrounding
-                        ' spaces or a blank name never equals it, so ReadStructer is not called
-                        ' for it.
+                        ' TextBox1 holds the trimmed name or "新規登録", so the stored name is
+                        ' trimmed and a blank last entry is compared as "新規登録".
                         If albNm = TextBox1.Text Then
 
                             '変更する前のリストコントロールのインデックスと
