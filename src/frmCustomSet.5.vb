@@ -218,13 +218,6 @@ Partial Public Class frmCustomSet
         ' first-item page count.
         sKeyAL_PG_NM = ComboBox8.Text
         sKeyAL_PG_NM = "," & sKeyAL_PG_NM & ","
-        ' This key is taken before the cover list below is refilled. The inner paper lamination,
-        ' binding style, template, variation, option and spine colour filters therefore match on
-        ' the cover text shown when this handler started. The inner paper and lamination loops
-        ' compare against the combo box text as it stands after the refill.
-        sKeyAL_HYOU_NM = Hyoushi_nameComboBox.Text
-        sKeyAL_HYOU_NM = "," & sKeyAL_HYOU_NM & ","
-
         '「表紙種類」
         Try
             If sKeyAL_LMN_NM <> "" And sKeyAL_SZ_NM <> "" Then
@@ -276,6 +269,12 @@ Partial Public Class frmCustomSet
             frmMain.lstInfo.Items.Add(ex.Message)
         End Try
 
+        ' This key is taken after the cover list above is refilled. The inner paper lamination,
+        ' binding style, template, variation, option and spine colour filters therefore match on
+        ' the cover text now shown, as the inner paper and lamination loops do.
+        sKeyAL_HYOU_NM = Hyoushi_nameComboBox.Text
+        sKeyAL_HYOU_NM = "," & sKeyAL_HYOU_NM & ","
+
         '「中面紙種類」
         Try
             If sKeyAL_LMN_NM <> "" And sKeyAL_SZ_NM <> "" Then
@@ -300,9 +299,9 @@ Partial Public Class frmCustomSet
 
                         ' A CVR_NM entry of the form ",!<cover>" marks the row as not offered for
                         ' that cover. Such rows are skipped here. If every row is skipped, the
-                        ' list stays empty, Items(0) below throws, and the Catch logs the message
-                        ' without updating the label.
-                        If strTmp.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                        ' list stays empty, and below the text is cleared and the list is
+                        ' hidden.
+                        If strTmp.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                             mensituComboBox.Items.Add(AL_IN_MEN_Row(ii).TXTR_NM)
                             If AL_IN_MEN_Row(ii).TXTR_NM = sKeyCurrent Then
                                 flgExist = True
@@ -318,6 +317,10 @@ Partial Public Class frmCustomSet
 
                     If flgExist = True Then   '値がリストに存在したらその値をセット
                         mensituComboBox.Text = sKeyCurrent
+                    ElseIf mensituComboBox.Items.Count = 0 Then
+                        mensituComboBox.Text = ""
+                        mensituComboBox.Visible = False
+                        lbl_ALBUM_AL_IN_MEN.Visible = False
                     Else    '値がリストに存在しなければ０番目をセット
                         mensituComboBox.Text = mensituComboBox.Items(0)
                     End If
@@ -357,7 +360,7 @@ Partial Public Class frmCustomSet
                     strTmp = ""
                     For ii = 0 To AL_IN_UVMEN_Row.Length - 1
                         strTmp = AL_IN_UVMEN_Row(ii).CVR_NM
-                        If strTmp.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                        If strTmp.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                             ComboBox9.Items.Add(AL_IN_UVMEN_Row(ii).LMNT_NM)
                             If AL_IN_UVMEN_Row(ii).LMNT_NM = sKeyCurrent Then
                                 flgExist = True
