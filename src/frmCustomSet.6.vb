@@ -17,7 +17,7 @@ Partial Public Class frmCustomSet
             End If
         Catch ex As Exception
             frmMain.lstInfo.Items.Add(ex.Message)
-            Return False
+            Return sizeCher
         End Try
         Return strSize
     End Function
@@ -39,7 +39,7 @@ Partial Public Class frmCustomSet
 
         Catch ex As Exception
             frmMain.lstInfo.Items.Add(ex.Message)
-            Return False
+            Return sizename
         End Try
         Return strSize
     End Function
@@ -201,8 +201,8 @@ Partial Public Class frmCustomSet
         End Try
 
         ' These are read after the page and cover lists are rebuilt, so they hold the values
-        ' chosen just above. ComboBox9 is rebuilt further down, so inmenNm holds its value from
-        ' before that step.
+        ' chosen just above. ComboBox9 is rebuilt further down, so inmenNm is read again after
+        ' that step.
         Dim pgNm As String = Me.ComboBox8.Text
         pgNm = "," + pgNm + ","
         Dim inmenNm As String = Me.ComboBox9.Text
@@ -434,6 +434,7 @@ Partial Public Class frmCustomSet
 
         Try
             If albmName <> "" And sizeNm <> "" Then
+                inmenNm = "," + Me.ComboBox9.Text + ","
                 Dim dbMinBook As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_MINIRow()
                 ' Mini books depend on album, size, page count and lamination. Each key accepts
                 ' ",0," as "any".
