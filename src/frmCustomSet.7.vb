@@ -43,7 +43,7 @@ Partial Public Class frmCustomSet
         Dim pgchr_btwn As String
 
         Try
-            If Minibox_str <> "" And SZ_str1 <> "" Then
+            If ComboBox6.Text <> "" And SZ_str <> "" Then
                 If PGCHR_str = "6P" Then
                     pgchr_btwn = "6P%"
                 Else
@@ -105,7 +105,7 @@ Partial Public Class frmCustomSet
         MNBK_str = "," & MNBK_str & ","
 
         Try
-            If Minibox_str <> "" And SZ_str1 <> "" Then
+            If ComboBox6.Text <> "" And SZ_str <> "" Then
 
                 Dim dt As ALBUM_DBDataSet.dbo_SV_DATA_ALBUM_AL_MINI_COLRow()
                 dt = CType(Me.ALBUM_DBDataSet.dbo_SV_DATA_ALBUM_AL_MINI_COL.Select("ALBM_NM LIKE '%" & Minibox_str _
@@ -142,7 +142,7 @@ Partial Public Class frmCustomSet
         End Try
 
         Try
-            If Minibox_str <> "" And SZ_str1 <> "" Then
+            If ComboBox6.Text <> "" And SZ_str <> "" Then
                 Dim dt As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BOXRow()
                 dt = CType(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BOX.Select("ALBM_NM LIKE '%" & Minibox_str _
                           & "%' AND (ALBM_SZ LIKE '%" & SZ_str1 & "%' OR ALBM_SZ = ',0,')", sortPatern), ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BOXRow())
@@ -193,7 +193,7 @@ Partial Public Class frmCustomSet
         End If
 
         Try
-            If Minibox_str <> "" Then
+            If ComboBox6.Text <> "" Then
                 Dim dt As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BOX_COLRow()
                 ' Unlike the box query, rows whose ALBM_NM is ',0,' are accepted here. This block
                 ' only requires an album name.
@@ -232,7 +232,7 @@ Partial Public Class frmCustomSet
         HYOU_col = "," & HYOU_col & ","
 
         Try
-            If Minibox_str <> "" And SZ_str1 <> "" Then
+            If ComboBox6.Text <> "" And SZ_str <> "" Then
 
                 Dim pgchr_btwn_opt As String
                 If PGCHR_str = "6P" Then
@@ -280,7 +280,7 @@ Partial Public Class frmCustomSet
                             ' A CVR_NM entry of ",!" followed by a cover name excludes this option
                             ' for that cover. The filter's LIKE '%!%' term lets such rows through
                             ' so that this check can drop them.
-                            If Not Item_name.Contains(",!" & Hyoushi_nameComboBox.Text) Then
+                            If Not e_bl And Not Item_name.Contains(",!" & Hyoushi_nameComboBox.Text & ",") Then
                                 optCheck(k).Visible = True
                                 optCheck(k).Text = dt(i).ALBM_OPTION_NM
                                 ' k counts the boxes shown so far. A thirteenth matching option
@@ -294,9 +294,9 @@ Partial Public Class frmCustomSet
                                 Dim old_ok As String = ""
                                 old_ok = Old_Chek(m).t_name
                                 If old_ok <> "" Then
-                                    If optCheck(i).Text = old_ok Then
-                                        optCheck(i).Checked = True
-                                        optNameTxt(i) = old_ok
+                                    If k > 0 AndAlso optCheck(k - 1).Text = old_ok Then
+                                        optCheck(k - 1).Checked = True
+                                        optNameTxt(k - 1) = old_ok
                                         Exit For
                                     End If
                                 End If
