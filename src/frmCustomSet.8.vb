@@ -129,7 +129,7 @@ Partial Public Class frmCustomSet
                         ' A row whose CVR_NM lists ",!" plus the current cover applies to every
                         ' cover except that one. Example: ",!Leather," is shown for Cloth but
                         ' skipped for Leather.
-                        If back_txtr_nm.Contains(",!" & Me.Hyoushi_nameComboBox.Text) = False Then
+                        If back_txtr_nm.Contains(",!" & Me.Hyoushi_nameComboBox.Text & ",") = False Then
                             Me.mensituComboBox.Items.Add(CSV_DATA_ALBUM_AL_IN_MEN_Rows(i).TXTR_NM)
 
                             If CSV_DATA_ALBUM_AL_IN_MEN_Rows(i).TXTR_NM = strBack Then
@@ -148,6 +148,7 @@ Partial Public Class frmCustomSet
                 Else
                     Me.mensituComboBox.Visible = False
                     Me.lbl_ALBUM_AL_IN_MEN.Visible = False
+                    Me.mensituComboBox.Items.Clear()
 
                 End If
                 ' If the earlier paper is gone, the first listed row becomes the choice. With the
@@ -156,7 +157,11 @@ Partial Public Class frmCustomSet
                     Me.mensituComboBox.Text = strBack
                 Else
                     '条件がかわった場合のおtの情報に変更する。
-                    Me.mensituComboBox.Text = mensituComboBox.Items(0)
+                    If Me.mensituComboBox.Items.Count > 0 Then
+                        Me.mensituComboBox.Text = mensituComboBox.Items(0)
+                    Else
+                        Me.mensituComboBox.Text = ""
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -516,7 +521,7 @@ Partial Public Class frmCustomSet
                             If chk = False Then
                                 ' Options excluded for this cover by a ",!" entry in CVR_NM are
                                 ' skipped and do not use up a slot.
-                                If back_txtr_nm.Contains(",!" & Me.Hyoushi_nameComboBox.Text) = False Then
+                                If back_txtr_nm.Contains(",!" & Me.Hyoushi_nameComboBox.Text & ",") = False Then
                                     ' Slots fill from 0 in query order with no gaps, so sortPatern
                                     ' decides which option lands in which checkbox.
                                     optCheck(index).Visible = True
