@@ -105,9 +105,9 @@ Partial Public Class frmCustomSet
                         Dim SS As String
                         SS = mimodoriColList(i).CVR_NM
                         ' A row is skipped when its cover list contains ",!" followed by the
-                        ' current cover name, e.g. ",!Leather," hides the row while the cover is
-                        ' Leather.
-                        If Not SS.Contains(",!" & Hyoushi_nameComboBox.Text) Then
+                        ' current cover name and a comma, e.g. ",!Leather," hides the row while
+                        ' the cover is Leather.
+                        If Not SS.Contains(",!" & Hyoushi_nameComboBox.Text & ",") Then
                             mensituComboBox.Items.Add(mimodoriColList(i).TXTR_NM)
                         End If
                     Next
@@ -119,7 +119,11 @@ Partial Public Class frmCustomSet
                     ' Unlike the other lists this one does not keep the previous choice; selecting
                     ' the first item raises mensituComboBox_SelectedIndexChanged, which rebuilds
                     ' the lamination list.
-                    mensituComboBox.Text = mensituComboBox.Items(0)
+                    If mensituComboBox.Items.Count > 0 Then
+                        mensituComboBox.Text = mensituComboBox.Items(0)
+                    Else
+                        mensituComboBox.Visible = False
+                    End If
                 Else
                     mensituComboBox.Visible = False
                 End If
@@ -176,13 +180,13 @@ Partial Public Class frmCustomSet
                     Dim I As Integer
                     MaeSentak = ""
                     ExsistList = False
-                    MaeSentak = Box_nameComboBox.Text
+                    MaeSentak = ComboBox11.Text
                     ComboBox11.Items.Clear()
                     ComboBox11.Visible = True
 
                     For I = 0 To boxTypelist.Length - 1
                         ComboBox11.Items.Add(boxTypelist(I).BOX_OPTION)
-                        If boxTypelist(I).BOX_NM = MaeSentak Then
+                        If boxTypelist(I).BOX_OPTION = MaeSentak Then
                             ExsistList = True
                         End If
                     Next
@@ -521,7 +525,7 @@ Partial Public Class frmCustomSet
                             If w = False Then
                                 ' As with the inner paper, options whose cover list excludes the
                                 ' chosen cover (",!cover") are not shown.
-                                If Not OpTxt.Contains(",!" & Hyoushi_nameComboBox.Text) Then
+                                If Not OpTxt.Contains(",!" & Hyoushi_nameComboBox.Text & ",") Then
 
 
                                     optCheck(I).Visible = True
@@ -534,10 +538,10 @@ Partial Public Class frmCustomSet
                                 Dim He As String
                                 He = ""
                                 He = Old_Chek(i3).t_name
-                                If He <> "" Then
-                                    If optCheck(i2).Text = He Then
-                                        optCheck(i2).Checked = True
-                                        optNameTxt(i2) = He
+                                If He <> "" And I > 0 Then
+                                    If optCheck(I - 1).Text = He Then
+                                        optCheck(I - 1).Checked = True
+                                        optNameTxt(I - 1) = He
                                         Exit For
                                     End If
                                 End If
@@ -663,6 +667,7 @@ Partial Public Class frmCustomSet
                                     Exit Sub
                                 End If
                             Catch ex As Exception
+                                MessageBox.Show(ex.Message)
                             End Try
                         End If
                     Next
@@ -688,6 +693,7 @@ Partial Public Class frmCustomSet
                     End If
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             Finally
                 WorkNow = False 'パーツ呼び出しを再開
 
