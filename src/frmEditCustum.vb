@@ -49,21 +49,24 @@ Public Class frmEditCustum
             objWebReq.Timeout = 5000
 
             '要求ストリームを取得し、データを書き込む
-            Dim reqStream As System.IO.Stream = objWebReq.GetRequestStream()
-            reqStream.Write(byteData, 0, byteData.Length)
-            reqStream.Close()
+            Using reqStream As System.IO.Stream = objWebReq.GetRequestStream()
+                reqStream.Write(byteData, 0, byteData.Length)
+                reqStream.Close()
+            End Using
 
             '応答の取得
-            Dim objWebRes As System.Net.WebResponse = objWebReq.GetResponse()
-            Dim resStream As System.IO.Stream = objWebRes.GetResponseStream()
-            Dim sr As System.IO.StreamReader = New System.IO.StreamReader(resStream, utf8Enc)
-            'レスポンスの読み取り
+            Using objWebRes As System.Net.WebResponse = objWebReq.GetResponse()
+                Dim resStream As System.IO.Stream = objWebRes.GetResponseStream()
+                Using sr As System.IO.StreamReader = New System.IO.StreamReader(resStream, utf8Enc)
+                    'レスポンスの読み取り
 
-            UserCustomXML = sr.ReadToEnd()
-            sr.Close()
+                    UserCustomXML = sr.ReadToEnd()
+                    sr.Close()
+                End Using
+            End Using
 
         Catch ex As Exception
-
+            MessageBox.Show("サーバーとの通信に失敗しました。" & vbCrLf & ex.Message)
         End Try
     End Sub
 
@@ -93,20 +96,23 @@ Public Class frmEditCustum
             objWebReq.Timeout = 5000
 
             '要求ストリームを取得し、データを書き込む
-            Dim reqStream As System.IO.Stream = objWebReq.GetRequestStream()
-            reqStream.Write(byteData, 0, byteData.Length)
-            reqStream.Close()
+            Using reqStream As System.IO.Stream = objWebReq.GetRequestStream()
+                reqStream.Write(byteData, 0, byteData.Length)
+                reqStream.Close()
+            End Using
 
             '応答の取得
-            Dim objWebRes As System.Net.WebResponse = objWebReq.GetResponse()
-            Dim resStream As System.IO.Stream = objWebRes.GetResponseStream()
-            Dim sr As System.IO.StreamReader = New System.IO.StreamReader(resStream, utf8Enc)
-            'レスポンスの読み取り
-            UserCustomXMLDeteal = sr.ReadToEnd()
-            sr.Close()
+            Using objWebRes As System.Net.WebResponse = objWebReq.GetResponse()
+                Dim resStream As System.IO.Stream = objWebRes.GetResponseStream()
+                Using sr As System.IO.StreamReader = New System.IO.StreamReader(resStream, utf8Enc)
+                    'レスポンスの読み取り
+                    UserCustomXMLDeteal = sr.ReadToEnd()
+                    sr.Close()
+                End Using
+            End Using
 
         Catch ex As Exception
-
+            MessageBox.Show("サーバーとの通信に失敗しました。" & vbCrLf & ex.Message)
         End Try
     End Sub
 
@@ -357,6 +363,7 @@ Public Class frmEditCustum
                     Exit Sub
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         ElseIf RES_L > 0 Then
             TarCSTM_MacAdress = CUS_LIST(0).cstm_MacAdress
@@ -455,7 +462,34 @@ Public Class frmEditCustum
         Try
             If ReadXML_Err_FATAL = False Then
 
-                If CUS_LIST.Length > 0 Then
+                If CUS_LIST IsNot Nothing AndAlso CUS_LIST.Length > 0 Then
+                    Dim n As Integer = 0
+                    Dim p As Integer = 0
+                    For n = 0 To CUS_LIST.Length - 1
+                        If CUS_LIST(n).cstm_MacAdress <> "" Then
+                            p = p + 1
+                        End If
+                    Next
+                    ReDim EditC(p - 1) '読込行数　再定義
+                    p = 0
+                    For n = 0 To CUS_LIST.Length - 1
+                        If CUS_LIST(n).cstm_MacAdress <> "" Then
+                            EditC(p) = New EditCustomClass
+                            EditC(p).cstm_MacAdress = CUS_LIST(n).cstm_MacAdress
+                            EditC(p).cstm_tokuisakiList = CUS_LIST(n).cstm_tokuisakiList
+                            EditC(p).cstm_CustumName = CUS_LIST(n).cstm_CustumName
+                            EditC(p).cstm_GlobalIp = CUS_LIST(n).cstm_GlobalIp
+                            p = p + 1
+                        End If
+                    Next
+                    'シリアル化するオブジェクトの型を指定してXmlSerializerオブジェクトを作成する
+                    Dim serializer As New System.Xml.Serialization.XmlSerializer( _
+                        GetType(EditCustomClass()))
+                    'シリアル化したものを取得する
+                    Dim ms As New MemoryStream()
+                    Dim objStr As New StreamWriter(ms, New System.Text.UTF8Encoding(False))
+                    serializer.Serialize(objStr, EditC)
+                    objStr.Flush()
                     'あれば一旦削除し再作成
                     If File.Exists(EditCustom_XML) = True Then
                         ''''旧ファイル削除
@@ -465,36 +499,13 @@ Public Class frmEditCustum
 
                         End Try
                     End If
-                    Dim n As Integer = 0
-                    Dim p As Integer = 0
-                    For n = 0 To CUS_LIST.Length - 1
-                        If CUS_LIST(n).cstm_MacAdress <> "" Then
-                            p = p + 1
-                        End If
-                    Next
-                    ReDim EditC(p - 1) '読込行数　再定義
-                    For n = 0 To CUS_LIST.Length - 1
-                        If CUS_LIST(n).cstm_MacAdress <> "" Then
-                            EditC(n) = New EditCustomClass
-                            EditC(n).cstm_MacAdress = CUS_LIST(n).cstm_MacAdress
-                            EditC(n).cstm_tokuisakiList = CUS_LIST(n).cstm_tokuisakiList
-                            EditC(n).cstm_CustumName = CUS_LIST(n).cstm_CustumName
-                            EditC(n).cstm_GlobalIp = CUS_LIST(n).cstm_GlobalIp
-
-                        End If
-                    Next
-                    'シリアル化するオブジェクトの型を指定してXmlSerializerオブジェクトを作成する
-                    Dim serializer As New System.Xml.Serialization.XmlSerializer( _
-                        GetType(EditCustomClass()))
-                    'シリアル化したものを取得する
-                    Dim objStr As New StreamWriter(EditCustom_XML, False, New System.Text.UTF8Encoding(False))
-                    serializer.Serialize(objStr, EditC)
+                    File.WriteAllBytes(EditCustom_XML, ms.ToArray())
                     objStr.Close()
 
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show("カスタム情報の保存に失敗しました。" & vbCrLf & ex.Message)
         End Try
     End Sub
 
