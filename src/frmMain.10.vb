@@ -42,7 +42,7 @@ Partial Public Class frmMain
         ' loaded by this same call.
         If File.Exists(New_XMLfilePath) Then
 
-            File.Move(New_XMLfilePath, custum_xml)
+            File.Copy(New_XMLfilePath, custum_xml, True)
             File.Delete(New_XMLfilePath)
 
         End If
@@ -78,9 +78,9 @@ Partial Public Class frmMain
                 fs.Close()
                 fs.Dispose()
 
-                ' The first pass counts only presets that have a name, and that count sizes
-                ' c_order_New. For example, 3 presets with one blank name give cnt = 2 and slots 0
-                ' to 1.
+                ' The first pass counts only presets that have a name; c_order_New is sized for
+                ' every preset. For example, 3 presets with one blank name give cnt = 2 and slots 0
+                ' to 2.
                 Dim cnt As Integer = 0
 
                 For Each acinstance As CustumClass_New In c_instance
@@ -110,7 +110,7 @@ Partial Public Class frmMain
                     fs.Dispose()
 
                     ' ReDim without Preserve throws away any presets loaded earlier.
-                    ReDim c_order_New(cnt - 1)
+                    ReDim c_order_New(c_instance.Length - 1)
                     cnt = 0
 
                     'カスタム設定情報にセット
@@ -128,7 +128,7 @@ Partial Public Class frmMain
 
                             Else
 
-                                ComboBox13.Items.Add(acinstance.cutum_abmName)
+                                ComboBox13.Items.Add("")
 
                                 MessageBox.Show("カスタムアルバム名が記入されていません。再度設定をお願いします。")
                                 c_order_New(cnt).c_abmName = "errName"
