@@ -350,7 +350,9 @@ Partial Public Class frmMain
                                 For i = 0 To SurtNm.Length - 1
                                     Dim textNm2 As String
                                     textNm2 = Integer.Parse(SurtNm(i)) & "P"
-                                    ComboBox8.Items.Add(textNm2)
+                                    If CheckSameItem(ComboBox8, textNm2) = False Then
+                                        ComboBox8.Items.Add(textNm2)
+                                    End If
                                 Next
 
                             Else
@@ -581,7 +583,7 @@ Partial Public Class frmMain
 
                     ComboBox11.Text = G_ALBUM_AL_BOX_COL_BOX_OPTION
                 Else
-                    G_ALBUM_AL_BOX_BOX_NM = ""
+                    G_ALBUM_AL_BOX_COL_BOX_OPTION = ""
                     ComboBox11.Visible = False
                 End If
 
@@ -634,10 +636,10 @@ Partial Public Class frmMain
                     'コントロール表示
                     grpOption2.Visible = True
 
-                    ComboBox15.Text = G_ALBUM_AL_HYOU_TEMP_TMP_NM
+                    ComboBox1.Text = G_ALBUM_AL_HYOU_TEMP_TMP_NM
                 Else
                     G_ALBUM_AL_HYOU_TEMP_TMP_NM = ""
-                    ComboBox15.Text = ""
+                    ComboBox1.Text = ""
                     grpOption2.Visible = False
                 End If
 
@@ -655,7 +657,7 @@ Partial Public Class frmMain
 
                 '土台紙選択
                 If G_ALBUM_AL_BASE_COL_BS_COL <> "" Then
-                    ComboBox1.Text = G_ALBUM_AL_BASE_COL_BS_COL
+                    ComboBox2.Text = G_ALBUM_AL_BASE_COL_BS_COL
                 Else
                     G_ALBUM_AL_BASE_COL_BS_COL = ""
                     ComboBox2.Text = "おまかせ"
