@@ -38,9 +38,9 @@ Partial Public Class frmMain
 
             End If
 
-            Dim web As System.Net.WebClient = New System.Net.WebClient
-            web.DownloadFile(pTXT, Temp_SOURCE_CSV)
-            web.Dispose()
+            Using web As System.Net.WebClient = New System.Net.WebClient
+                web.DownloadFile(pTXT, Temp_SOURCE_CSV)
+            End Using
 
         Catch ex As Exception
             Download_Sucssess = False
@@ -136,11 +136,12 @@ Partial Public Class frmMain
                 Try
                     ' This is written as Shift_JIS, and read_URL_csv reads it back with code page
                     ' 932, the matching Windows encoding.
-                    Dim sw As StreamWriter = New StreamWriter(Temp_CSVfile & "\" & searchWord1 & ".csv", False, System.Text.Encoding.GetEncoding("shift_jis"))
-                    sw.Write(csvSaveText)
-                    sw.Close()
+                    Using sw As StreamWriter = New StreamWriter(Temp_CSVfile & "\" & searchWord1 & ".csv", False, System.Text.Encoding.GetEncoding("shift_jis"))
+                        sw.Write(csvSaveText)
+                        sw.Close()
+                    End Using
                 Catch ex As Exception
-
+                    Continue For
                 End Try
                 If searchWord1 = "CSV_DATA_ALBUM_MAS_CATALOG" Then
                     read_URL_csv(Temp_CSVfile & "\" & searchWord1 & ".csv")
