@@ -22,6 +22,10 @@ Partial Public Class frmMain
             ' the current record.
             Dim index As Integer
             Dim currentField As String()
+            Dim rowCounts As New Dictionary(Of DataTable, Integer)
+            For Each t As DataTable In ALBUM_DBDataSet.Tables
+                rowCounts(t) = t.Rows.Count
+            Next
 
             ' Any error raised while parsing or filling a row ends up in the final Catch. It shows
             ' a message and skips both saving and deleting, so the file is kept for another
@@ -531,6 +535,11 @@ Partial Public Class frmMain
                 End Try
 
             Catch ex As Exception
+                For Each t As DataTable In ALBUM_DBDataSet.Tables
+                    For i As Integer = t.Rows.Count - 1 To rowCounts(t) Step -1
+                        t.Rows.RemoveAt(i)
+                    Next
+                Next
                 MessageBox.Show(ex.Message)
             End Try
 
