@@ -57,7 +57,11 @@ Partial Public Class frmMain
 
         ' After this the plain MPut.log exists next to MPut.log.enc. Both are rewritten before the
         ' method ends.
-        DecryptFile(Application.StartupPath & "\log\MPut.log.enc", "pcl")
+        Try
+            DecryptFile(Application.StartupPath & "\log\MPut.log.enc", "pcl")
+        Catch
+
+        End Try
 
 
         Dim tarinfo As New IO.FileInfo(tarFile)
@@ -80,6 +84,7 @@ Partial Public Class frmMain
         Dim jobTime As Long
 
         Dim OSVer As String
+        Dim putFailed As Boolean = False
 
 
         Try
@@ -92,6 +97,7 @@ Partial Public Class frmMain
             Try
                 Ftp1.Put(zipPath, Upname)
             Catch ex As Exception
+                putFailed = True
 
 
                 'FTP処理ログ収集用の追加
@@ -113,9 +119,10 @@ Partial Public Class frmMain
                 End If
             End Try
 
-            ' The rename is tried even after a failed Put, reconnecting first if the failure
-            ' handler closed the session.
+            ' After a failed Put the rename waits for the size check below. Otherwise the rename
+            ' reconnects first if the session is closed.
             Try
+                If putFailed Then Throw New IOException("Put did not complete.")
                 If Not Ftp1.Connected Then
                     Ftp1.Connect()
                     Ftp1.Authenticate()
@@ -162,9 +169,9 @@ Partial Public Class frmMain
                     ftpstart = False
                     ftpTransOk = False
                     ErrFlg = True
-                    ' Exit Sub returns before the log is encrypted and time-stamped at the end of
-                    ' this method.
-                    Exit Sub
+                    ' This skips to the end of this method, where the log is encrypted and
+                    ' time-stamped.
+                    GoTo SendFinish
                 Else
 
                     ' 容量が同じだったら、(PutでOK)終了後に、LSで確認
@@ -175,7 +182,7 @@ Partial Public Class frmMain
                     Try
                         Ftp1.Rename(Upname, fileName)
                     Catch ex2 As Exception
-
+                        Throw
                     End Try
 
                 End If
@@ -200,6 +207,10 @@ Partial Public Class frmMain
                 Try
                     st.Stop()
                     ' A cancelled transfer removes the file under its final name.
+                    If Not Ftp1.Connected Then
+                        Ftp1.Connect()
+                        Ftp1.Authenticate()
+                    End If
                     Ftp1.Delete(G_ftp_dir & "/" & fileName)
 
                     If Ftp1.Connected Then
@@ -332,6 +343,7 @@ Partial Public Class frmMain
 
         ' This method never sets ftpTransOk to True, so the success line depends on its value from
         ' elsewhere.
+SendFinish:
         If ErrFlg = False And ftpTransOk = True Then
             lstPN2Info.Items.Add("送信が完了しました。" & vb.Now)
 
@@ -360,11 +372,11 @@ Partial Public Class frmMain
         '送信cancel時に.enc生成していない時
         'FTP cancel として、enc
         Dim dt As String = vb.Format(vb.Today, "yyMMdd")
-        Dim tm As String = vb.Format(vb.TimeOfDay, "hhmmss")
+        Dim tm As String = vb.Format(vb.TimeOfDay, "HHmmss")
         '送信エラー時もenc生成していない時
         If File.Exists(Application.StartupPath & "\log\MPut.log.enc") Then
 
-            ' Renaming with a yyMMdd_hhmmss prefix leaves no MPut.log.enc behind, so the next run
+            ' Renaming with a yyMMdd_HHmmss prefix leaves no MPut.log.enc behind, so the next run
             ' starts a new log.
             Dim fn As String = Application.StartupPath & "\log\" & dt & "_" & tm & "_" & "MPut.log.enc"
 
@@ -385,8 +397,7 @@ Partial Public Class frmMain
 
 
     Private Sub CheckFtpFile(ByVal tarName As String, ByVal tarZname As String)
-        ' An exception while listing leaves CheckFtpF True, so the caller then treats the sizes as
-        ' equal.
+        ' An exception while listing sets CheckFtpF to False, as for a size mismatch.
         CheckFtpF = True
 
         Ftp3.Timeout = 30000
@@ -433,6 +444,7 @@ Partial Public Class frmMain
             lstInfo.Items.Add(System.DateTime.Now & " ; " & "FTPファイルの情報取得に失敗しました。")
 
             lstInfo.Items.Add(ex.Message)
+            CheckFtpF = False
 
         End Try
 
@@ -540,6 +552,8 @@ Partial Public Class frmMain
         Dim fsRead As New System.IO.FileStream(fileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         Dim desdecrypt As System.Security.Cryptography.ICryptoTransform = desProvider.CreateDecryptor()
         Dim cryptostreamDecr As New System.Security.Cryptography.CryptoStream(fsRead, desdecrypt, System.Security.Cryptography.CryptoStreamMode.Read)
+        Dim fsDecr As System.IO.FileStream = Nothing
+        Try
 
         Dim result As String
         If fileName.ToLower.EndsWith(".enc") Then
@@ -547,7 +561,7 @@ Partial Public Class frmMain
         Else
             result = fileName & ".dec"
         End If
-        Dim fsDecr As New System.IO.FileStream(result, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+        fsDecr = New System.IO.FileStream(result, System.IO.FileMode.Create, System.IO.FileAccess.Write)
         Dim size As Integer
 
         ' The data is decrypted in 256-byte chunks until Read returns 0.
@@ -556,9 +570,11 @@ Partial Public Class frmMain
             size = cryptostreamDecr.Read(data, 0, data.Length)
             If size > 0 Then fsDecr.Write(data, 0, size)
         Loop While size > 0
-        cryptostreamDecr.Close()
-        fsRead.Close()
-        fsDecr.Close()
+        Finally
+            If fsDecr IsNot Nothing Then fsDecr.Close()
+            fsRead.Close()
+            cryptostreamDecr.Close()
+        End Try
     End Sub
 
 
