@@ -258,6 +258,8 @@ MessageBoxButtons.OK)
                     f_WorkInstance.Dispose()
                     SendWork = False
                     MessageBox.Show(ex.Message)
+                    enable_controll()
+                    Exit Sub
                 End Try
             Next
             If OrderImage.Length > 0 Then
@@ -501,6 +503,10 @@ MessageBoxButtons.OK)
                 End If
 
             Catch exptB As Exception
+                f_WorkInstance.Dispose()
+                SendWork = False
+                enable_controll()
+                MessageBox.Show(exptB.Message)
                 Exit Sub
             End Try
 
@@ -541,8 +547,8 @@ MessageBoxButtons.OK)
                 MsgBox("ZIPファイル生成中にエラーが発生しました。再度ファイルの登録からお願いいたします。", MsgBoxStyle.Information, "エラー")
                 Me.ToolStripStatusLabel1.Text = ""
                 Try
-                    If File.Exists(DName & sendZipFname) Then
-                        File.Delete(DName & sendZipFname)
+                    If File.Exists(DName & sendZipFname & ".zip") Then
+                        File.Delete(DName & sendZipFname & ".zip")
                     End If
 
                 Catch ex As Exception
@@ -583,8 +589,8 @@ MessageBoxButtons.OK)
             enable_controll()
             If canceled = True Then
                 Try
-                    If File.Exists(DName & sendZipFname) Then
-                        File.Delete(DName & sendZipFname)
+                    If File.Exists(DName & sendZipFname & ".zip") Then
+                        File.Delete(DName & sendZipFname & ".zip")
                     End If
 
                 Catch ex As Exception
@@ -620,6 +626,7 @@ MessageBoxButtons.OK)
                 oZipStreamR.Password = "<ZIP_PASSWORD>"
                 cnt = 0
                 Dim chkReport As Boolean = False
+                Try
                 Do
 
                     'ZIP圧縮ファイルからエントリ(ファイル、フォルダ)情報を取得
@@ -648,8 +655,10 @@ MessageBoxButtons.OK)
                     End If
 
                 Loop
+                Finally
                 oZipStreamR.Close()
                 oStreamR.Close()
+                End Try
                 If listStr.Count <> cnt Then
 
                     ' A server notice is sent only when store code, version and MAC address are
