@@ -466,7 +466,7 @@ Partial Public Class frmMain
 
                         ''
 
-                        If orderPanel(i).purint_list.target_laminate <> "" And orderPanel(i).purint_list.target_category <> "アイテムをお選び下さい" Or _
+                        If orderPanel(i).purint_list.target_laminate <> "" And orderPanel(i).purint_list.target_category <> "アイテムをお選び下さい" And _
                             orderPanel(i).purint_list.target_laminate <> "ラミネートなし" Then
 
 
