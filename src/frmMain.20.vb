@@ -376,7 +376,11 @@ Partial Public Class frmMain
                     'orderPanel(PanelCount)の添字がオーナーパネルの数を超えた場合に添字の数を　カレントパネルの数分だけ追加
                     If BeforePrintCount <= orderPanel.Length Then
                         iniSetx = orderPanel.Length
-                        ReDim Preserve orderPanel(ctrCnt + (orderPanel.Length - BeforePrintCount))  '前回の発注済みの数を減じる
+                        If BeforePrintCount = 0 Then
+                            ReDim Preserve orderPanel(ctrCnt)
+                        Else
+                            ReDim Preserve orderPanel(ctrCnt + (orderPanel.Length - BeforePrintCount))  '前回の発注済みの数を減じる
+                        End If
                         xPlCnt = iniSetx
                     Else
                         ReDim Preserve orderPanel(ctrCnt)
@@ -468,9 +472,13 @@ Partial Public Class frmMain
                                 End If
                                 Me.orderPanel(x).RasterImageViewer1.Image = img1
                             Catch ex As Exception
-                                img2 = codecs.Load(FPath & "\" & frontPath)
-                                Me.orderPanel(x).RasterImageViewer1.Image = img2
-                                Leadtools.Codecs.RasterCodecs.Shutdown()
+                                Try
+                                    img2 = codecs.Load(FPath & "\" & frontPath)
+                                    Me.orderPanel(x).RasterImageViewer1.Image = img2
+                                Catch
+                                    Leadtools.Codecs.RasterCodecs.Shutdown()
+                                    Throw
+                                End Try
                             End Try
 Except1:
                             Leadtools.Codecs.RasterCodecs.Shutdown()
@@ -605,9 +613,13 @@ ExceptX:
                                 Me.orderPanel(x).RasterImageViewer1.Image = img1
                                 Me.orderPanel(x).RasterImageViewer1.Image = img1
                             Catch ex As Exception
-                                img2 = codecs.Load(FPath & "\" & frontPath)
-                                Me.orderPanel(x).RasterImageViewer1.Image = img2
-                                Leadtools.Codecs.RasterCodecs.Shutdown()
+                                Try
+                                    img2 = codecs.Load(FPath & "\" & frontPath)
+                                    Me.orderPanel(x).RasterImageViewer1.Image = img2
+                                Catch
+                                    Leadtools.Codecs.RasterCodecs.Shutdown()
+                                    Throw
+                                End Try
                             End Try
 Except2:
                             Leadtools.Codecs.RasterCodecs.Shutdown()
@@ -699,11 +711,11 @@ ExceptY:
                 orderPanel(i3).Label15.ForeColor = Color.Black
 
                 ' Slot i3 is at Y = i3 * 72; the panel found there is labelled i3 + 1. Location.Y
-                ' is read as shown, scroll offset included; a panel matching no slot keeps its
+                ' is read with the scroll offset added back; a panel matching no slot keeps its
                 ' number.
                 dPoint = i3 * 72
                 For i4 As Integer = 0 To orderPanel.Length - 1
-                    cYpoint2 = orderPanel(i4).Location.Y
+                    cYpoint2 = orderPanel(i4).Location.Y + pnlPrntBody.VerticalScroll.Value
                     If dPoint = cYpoint2 Then
                         pNum = i3 + 1
                         orderPanel(i4).Label17.Text = pNum.ToString
