@@ -64,6 +64,7 @@ Partial Public Class frmMain
                 UpanelY = 0
             ElseIf inisialCnt = 1 Then
                 pnlPrntBody.Controls.Remove(orderPanel(0))
+                If orderPanel(0) IsNot Nothing Then orderPanel(0).Dispose()
                 orderPanel(0) = Nothing
                 UpanelY = 0
             End If
@@ -158,8 +159,9 @@ Partial Public Class frmMain
 #Region "備考について"
     '--プリント備考--
     Private Sub btnPrntMemo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrntMemo.Click
-        Dim frmMemo1 As New frmMemo
-        frmMemo1.ShowDialog()
+        Using frmMemo1 As New frmMemo
+            frmMemo1.ShowDialog()
+        End Using
         ' Return focus to the order panel after the memo dialog closes.
         pnlPrntBody.Focus()
     End Sub
@@ -229,8 +231,9 @@ Partial Public Class frmMain
                             If cmbPrntRami.Text = "ラミネートをお選び下さい" Or cmbPrntRami.Text = "----------" Then
 
                                 ' The placeholder or separator means no laminate, so
-                                ' target_laminate and tar_Optionode stay empty from the reset
-                                ' above.
+                                ' target_laminate is cleared and tar_Optionode stays empty from
+                                ' the reset above.
+                                orderPanel(iCnt).purint_list.target_laminate = ""
                                 orderPanel(iCnt).Label16.Text = ""
 
                             Else
@@ -288,7 +291,7 @@ Partial Public Class frmMain
                     End If
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
             pnlPrntBody.Focus()
         Else
