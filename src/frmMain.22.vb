@@ -31,7 +31,6 @@ Partial Public Class frmMain
             MakePhotoRunData_Orignal = False
             PR_Move = ""
             PR_Photo = ""
-            PR_SOUCE = ""
             Button7.Visible = False
             Button7.Text = "フォトランのお申し込み"
             Button8.Text = "フォトランのお申し込み"
@@ -41,6 +40,7 @@ Partial Public Class frmMain
             If Directory.Exists(PR_SOUCE) Then
                 DeleteDirectory(PR_SOUCE)
             End If
+            PR_SOUCE = ""
 
         Else
             Button7.Visible = False
@@ -406,7 +406,7 @@ Partial Public Class frmMain
 
                                 For ii = 0 To wPG_codes.Length - 1
                                     Dim wPGNM As String = Integer.Parse(wPG_codes(ii)) & "P"
-                                    ComboBox8.Items.Add(wPGNM)
+                                    If CheckSameItem(ComboBox8, wPGNM) = False Then ComboBox8.Items.Add(wPGNM)
                                 Next
 
                             Else
@@ -617,7 +617,7 @@ Partial Public Class frmMain
                     ComboBox11.Visible = True
                     ComboBox11.Text = G_ALBUM_AL_BOX_COL_BOX_OPTION
                 Else
-                    G_ALBUM_AL_BOX_BOX_NM = ""
+                    G_ALBUM_AL_BOX_COL_BOX_OPTION = ""
                     ComboBox11.Visible = False
                 End If
 
