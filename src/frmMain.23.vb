@@ -278,24 +278,24 @@ Partial Public Class frmMain
                         Dim kitu As Boolean = False
                         Dim find As String = ""
                         If lstPN2_Fix.Items.Count <> 0 Then
-                            For ii = 0 To lstPN2_Fix.Items.Count - 1
-                                find = lstPN2_Fix.Items(ii)
-                                Dim mx As Integer = 0
-                                Dim snm As String = CStr(0)
-                                For mx = 0 To DwnldFile.Length - 1
-                                    snm = DwnldFile(mx)
-                                    ' .txt files are left out of the comparison with the log.
-                                    If Path.GetExtension(snm) <> ".txt" Then
+                            Dim mx As Integer = 0
+                            Dim snm As String = CStr(0)
+                            For mx = 0 To DwnldFile.Length - 1
+                                snm = DwnldFile(mx)
+                                ' .txt files are left out of the comparison with the log.
+                                If Path.GetExtension(snm) <> ".txt" Then
+                                    kitu = False
+                                    For ii = 0 To lstPN2_Fix.Items.Count - 1
+                                        find = lstPN2_Fix.Items(ii)
                                         If snm = find Then
                                             kitu = True
                                             Exit For
-                                        Else
-                                            If kitu = False Then
-                                                Exit For
-                                            End If
                                         End If
+                                    Next
+                                    If kitu = False Then
+                                        Exit For
                                     End If
-                                Next
+                                End If
                             Next
                         End If
 
@@ -320,6 +320,7 @@ Partial Public Class frmMain
 
 
                 Catch ex As Exception
+                    Ftp2.Abort()
 
                     MessageBox.Show(ex.Message, _
                         "caption", MessageBoxButtons.OKCancel, _
@@ -338,33 +339,34 @@ Partial Public Class frmMain
 
     Private Sub TennporariToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles TennporariToolStripMenuItem.Click
         ' FolderBrowserDialogクラスのインスタンスを作成
-        Dim fbd As New FolderBrowserDialog
+        Using fbd As New FolderBrowserDialog
 
-        'ダイアログの説明を指定する
-        fbd.Description = "テンポラリーフォルダを指定してください。" & vbCr & "容量に余裕のある場所を指定してください。"
+            'ダイアログの説明を指定する
+            fbd.Description = "テンポラリーフォルダを指定してください。" & vbCr & "容量に余裕のある場所を指定してください。"
 
-        '初期選択するフォルダを指定する
-        If zipsavePath <> "" Then
-            ' The dialog opens at the last chosen temporary folder, or at the program folder when
-            ' none has been chosen yet.
-            fbd.SelectedPath = zipsavePath
-        Else
-            fbd.SelectedPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
-        End If
-
-        '[新しいフォルダーの作成する]ボタンを表示する
-        fbd.ShowNewFolderButton = True
-
-        'ダイアログを表示する
-        If fbd.ShowDialog(Me) = DialogResult.OK Then
-            'OKボタンがクリックされたとき、選択されたディレクトリを保持する
-            zipsavePath = fbd.SelectedPath
-
-            ' The chosen folder is created when it does not exist.
-            If Not System.IO.Directory.Exists(zipsavePath) Then
-                System.IO.Directory.CreateDirectory(zipsavePath)
+            '初期選択するフォルダを指定する
+            If zipsavePath <> "" Then
+                ' The dialog opens at the last chosen temporary folder, or at the program folder
+                ' when none has been chosen yet.
+                fbd.SelectedPath = zipsavePath
+            Else
+                fbd.SelectedPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
             End If
-        End If
+
+            '[新しいフォルダーの作成する]ボタンを表示する
+            fbd.ShowNewFolderButton = True
+
+            'ダイアログを表示する
+            If fbd.ShowDialog(Me) = DialogResult.OK Then
+                'OKボタンがクリックされたとき、選択されたディレクトリを保持する
+                zipsavePath = fbd.SelectedPath
+
+                ' The chosen folder is created when it does not exist.
+                If Not System.IO.Directory.Exists(zipsavePath) Then
+                    System.IO.Directory.CreateDirectory(zipsavePath)
+                End If
+            End If
+        End Using
     End Sub
 
     Private Sub lstpic_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs)
