@@ -87,8 +87,9 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        Dim frm As New frmMemo
-        frm.ShowDialog()
+        Using frm As New frmMemo
+            frm.ShowDialog()
+        End Using
         ' Runs after the modal memo dialog closes.
         Me.pnlPrntBody.Focus()
     End Sub
