@@ -502,11 +502,11 @@ Partial Public Class frmMain
                             End If
 
                             ' tmpA keeps its leading separator, for example "C:\orders\A\memo.txt"
-                            ' gives "\memo.txt". File.Copy does not create folders, so a document
-                            ' in a subfolder needs that subfolder to have been created by the
-                            ' image loop.
+                            ' gives "\memo.txt". File.Copy does not create folders, so the
+                            ' document's subfolder is created first.
                             tmpA = fname2.Substring(txtPN2_6.Text.Length, fname2.Length - txtPN2_6.Text.Length)
 
+                            Directory.CreateDirectory(System.IO.Path.GetDirectoryName(gTarDir & "\" & tmpA))
                             File.Copy(fname2, gTarDir & "\" & tmpA, True)
                             fname2_only = System.IO.Path.GetFileName(fname2)
 
@@ -550,6 +550,7 @@ Partial Public Class frmMain
 
                             tmpA = fname2.Substring(txtPN2_6.Text.Length, fname2.Length - txtPN2_6.Text.Length)
 
+                            Directory.CreateDirectory(System.IO.Path.GetDirectoryName(gTarDir & "\" & tmpA))
                             File.Copy(fname2, gTarDir & "\" & tmpA, True)
                             fname2_only = System.IO.Path.GetFileName(fname2)
 
@@ -762,8 +763,13 @@ Partial Public Class frmMain
                     Exit Sub
                 End If
             Catch ex As Exception
-                ' An exception during the count check ends the handler without the cleanup done on
-                ' the mismatch path.
+                ' An exception during the count check closes the work window, re-enables the
+                ' controls and ends the handler.
+                f_WorkInstance.Dispose()
+                SendWork = False
+                MessageBox.Show("送信用ファイルを正常に処理することができませんでした。", "処理に失敗しました。", MessageBoxButtons.OK)
+                enable_controll()
+                ResizeMemo = ""
                 Exit Sub
             End Try
 
@@ -854,14 +860,17 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
+            Dim st_zip As FileStream = Nothing
+            Dim zipI As ICSharpCode.SharpZipLib.Zip.ZipInputStream = Nothing
+            Dim zipChecked As Boolean = False
             Try
                 f_WorkInstance.Label1Text = "ZIPファイルを検査しています。"
                 ToolStripStatusLabel1.Text = "ZIPファイルを検査しています。"
                 Me.Update()
                 f_WorkInstance.Update()
-                Dim st_zip As New FileStream(rZ, FileMode.Open, FileAccess.Read)
+                st_zip = New FileStream(rZ, FileMode.Open, FileAccess.Read)
                 ' Entries are only counted, not extracted.
-                Dim zipI As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(st_zip)
+                zipI = New ICSharpCode.SharpZipLib.Zip.ZipInputStream(st_zip)
                 zipI.Password = "<ZIP_PASSWORD>"
                 Dim zipEntry As ICSharpCode.SharpZipLib.Zip.ZipEntry
                 Dim zipfile As Integer = 0
@@ -891,6 +900,7 @@ Partial Public Class frmMain
                 Loop
                 zipI.Close()
                 st_zip.Close()
+                zipChecked = True
 
 
                 ' The archive must hold exactly one file entry per CheckSum line. A file missing
@@ -1042,10 +1052,28 @@ Partial Public Class frmMain
                 End If
 
             Catch ex As Exception
+                If zipChecked = False Then
+                    Try
+                        If zipI IsNot Nothing Then zipI.Close()
+                        If st_zip IsNot Nothing Then st_zip.Close()
+                        If gTarDir.Contains("Temp") Then
+                            DeleteDirectory_Resize(gTarDir)
+                            File.Delete(rZ)
+                        End If
+                    Catch ex2 As Exception
+                        lstInfo.Items.Add(ex2.Message)
+                    End Try
+                    f_WorkInstance.Dispose()
+                    SendWork = False
+                    MessageBox.Show("送信用ファイルを正常に処理することができませんでした。", "処理に失敗しました。", MessageBoxButtons.OK)
+                    enable_controll()
+                    ResizeMemo = ""
+                    Exit Sub
+                End If
             End Try
 
 
-            ' Also reached when the archive check threw, because that Catch is empty. The temp
+            ' Also reached when a step after the archive check threw. The temp
             ' tree goes before the upload, while the archive stays until it is sent.
             DeleteDirectory(gTarDir)
             ' Preset to True, so a send that never changes the flag counts as success.
@@ -1104,6 +1132,7 @@ Partial Public Class frmMain
                         Catch ex As Exception
                             lstInfo.Items.Add(ex.Message)
                         End Try
+                        enable_controll()
                         Exit Sub
 
                     Else
@@ -1175,7 +1204,7 @@ Partial Public Class frmMain
 
             End If
 
-            If zipOnly = False Then
+            If zipOnly = False And ftpTransOk Then
                 MessageBox.Show("当社からの受注メールがお客様に届くまでは受注は完了していません。" & vbCr & _
                                   "もし受注メールが届かないようでしたらお問い合わせ下さい。" & vbCr & _
                                   "サンプル写真店本社:TEL:000-000-0000(代)" & vbCr & _
@@ -1187,7 +1216,7 @@ Partial Public Class frmMain
                                   MessageBoxOptions.DefaultDesktopOnly)
 
 
-            Else
+            ElseIf zipOnly Then
                 MsgBox("ZIPファイルとして保存完了。", MsgBoxStyle.Information, "お知らせ")
             End If
             If deleteMemo_etc = True Then
