@@ -40,10 +40,11 @@ Partial Public Class frmMain
         Dim daicount As Integer = 0
 
         'データ件数をカウントする
+        Try
         For i = 0 To lstPN2_2.Items.Count - 1
             ' Not applies to the attribute flags before And, so the test is True exactly when the
-            ' Hidden bit is clear, and hidden files are skipped. This loop runs outside the Try
-            ' blocks, so a path that no longer exists makes GetAttributes throw out of the method.
+            ' Hidden bit is clear, and hidden files are skipped. A path that no longer exists
+            ' makes GetAttributes throw, and the report is then abandoned with reportErr set.
             If Not System.IO.File.GetAttributes(lstPN2_2.Items(i)) And FileAttributes.Hidden Then
                 fn = System.IO.Path.GetFileName(lstPN2_2.Items(i))
                 ext_lower = ""
@@ -57,6 +58,11 @@ Partial Public Class frmMain
                 End If
             End If
         Next
+        Catch ex As Exception
+            lstInfo.Items.Add("プリントレポート作成に失敗しました。")
+            reportErr = True
+            Exit Sub
+        End Try
 
         If lstPN2_2.Items.Count = 0 Then
             printL = printL & "PRODUCT_IMAGE_FILE_NAME=" & vbCrLf
@@ -127,8 +133,8 @@ Partial Public Class frmMain
 
         End Try
 
-        ' This is cleared here and set only by the Catch at the end, so it reflects this call
-        ' alone.
+        ' This is cleared here and set by the Catch blocks of this method, so it reflects this
+        ' call alone.
         reportErr = False
         Try
             tarPname = ""
