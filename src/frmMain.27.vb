@@ -135,10 +135,9 @@ Partial Public Class frmMain
             Dim aa As Integer = Integer.Parse(tarPcut)
             Dim tmpzansu As Integer
             If (lstpic.Items.Count <> 0) AndAlso (aa <> 0) Then
-                ' Dividing by aa gives a Double, and adding 0.5 rounds the sheet count up before
-                ' conversion. With 5 photos at 2 cuts per sheet, 2.5 + 0.5 = 3.0, so 3 sheets. The
-                ' Integer conversion rounds exact halves to the even number.
-                Dim img_wcnt As Integer = (CInt(lstpic.Items.Count) / aa) + 0.5
+                ' Dividing by aa gives a Double, and Math.Ceiling rounds the sheet count up before
+                ' conversion. With 5 photos at 2 cuts per sheet, 2.5 rounds up to 3 sheets.
+                Dim img_wcnt As Integer = CInt(Math.Ceiling(CInt(lstpic.Items.Count) / aa))
                 If tarPcut <> "" Then
                     glogtxt = glogtxt & "発注商品 : " & tarPname & "(" + tarPcut + "カット/枚)"
                 Else
@@ -207,6 +206,7 @@ Partial Public Class frmMain
 
         dstfile1 = dstfile
         ReSize_Err = False
+        Dim img As RasterImage = Nothing
         Try
 
             ' The first attempt loads without markers. Any failure falls into the Catch and
@@ -216,7 +216,7 @@ Partial Public Class frmMain
             codecs1.Options.Load.LoadCorrupted = True
             codecs1.Options.Save.Comments = True
 
-            Dim img As RasterImage = codecs1.Load(srcFile1)
+            img = codecs1.Load(srcFile1)
 
             Dim o_Width As Integer 'オリジナルの幅、高さを取得
             Dim o_Height As Integer
@@ -225,7 +225,7 @@ Partial Public Class frmMain
 
             Dim s_hei As Double = Double.Parse(o_Height)
             Dim s_Wid As Double = Double.Parse(o_Width)
-            Dim t_Hei As Double = Double.Parse(tarPRsaiz)
+            Dim t_Hei As Double = If(tarPRsaiz <> "", Double.Parse(tarPRsaiz), 0)
 
             Dim Mhei As Integer
             Dim Mwid As Integer
@@ -260,20 +260,22 @@ Partial Public Class frmMain
             img.Dispose()
 
         Catch ex As Exception
+            If img IsNot Nothing Then img.Dispose()
+            img = Nothing
 
             ' The retry runs the same resize. On success it records the file name in the special
             ' instructions, which then go into the order log.
             Try
                 codecs1.Options.Load.Markers = True
                 codecs1.Options.Save.Comments = True
-                Dim img As RasterImage = codecs1.Load(srcFile1)
+                img = codecs1.Load(srcFile1)
                 Dim o_Width As Integer 'オリジナルの幅、高さを取得
                 Dim o_Height As Integer
                 o_Width = img.Width
                 o_Height = img.Height
                 Dim s_hei As Double = Double.Parse(o_Height)
                 Dim s_Wid As Double = Double.Parse(o_Width)
-                Dim t_Hei As Double = Double.Parse(tarPRsaiz)
+                Dim t_Hei As Double = If(tarPRsaiz <> "", Double.Parse(tarPRsaiz), 0)
 
                 Dim Mhei As Integer
                 Dim Mwid As Integer
@@ -314,6 +316,7 @@ Partial Public Class frmMain
                 Exit Sub
 
             Catch ex2 As Exception
+                If img IsNot Nothing Then img.Dispose()
                 ' If both attempts fail, only ReSize_Err reports it, and no output file is
                 ' written.
                 ReSize_Err = True
@@ -433,6 +436,7 @@ Partial Public Class frmMain
     Private Sub FTP_send_log(ByVal tarFile As String)
 
         ftpstart = True
+        Aborted = False
 
         ' A passive data connection has the client open the data channel.
         Ftp1.Session.ConnectType = DataConnectType.Pasv
@@ -456,23 +460,25 @@ Partial Public Class frmMain
             Ftp1.SetDirectory(G_ftp_log_dir)
             ' Uploads the archive under its bare file name into G_ftp_log_dir.
             Ftp1.Put(zipPath, System.IO.Path.GetFileName(zipPath), Synchronize.Off)
-            Try
-                Ftp1.Close()
-            Catch ex2 As Exception
+            If Aborted = False Then
+                Try
+                    Ftp1.Close()
+                Catch ex2 As Exception
 
-            End Try
-            ' Abort after Close releases the connection even when Close fails, because that
-            ' failure is ignored.
-            Ftp1.Abort()
+                End Try
+                ' Abort after Close releases the connection even when Close fails, because that
+                ' failure is ignored.
+                Ftp1.Abort()
+            End If
 
 
-            ' A cancelled transfer deletes zipPath on the server. If that cleanup fails, netchk
+            ' A cancelled transfer deletes the uploaded file on the server. If that cleanup fails, netchk
             ' suppresses the completion message.
             If Aborted = True Then
 
 
                 Try
-                    Ftp1.Delete(zipPath)
+                    Ftp1.Delete(System.IO.Path.GetFileName(zipPath))
                     ToolStripStatusLabel1.Text = "送信がキャンセルされました。"
                     If Ftp1.Connected = True Then
                         Try
