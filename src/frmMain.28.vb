@@ -164,7 +164,7 @@ Partial Public Class frmMain
                     Dim ii As Integer = 0
                     For ii = 0 To global_Module.tarDir.Length - 1
                         localDirName = System.IO.Path.GetFileName(global_Module.tarDir(ii))
-                        My.Computer.FileSystem.CopyDirectory(gTarDir, Work_temp_Folder & "\" & localDirName, True)
+                        My.Computer.FileSystem.CopyDirectory(global_Module.tarDir(ii), Work_temp_Folder & "\" & localDirName, True)
                         Try
                             Dim ServerDir As String = Work_temp_Folder & "\" & localDirName
                             Dim ServerFile As String = ""
@@ -293,6 +293,7 @@ Partial Public Class frmMain
             Try
                 '2020/04/13
                 Dim localTempFolder As String = Work_temp_Folder & "\" & localDirName
+                If global_Module.tarDir.Length > 1 Then localTempFolder = Work_temp_Folder
                 Dim arr As String() = System.IO.Directory.GetFiles( _
                                         localTempFolder, "*", _
                                         System.IO.SearchOption.AllDirectories)
@@ -492,7 +493,7 @@ Partial Public Class frmMain
 
             ' The list holds bare file names, without folders, taken from the source paths in
             ' lstPN2_2. A source file that is hidden is reported in lstInfo and left out. A .txt
-            ' file whose lowercased full path contains "print" is also left out, which matches the
+            ' file whose lowercased file name contains "print" is also left out, which matches the
             ' report files deleted from the copy at 376.
             If lstPN2_2.Items.Count <> 0 Then
                 Dim par As Integer = 0
@@ -500,7 +501,7 @@ Partial Public Class frmMain
                     Dim chkstr As String = lstPN2_2.Items(par)
                     Dim extstr As String = System.IO.Path.GetExtension(lstPN2_2.Items(par))
                     extstr = extstr.ToLower
-                    chkstr = chkstr.ToLower
+                    chkstr = System.IO.Path.GetFileName(chkstr).ToLower
                     If chkstr.Contains("print") = False Then
 
                         Dim fi As New System.IO.FileInfo(lstPN2_2.Items(par))
@@ -667,6 +668,9 @@ Partial Public Class frmMain
             Catch ex As Exception
                 ' Any exception while reading the list or counting files ends the method without a
                 ' message.
+                f_WorkInstance.Dispose()
+                SendWork = False
+                enable_controll()
                 Exit Sub
             End Try
 
@@ -748,9 +752,9 @@ Partial Public Class frmMain
 
                 'ここでテンポラリーとZIPファイルを消すか検討中
                 Try
-                    If System.IO.File.Exists(DName & sendZipFname) Then
+                    If System.IO.File.Exists(DName & sendZipFname & ".zip") Then
 
-                        System.IO.File.Delete(DName & sendZipFname)
+                        System.IO.File.Delete(DName & sendZipFname & ".zip")
 
                     End If
 
@@ -827,15 +831,18 @@ Partial Public Class frmMain
             ToolStripStatusLabel1.Text = "ZIPファイルを検査しています。"
             Me.Update()
             f_WorkInstance.Update()
-            ' An exception anywhere in the ZIP check is swallowed, so the count and report checks
-            ' are skipped and the upload still goes ahead.
+            Dim fs_Z_check As System.IO.FileStream = Nothing
+            Dim zf As ICSharpCode.SharpZipLib.Zip.ZipInputStream = Nothing
+            Dim zipChecked As Boolean = False
+            ' An exception while the archive is read cancels the send. One in the count and
+            ' report checks after it is swallowed, and the upload still goes ahead.
             Try
                 Dim fname As String = DName & sendZipFname & ".zip"
                 'ZIPファイルの読み込みストリームを開く
-                Dim fs_Z_check As New System.IO.FileStream(fname,
+                fs_Z_check = New System.IO.FileStream(fname,
                                                   System.IO.FileMode.Open,
                                                   System.IO.FileAccess.Read)
-                Dim zf As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(fs_Z_check)
+                zf = New ICSharpCode.SharpZipLib.Zip.ZipInputStream(fs_Z_check)
                 Dim entry As ZipEntry
 
                 'パスワードを設定(暗号解除用）
@@ -845,6 +852,7 @@ Partial Public Class frmMain
                 Dim PRexist As Boolean
                 PRexist = False
                 'ZIP内の各ファイル名を取得する
+                Try
                 Do
                     '次のエントリを読み込む
                     entry = zf.GetNextEntry
@@ -874,8 +882,11 @@ Partial Public Class frmMain
                         Application.DoEvents()
                     End If
                 Loop
+                Finally
                 zf.Close()
                 fs_Z_check.Close()
+                End Try
+                zipChecked = True
 
                 'フォトランの　mov 、jpgと送信ファイルのメールを防止するためカウント減
                 If sendPhotoRun = True Then
@@ -1017,6 +1028,24 @@ Partial Public Class frmMain
 
             Catch ex As Exception
                 '*******************************************************************
+                If zipChecked = False Then
+                    Try
+                        If zf IsNot Nothing Then zf.Close()
+                        If fs_Z_check IsNot Nothing Then fs_Z_check.Close()
+                        If localDirName.Contains("Temp") = True Then
+                            DeleteDirectory(localDirName)
+                            System.IO.File.Delete(zipFname)
+                        End If
+                    Catch ex2 As Exception
+                        lstInfo.Items.Add(ex2.Message)
+                    End Try
+                    f_WorkInstance.Dispose()
+                    SendWork = False
+                    MessageBox.Show("送信用ファイルを正常に処理することができませんでした。", "処理に失敗しました。", MessageBoxButtons.OK)
+                    enable_controll()
+                    ResizeMemo = ""
+                    Exit Sub
+                End If
             End Try
             '以上の始まり	(2)                	  
             '操作ボタンの　キャンセルボタンと送信中止ボタンをノーマルに戻す
@@ -1025,7 +1054,7 @@ Partial Public Class frmMain
             '6.キャンセルされた時
             If canceled = True Then
                 Try
-                    If System.IO.File.Exists(DName & sendZipFname) Then System.IO.File.Delete(DName & sendZipFname)
+                    If System.IO.File.Exists(zipFname) Then System.IO.File.Delete(zipFname)
                 Catch
                 End Try
                 f_WorkInstance.Dispose()
