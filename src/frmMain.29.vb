@@ -218,16 +218,16 @@ Partial Public Class frmMain
             req.ContentType = "application/x-www-form-urlencoded"
             req.ContentLength = byteArray.Length
             req.Timeout = 5000
-            Dim dataStream As System.IO.Stream = req.GetRequestStream()
-            dataStream.Write(byteArray, 0, byteArray.Length)
-            dataStream.Close()
+            Using dataStream As System.IO.Stream = req.GetRequestStream()
+                dataStream.Write(byteArray, 0, byteArray.Length)
+            End Using
 
-            Dim res As System.Net.WebResponse = req.GetResponse()
-            Dim resStream As System.IO.Stream = res.GetResponseStream()
-            Dim sr As New System.IO.StreamReader(resStream, enc)
-
-            Console.WriteLine(sr.ReadToEnd())
-            sr.Close()
+            Using res As System.Net.WebResponse = req.GetResponse()
+                Dim resStream As System.IO.Stream = res.GetResponseStream()
+                Using sr As New System.IO.StreamReader(resStream, enc)
+                    Console.WriteLine(sr.ReadToEnd())
+                End Using
+            End Using
 
         Catch ex As Exception
 
@@ -251,17 +251,16 @@ Partial Public Class frmMain
             req.ContentType = "application/x-www-form-urlencoded"
             req.ContentLength = byteArray.Length
             req.Timeout = 5000
-            Dim dataStream As System.IO.Stream = req.GetRequestStream()
-            dataStream.Write(byteArray, 0, byteArray.Length)
-            dataStream.Close()
+            Using dataStream As System.IO.Stream = req.GetRequestStream()
+                dataStream.Write(byteArray, 0, byteArray.Length)
+            End Using
 
-            Dim res As System.Net.WebResponse = req.GetResponse()
-            Dim resStream As System.IO.Stream = res.GetResponseStream()
-            Dim sr As New System.IO.StreamReader(resStream, enc)
-
-
-            EditCustomXML = sr.ReadToEnd()
-            sr.Close()
+            Using res As System.Net.WebResponse = req.GetResponse()
+                Dim resStream As System.IO.Stream = res.GetResponseStream()
+                Using sr As New System.IO.StreamReader(resStream, enc)
+                    EditCustomXML = sr.ReadToEnd()
+                End Using
+            End Using
 
         Catch ex As Exception
 
@@ -284,16 +283,16 @@ Partial Public Class frmMain
             req.ContentType = "application/x-www-form-urlencoded"
             req.ContentLength = byteArray.Length
             req.Timeout = 5000
-            Dim dataStream As System.IO.Stream = req.GetRequestStream()
-            dataStream.Write(byteArray, 0, byteArray.Length)
-            dataStream.Close()
+            Using dataStream As System.IO.Stream = req.GetRequestStream()
+                dataStream.Write(byteArray, 0, byteArray.Length)
+            End Using
 
-            Dim res As System.Net.WebResponse = req.GetResponse()
-            Dim resStream As System.IO.Stream = res.GetResponseStream()
-            Dim sr As New System.IO.StreamReader(resStream, enc)
-
-            Console.WriteLine(sr.ReadToEnd())
-            sr.Close()
+            Using res As System.Net.WebResponse = req.GetResponse()
+                Dim resStream As System.IO.Stream = res.GetResponseStream()
+                Using sr As New System.IO.StreamReader(resStream, enc)
+                    Console.WriteLine(sr.ReadToEnd())
+                End Using
+            End Using
 
         Catch ex As Exception
 
@@ -314,16 +313,16 @@ Partial Public Class frmMain
             req.ContentType = "application/x-www-form-urlencoded"
             req.ContentLength = byteArray.Length
             req.Timeout = 5000
-            Dim dataStream As System.IO.Stream = req.GetRequestStream()
-            dataStream.Write(byteArray, 0, byteArray.Length)
-            dataStream.Close()
+            Using dataStream As System.IO.Stream = req.GetRequestStream()
+                dataStream.Write(byteArray, 0, byteArray.Length)
+            End Using
 
-            Dim res As System.Net.WebResponse = req.GetResponse()
-            Dim resStream As System.IO.Stream = res.GetResponseStream()
-            Dim sr As New System.IO.StreamReader(resStream, enc)
-
-            Console.WriteLine(sr.ReadToEnd())
-            sr.Close()
+            Using res As System.Net.WebResponse = req.GetResponse()
+                Dim resStream As System.IO.Stream = res.GetResponseStream()
+                Using sr As New System.IO.StreamReader(resStream, enc)
+                    Console.WriteLine(sr.ReadToEnd())
+                End Using
+            End Using
 
         Catch ex As Exception
         End Try
@@ -525,7 +524,9 @@ Partial Public Class frmMain
                             End If
 
                         Catch ex As Exception
-
+                            MsgBox(ex.Message, vbInformation, "注意")
+                            enable_controll()
+                            Exit Sub
                         End Try
 
                         If System.IO.Directory.Exists(gTarDir) = False Then
@@ -573,6 +574,7 @@ Partial Public Class frmMain
                                     If System.IO.Directory.Exists(gTarDir) = True Then
                                         System.IO.Directory.Delete(gTarDir, True)
                                     End If
+                                    enable_controll()
                                     Exit Sub
                                 End If
                                 'リサイズせずに送信する場合はそのままコピーする
@@ -604,7 +606,9 @@ Partial Public Class frmMain
                     End If
 
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, vbInformation, "注意")
+                    enable_controll()
+                    Exit Sub
                 End Try
             Else
                 MsgBox("画像ファイルがありません。", vbInformation, "注意")
@@ -673,6 +677,7 @@ Partial Public Class frmMain
             Exit Sub
 
         Catch ex As Exception
+            wc.Dispose()
             Exit Sub
 
 
@@ -790,10 +795,11 @@ Partial Public Class frmMain
                 DirListBox1.Path = trmpPath
                 FileListBox1.Path = DirListBox1.Path
                 gTarDir = trmpPath
-
+                Button1.Enabled = True
+            Else
+                ' An empty folder leaves lblTarDir and gTarDir as they were, so sending is blocked.
+                Button1.Enabled = False
             End If
-
-            Button1.Enabled = True
 
             Me.Refresh()
 
