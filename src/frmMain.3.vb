@@ -88,9 +88,9 @@ Partial Public Class frmMain
                     End If
                 Catch ex As Exception
                     orderPanel(ctrCnt).RasterImageViewer1.Image = codecs.Load(uFpath & "\" & uFname)
+                Finally
                     Leadtools.Codecs.RasterCodecs.Shutdown()
                 End Try
-                Leadtools.Codecs.RasterCodecs.Shutdown()
             End If
 
             ' The height of 72 matches the row step used for every Y position and for renumbering.
@@ -281,9 +281,9 @@ Partial Public Class frmMain
                     End If
                 Catch ex As Exception
                     orderPanel(ctrCnt).RasterImageViewer1.Image = codecs.Load(uFpath & "\" & uFname)
+                Finally
                     Leadtools.Codecs.RasterCodecs.Shutdown()
                 End Try
-                Leadtools.Codecs.RasterCodecs.Shutdown()
             End If
 
             Me.orderPanel(ctrCnt).Size = New System.Drawing.Size(710, 72)
@@ -496,7 +496,7 @@ Partial Public Class frmMain
             UftMain = orderPanel(TextNo).purint_list.tar_Fpath & "\" & orderPanel(TextNo).purint_list.tar_Fname
             '//查詢是否同檔案
 
-            For _Ctr = 0 To orderPanel.Length - 1
+            For _Ctr = TextNo To TextNo
                 Fnam = orderPanel(_Ctr).purint_list.tar_Fname
                 NewFname = ""
                 For _lintCtr = 0 To orderPanel.Length - 1
@@ -515,7 +515,7 @@ Partial Public Class frmMain
 
             '//清除同檔列表
             If Fndeq = False Then
-                ' The file leaves both lists only when no two panels share a file name.
+                ' The file leaves both lists only when no other panel shares its file name.
                 lstPN2_2.Items.Remove(UftMain)
                 lstPN2_6.Items.Remove(UftMain)
             End If
@@ -577,7 +577,7 @@ Partial Public Class frmMain
                 For MaxY = 0 To orderPanel.Length - 1
                     PosY = MaxY * 72
                     For Lip = 0 To orderPanel.Length - 1
-                        Ye = orderPanel(Lip).Location.Y
+                        Ye = orderPanel(Lip).Location.Y + Me.pnlPrntBody.VerticalScroll.Value
                         If PosY = Ye Then
                             idxCtr = MaxY + 1
                             orderPanel(Lip).Label17.Text = idxCtr.ToString
