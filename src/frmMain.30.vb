@@ -269,7 +269,7 @@ Partial Public Class frmMain
                 FileExt = ""
                 FileExt = Path.GetExtension(ListBox1.Items(cnt))
                 FileExt = FileExt.ToLower()
-                If FileExt = ".jpg" Or FileExt = ".jpeg" Or FileExt = ".tif" Or FileExt = ".row" Or FileExt = ".png" Or
+                If FileExt = ".jpg" Or FileExt = ".jpeg" Or FileExt = ".tif" Or FileExt = ".raw" Or FileExt = ".png" Or
                 FileExt = ".eps" Or FileExt = ".zip" Or FileExt = ".tiff" Or FileExt = ".psd" Or FileExt = ".bmp" Or FileExt = ".scrappackage" Or FileExt = ".dlp" Then
                     CorrectionCount += 1
                 End If
@@ -1056,7 +1056,7 @@ Partial Public Class frmMain
                             printL = printL & "UNIT_OPTION_ID=" & txt_DATA_ALBUM_AL_MINI2.Text & vbCrLf
                             printL = printL & "UUNIT_OPTION_TEXT=" & vbCrLf
                             printL = printL & "UNIT_QUANTITY=" & cmbMiniQuantity_1.Text & vbCrLf
-                            If txt_DATA_ALBUM_AL_MINI.Text = "" Then
+                            If txt_DATA_ALBUM_AL_MINI2.Text = "" Then
                                 NonCode = True
                             End If
                         End If
