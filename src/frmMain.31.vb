@@ -362,10 +362,12 @@ FL_end2:
         Me.Refresh()
 
         Dim FName As String = ""
-        ' For an empty folder, lblTarDir and gTarDir keep their previous values, yet the send
-        ' button is still enabled.
+        ' For an empty folder, lblTarDir and gTarDir keep their previous values, so the send
+        ' button is disabled.
         If ListBox2.Items.Count = 0 Then
-            GoTo FL_end1
+            Button1.Enabled = False
+            Me.Refresh()
+            Return
         End If
         FName = tmpPATH_WORK_H
 FL_next:
