@@ -433,10 +433,13 @@ Partial Public Class frmMain
 
         Dim xmlSer As New System.Xml.Serialization.XmlSerializer(GetType(appClass_New))
         Dim f As New System.IO.FileStream(SetXMLFile, System.IO.FileMode.Create)
-        'シリアル化する
-        xmlSer.Serialize(f, zzzzz)
-        '閉じる
-        f.Close()
+        Try
+            'シリアル化する
+            xmlSer.Serialize(f, zzzzz)
+        Finally
+            '閉じる
+            f.Close()
+        End Try
 
     End Sub
 
@@ -521,6 +524,10 @@ Partial Public Class frmMain
                 Process.Start(InsTemp)
 
             Catch ex As Exception
+                MessageBox.Show("setup.exeのダウンロードに失敗しました。" & vbCrLf & ex.Message, _
+                                "アップデータのダウンロード", _
+                                MessageBoxButtons.OK, _
+                                MessageBoxIcon.Error)
                 If System.IO.File.Exists(InsTemp & "\" & GetFilename(G_ftp_newver_dir)) Then
 
                     'ファイルが存在しているとき
