@@ -53,7 +53,11 @@ Partial Public Class frmMain
         'チェックデジット(EAN13の場合)は、ここでは無視して分解する。
 
         Dim kk As Long
-        kk = Long.Parse(str)
+        If Not Long.TryParse(str, kk) Then
+            PCLnumber = ""
+            MsgBox("処理できないデータです。", MsgBoxStyle.Information, "注意")
+            Exit Sub
+        End If
         ' Pads to 12 digits, e.g. "12345678" loses its last digit to give 1234567, then becomes
         ' "000001234567".
         str = Format(kk, "000000000000")
@@ -137,13 +141,16 @@ Partial Public Class frmMain
                     AddSousePno = 0
                     If lstPN2_4.Items.Count <> 0 Then
                         Cursor.Current = Cursors.WaitCursor
-                        For i As Integer = 0 To lstPN2_4.Items.Count - 1
+                        Dim selNames(lstPN2_4.Items.Count - 1) As Object
+                        lstPN2_4.Items.CopyTo(selNames, 0)
+                        lstPN2_4.Items.Clear()
+                        For i As Integer = 0 To selNames.Length - 1
 
                             uFname = ""
                             uFpath = ""
                             xxx = 0
                             a = 0
-                            xxx = Integer.Parse(CStr(lstPN2_4.Items(i)))
+                            xxx = Integer.Parse(CStr(selNames(i)))
                             For k = 0 To orderPanel.Length - 1
                                 st = orderPanel(k).Name
 
@@ -162,7 +169,6 @@ Partial Public Class frmMain
                                     orderPanel(k).BackColor = Color.FromArgb(236, 233, 216)
                                     orderPanel(k).RasterImageViewer1.BackColor = Color.Silver
 
-                                    lstPN2_4.Items.Clear()
                                     uFname = orderPanel(k).Label15.Text
                                     uFpath = orderPanel(k).purint_list.tar_Fpath
                                     add_order = True
@@ -189,6 +195,8 @@ Partial Public Class frmMain
 
 
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            MessageBox.Show("処理に失敗しました。" & ex.Message)
         End Try
         ' This runs after the Try block, even when an exception was swallowed, but the
         ' empty-selection Exit Sub returns before reaching it.
