@@ -357,7 +357,11 @@ Partial Public Class frmMain
                     If BeforePrintCount <= orderPanel.Length Then
 
                         BeforePrintCount2 = orderPanel.Length
-                        ReDim Preserve orderPanel(ctrCnt + (orderPanel.Length - BeforePrintCount))
+                        If BeforePrintCount = 0 Then
+                            ReDim Preserve orderPanel(ctrCnt)
+                        Else
+                            ReDim Preserve orderPanel(ctrCnt + (orderPanel.Length - BeforePrintCount))
+                        End If
                         TabBeforeCnt = BeforePrintCount2
 
                     Else
@@ -457,9 +461,11 @@ Partial Public Class frmMain
 
                                     End If
                                 Catch ex As Exception
-                                    Dim rasterImage19l As Leadtools.RasterImage = codecs.Load(targetFNAMEEX & "\" & targetFNAME)
-                                    Me.orderPanel(kcnt).RasterImageViewer1.Image = rasterImage19l
-                                    RasterCodecs.Shutdown()
+                                    Try
+                                        Dim rasterImage19l As Leadtools.RasterImage = codecs.Load(targetFNAMEEX & "\" & targetFNAME)
+                                        Me.orderPanel(kcnt).RasterImageViewer1.Image = rasterImage19l
+                                    Catch ex2 As Exception
+                                    End Try
                                 End Try
 
                                 RasterCodecs.Shutdown()
@@ -631,9 +637,11 @@ Partial Public Class frmMain
 
                                     End If
                                 Catch ex As Exception
-                                    Dim rasterImage19l = codecs.Load(targetFNAMEEX & "\" & targetFNAME)
-                                    Me.orderPanel(kcnt).RasterImageViewer1.Image = rasterImage19l
-                                    RasterCodecs.Shutdown()
+                                    Try
+                                        Dim rasterImage19l = codecs.Load(targetFNAMEEX & "\" & targetFNAME)
+                                        Me.orderPanel(kcnt).RasterImageViewer1.Image = rasterImage19l
+                                    Catch ex2 As Exception
+                                    End Try
                                 End Try
 
 
