@@ -107,14 +107,17 @@ Partial Public Class frmMain
                     Dim anoPanCnt As Integer
                     Dim sPano As String
                     Dim orderNo As Integer
-                    For itmCnt = 0 To lstPN2_4.Items.Count - 1
+                    Dim selNames(lstPN2_4.Items.Count - 1) As Object
+                    lstPN2_4.Items.CopyTo(selNames, 0)
+                    lstPN2_4.Items.Clear()
+                    For itmCnt = 0 To selNames.Length - 1
                         uFname = ""
                         uFpath = ""
                         orderNo = 0
                         anoPanCnt = 0
-                        ' A non-numeric item throws here, and the empty Catch ends the click with
-                        ' no message.
-                        orderNo = Integer.Parse(lstPN2_4.Items(itmCnt))
+                        ' A non-numeric item throws here, and the Catch ends the click with
+                        ' a message.
+                        orderNo = Integer.Parse(selNames(itmCnt))
                         For anoPanCnt = 0 To orderPanel.Length - 1
                             sPano = orderPanel(anoPanCnt).Name
                             ' Panels are matched by their Name against the order number taken from
@@ -135,7 +138,6 @@ Partial Public Class frmMain
                                 orderPanel(anoPanCnt).BackColor = Drawing.Color.FromArgb(236, 233, 216)
                                 DirectCast(orderPanel(anoPanCnt).RasterImageViewer1, Control).BackColor = Color.Silver
 
-                                lstPN2_4.Items.Clear()
                                 uFname = orderPanel(anoPanCnt).Label15.Text
                                 uFpath = orderPanel(anoPanCnt).purint_list.tar_Fpath
                                 ' orderPanel_Addpanel_school runs while add_order is True and
@@ -161,6 +163,8 @@ Partial Public Class frmMain
 
             End If
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            MessageBox.Show(ex.Message)
         End Try
         ' add_order is True only for the duration of the panel creation above.
         add_order = False
@@ -187,6 +191,7 @@ Partial Public Class frmMain
 
         Dim frm As New frmMemo
         frm.ShowDialog()
+        frm.Dispose()
         ' ShowDialog blocks until the memo form closes; focus then returns to the panel body.
         pnlSchool_Body.Focus()
 
