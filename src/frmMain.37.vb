@@ -219,7 +219,7 @@ Partial Public Class frmMain
                         Dim n As Integer = 0
                         For n = 0 To ctrCnt - 1
 
-                            pnlPrntBody.Controls.Remove(orderPanel(n))
+                            pnlSchool_Body.Controls.Remove(orderPanel(n))
 
                         Next
                     End If
@@ -263,13 +263,15 @@ Partial Public Class frmMain
                     If lstPN2_6str.ToLower.Contains("printreport") = False Then
                         Try
                             File.Copy(lstPN2_6str, sendFolder & "\" & fileNme, True)
-                            ' Only a successful copy adds a line. A failed copy is reported, but
-                            ' the loop continues without listing that file.
+                            ' Only a successful copy adds a line. A failed copy is reported and
+                            ' the send stops.
                             chSumstr = chSumstr & fileNme & vbCrLf
                         Catch ex As Exception
                             f_WorkInstance.Dispose()
                             SendWork = False
                             MessageBox.Show(ex.Message)
+                            enable_controll()
+                            Exit Sub
                         End Try
                     End If
                 End If
@@ -456,6 +458,10 @@ Partial Public Class frmMain
                 End If
 
             Catch ex As Exception
+                f_WorkInstance.Dispose()
+                SendWork = False
+                enable_controll()
+                MessageBox.Show(ex.Message)
                 Exit Sub
             End Try
 
@@ -503,8 +509,8 @@ Partial Public Class frmMain
                 ToolStripStatusLabel1.Text = ""
 
                 Try
-                    If IO.File.Exists(DName & sendZipFname) = True Then
-                        IO.File.Delete(DName & sendZipFname)
+                    If IO.File.Exists(DName & sendZipFname & ".zip") = True Then
+                        IO.File.Delete(DName & sendZipFname & ".zip")
                     End If
                 Catch ex As Exception
 
@@ -520,7 +526,7 @@ Partial Public Class frmMain
                     Dim n As Integer = 0
                     For n = 0 To ctrCnt - 1
 
-                        pnlPrntBody.Controls.Remove(orderPanel(n))
+                        pnlSchool_Body.Controls.Remove(orderPanel(n))
 
                     Next
 
@@ -540,8 +546,8 @@ Partial Public Class frmMain
             enable_controll()
             If canceled = True Then
                 Try
-                    If IO.File.Exists(DName & sendZipFname) = True Then
-                        IO.File.Delete(DName & sendZipFname)
+                    If IO.File.Exists(DName & sendZipFname & ".zip") = True Then
+                        IO.File.Delete(DName & sendZipFname & ".zip")
                     End If
                 Catch ex As Exception
                 End Try
@@ -554,6 +560,8 @@ Partial Public Class frmMain
                 Me.Refresh()
                 Exit Sub
             End If
+            Dim s As System.IO.FileStream = Nothing
+            Dim z As ICSharpCode.SharpZipLib.Zip.ZipInputStream = Nothing
             Try
 
                 f_WorkInstance.Label1Text = "ZIPファイルを検査しています。"
@@ -562,9 +570,9 @@ Partial Public Class frmMain
                 Me.Update()
                 f_WorkInstance.Update()
 
-                Dim s As New System.IO.FileStream(DName & sendZipFname & ".zip", _
+                s = New System.IO.FileStream(DName & sendZipFname & ".zip", _
                     System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                Dim z As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(s)
+                z = New ICSharpCode.SharpZipLib.Zip.ZipInputStream(s)
 
                 ' This must match the password the archive was written with. Otherwise reading the
                 ' entries throws, and the Catch below resets the screen without a message.
@@ -706,6 +714,12 @@ Partial Public Class frmMain
 
             Catch ex As Exception
 
+                Try
+                    If z IsNot Nothing Then z.Close()
+                Catch
+                End Try
+                If s IsNot Nothing Then s.Close()
+
                 f_WorkInstance.Dispose()
                 SendWork = False
 
@@ -820,7 +834,7 @@ Partial Public Class frmMain
                             Dim A As Integer = 0
                             For A = 0 To ctrCnt - 1
 
-                                pnlPrntBody.Controls.Remove(orderPanel(A))
+                                pnlSchool_Body.Controls.Remove(orderPanel(A))
 
                             Next
                         End If
@@ -865,39 +879,38 @@ Partial Public Class frmMain
 
             ' Placeholder text means nothing was chosen, and the remembered value is then empty.
             If cmbSchool_ctgry.Text <> "カテゴリーをお選びください" Then
-                g_sch_category = cmbPrntCategry.Text
+                g_sch_category = cmbSchool_ctgry.Text
             Else
                 g_sch_category = ""
             End If
 
             If cmbSchool_Size.Text <> "サイズをお選びください" Then
-                g_sch_size = cmbPrntSize.Text
+                g_sch_size = cmbSchool_Size.Text
             Else
                 g_sch_size = ""
             End If
 
-            If cmbSchool_srfc.Text <> "" Or cmbPrntSerface.Text <> "面質をお選びください" Then
-                g_sch_surface = cmbPrntSerface.Text
+            If cmbSchool_srfc.Text <> "" And cmbSchool_srfc.Text <> "面質をお選びください" Then
+                g_sch_surface = cmbSchool_srfc.Text
             Else
                 g_sch_surface = ""
             End If
 
-            If cmbSchool_Option.Text <> "" Or cmbPrntRami.Text <> "ラミネートをお選び下さい" Then
-                g_sch_laminate = cmbPrntRami.Text
+            If cmbSchool_Option.Text <> "" And cmbSchool_Option.Text <> "ラミネートをお選び下さい" Then
+                g_sch_laminate = cmbSchool_Option.Text
             Else
                 g_sch_laminate = ""
             End If
 
             ' A quantity of "1" is remembered as empty.
             If cmbSchool_Qntity.Text <> "1" Then
-                g_sch_quautity = cmbPrntQuantity.Text
+                g_sch_quautity = cmbSchool_Qntity.Text
             Else
                 g_sch_quautity = ""
             End If
 
             cmbSchool_ctgry.Text = "スクールプリント"
 
-            lst_Sclool.Items.Add("ご注文いただくファイルを、ここにドラッグ＆ドロップしてください")
             lst_Sclool.Visible = True
             lstPN2_2.Items.Clear()
             lstPN2_6.Items.Clear()
@@ -906,6 +919,7 @@ Partial Public Class frmMain
             lstPrntMain.Items.Clear()
             lstpic.Items.Clear()
             lst_Sclool.Items.Clear()
+            lst_Sclool.Items.Add("ご注文いただくファイルを、ここにドラッグ＆ドロップしてください")
             ListBox1.Items.Clear()
             ListBox2.Items.Clear()
 
