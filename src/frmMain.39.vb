@@ -804,7 +804,10 @@ Partial Public Class frmMain
                     End If
 
                 Catch ex As Exception
-
+                    f_WorkInstance.Dispose()
+                    SendWork = False
+                    enable_controll()
+                    MessageBox.Show(ex.Message)
                     Exit Sub
                 End Try
 
@@ -833,8 +836,8 @@ Partial Public Class frmMain
                     MsgBox("ZIPファイル生成中にエラーが発生しました。再度ファイルの登録からお願いいたします。", MsgBoxStyle.Information, "エラー")
                     ToolStripStatusLabel1.Text = ""
                     Try
-                        If System.IO.File.Exists(DName & sendZipFname) = True Then
-                            System.IO.File.Delete(DName & sendZipFname)
+                        If System.IO.File.Exists(DName & sendZipFname & ".zip") = True Then
+                            System.IO.File.Delete(DName & sendZipFname & ".zip")
                         End If
                     Catch ex As Exception
 
@@ -895,8 +898,8 @@ Partial Public Class frmMain
                 If canceled = True Then
                     f_WorkInstance.Dispose()
                     Try
-                        If System.IO.File.Exists(DName & sendZipFname) = True Then
-                            System.IO.File.Delete(DName & sendZipFname)
+                        If System.IO.File.Exists(DName & sendZipFname & ".zip") = True Then
+                            System.IO.File.Delete(DName & sendZipFname & ".zip")
                         End If
                     Catch ex As Exception
 
@@ -947,6 +950,8 @@ Partial Public Class frmMain
                     Exit Sub
                 End If
 
+                Dim sr_1 As System.IO.FileStream = Nothing
+                Dim zs_1 As ICSharpCode.SharpZipLib.Zip.ZipInputStream = Nothing
                 Try
 
 
@@ -959,8 +964,8 @@ Partial Public Class frmMain
                     ' The zip is reopened under DName with ".zip" appended to the name passed to
                     ' zip_make2. If the password does not match the one the archive was written
                     ' with, reading throws and the catch below resets the form.
-                    Dim sr_1 As New System.IO.FileStream(DName & sendZipFname & ".zip", IO.FileMode.Open, System.IO.FileAccess.Read)
-                    Dim zs_1 As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(sr_1)
+                    sr_1 = New System.IO.FileStream(DName & sendZipFname & ".zip", IO.FileMode.Open, System.IO.FileAccess.Read)
+                    zs_1 = New ICSharpCode.SharpZipLib.Zip.ZipInputStream(sr_1)
                     zs_1.Password = "<ZIP_PASSWORD>"
                     Dim getCTR As Integer = 0
                     Dim pcrep As Boolean = False
@@ -1083,6 +1088,8 @@ Partial Public Class frmMain
                     End If
                 Catch ex As Exception
 
+                    If zs_1 IsNot Nothing Then zs_1.Close()
+                    If sr_1 IsNot Nothing Then sr_1.Close()
 
                     f_WorkInstance.Dispose()
                     SendWork = False
