@@ -79,9 +79,9 @@ Partial Public Class frmMain
 
             ' The check runs while the removed entry is still in the array, so that entry takes
             ' part in the tar_Fname comparison. The folder entries leave both lists only when no
-            ' two entries share a tar_Fname.
+            ' other entry shares the removed entry's tar_Fname.
             c = 0
-            For c = 0 To orderPanel.Length - 1
+            For c = PNlistCNT To PNlistCNT
                 delFileName = ""
                 delFileName = orderPanel(c).purint_list.tar_Fname
 
@@ -185,7 +185,7 @@ Partial Public Class frmMain
                 For y = 0 To orderPanel.Length - 1
                     h = y * 72
                     For b = 0 To orderPanel.Length - 1
-                        OBJyr = orderPanel(b).Location.Y
+                        OBJyr = orderPanel(b).Location.Y + pnlSchool_Body.VerticalScroll.Value
                         If h = OBJyr Then
                             PaNo = y + 1
                             orderPanel(b).Label17.Text = PaNo.ToString
@@ -251,9 +251,9 @@ Partial Public Class frmMain
             End If
         Next b
 
-        For b = a To buf.Length - 2
+        For b = a To buf.Length - 1
             If b <> sortIndex Then
-                TargetArray(a) = buf(b)
+                TargetArray(a) = buf(b - 1)
                 a = a + 1
             End If
         Next b
@@ -304,10 +304,10 @@ Partial Public Class frmMain
                 If Not myProcess.CloseMainWindow() Then
                     myProcess.Kill()
                 End If
+                myProcess.Close() 'プロセスを閉じる
+                myProcess.Dispose() 'プロセスを破棄する
             Next
 
-            myProcess.Close() 'プロセスを閉じる
-            myProcess.Dispose() 'プロセスを破棄する
         Catch ex As Exception
             ' End stops the whole application at once, without raising further closing events.
             MessageBox.Show("アプリケーションの強制終了に失敗しました。")
@@ -398,9 +398,12 @@ Partial Public Class frmMain
                 Try
                     'dbをバックアップへ移動
                     If File.Exists(g_dbPath + "\" + g_db_file) Then
-                        ' File.Move throws if the backup already exists. The Catch then shows the
-                        ' message and returns, so neither the installer starts nor the CSV is
-                        ' archived.
+                        ' File.Move throws if the backup already exists, so an existing backup is
+                        ' deleted first. On any other failure the Catch shows the message and
+                        ' returns, so neither the installer starts nor the CSV is archived.
+                        If File.Exists(g_dbPath + "\db\backup_" + g_db_file) Then
+                            File.Delete(g_dbPath + "\db\backup_" + g_db_file)
+                        End If
                         File.Move(g_dbPath + "\" + g_db_file, g_dbPath + "\db\backup_" + g_db_file)
                     End If
                     Process.Start(setupFile)
