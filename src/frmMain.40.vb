@@ -99,6 +99,10 @@ Partial Public Class frmMain
 
                 mensituC = ss.Substring(index + 1, row_max - (index + 1))
 
+            Else
+                hinsyuC = ""
+                sizeC = ""
+                mensituC = ""
             End If
 
             ' The code counts as complete only when all three parts are non-empty.
@@ -207,8 +211,8 @@ Partial Public Class frmMain
             CSTM_ComboBox19.Enabled = False
         End If
 
-        Dim foundRows2() As order_set_custom.tb_minibook_option_linkRow
-        foundRows2 = Order_set_custom.tb_minibook_option_link.Select("minibook_id = " & foundRows(0).id, "id")
+        Dim foundRows2() As order_set_custom.tb_minibook_option_linkRow = New order_set_custom.tb_minibook_option_linkRow() {}
+        If foundRows.Length <> 0 Then foundRows2 = Order_set_custom.tb_minibook_option_link.Select("minibook_id = " & foundRows(0).id, "id")
 
         If foundRows2.Length <> 0 Then
             Dim strName As String = ""
@@ -220,6 +224,7 @@ Partial Public Class frmMain
             If Rows IsNot Nothing Then
                 strName = Rows.name
                 CSTM_CheckBox1.Visible = True
+                CSTM_CheckBox1.Checked = False
                 ' The text is set before Checked so that CheckedChanged, which fires on the change
                 ' to Checked, looks up the option code by this new name.
                 CSTM_CheckBox1.Text = strName
@@ -408,10 +413,11 @@ Partial Public Class frmMain
         'ディレクトリの場合
         If (at And System.IO.FileAttributes.Directory) = System.IO.FileAttributes.Directory Then
 
-            ' The files are listed before the write and outside the Try, so an error from GetFiles
-            ' is not caught by the handler below.
-            Dim sArr() As String = IO.Directory.GetFiles(sAryPath(0), "*", System.IO.SearchOption.AllDirectories)
+            ' The files are listed before the write and inside the Try, so an error from GetFiles
+            ' is caught by the handler below.
+            Dim sArr() As String
             Try
+                sArr = IO.Directory.GetFiles(sAryPath(0), "*", System.IO.SearchOption.AllDirectories)
                 ' PrintReport.txt is deleted and rewritten empty in Shift-JIS (code page 932). A
                 ' failure here is reported as non-writable media and ends the drop, with the
                 ' prompt put back into the list.
