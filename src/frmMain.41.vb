@@ -400,7 +400,6 @@ Partial Public Class frmMain
                         printL &= "UNIT_OPTION_ID=" & CSTM_Code_increaseTextBox1.Text & HITSU2 & ",11" & vbCrLf
 
                         printL &= "UUNIT_OPTION_TEXT=" & vbCrLf
-                        printL &= "UNIT_QUANTITY=" & CSTM_ComboBox5.Text & vbCrLf
 
                         If CSTM_Code_increaseTextBox1.Text <> "" Then
 
