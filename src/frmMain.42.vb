@@ -83,9 +83,9 @@ Partial Public Class frmMain
         End If
 
         If (CSTM_GroupBox4.Visible = True) Then
-            ' Either a mini-book name or a count other than "0" marks the order as having a
-            ' mini-book.
-            If CSTM_ComboBox1.Text <> "" Or CSTM_ComboBox5.Text <> "0" Then
+            ' When the product has mini-books, either a mini-book name or a count other than "0"
+            ' marks the order as having a mini-book.
+            If CSTM_ComboBox1.Items.Count <> 0 AndAlso (CSTM_ComboBox1.Text <> "" Or CSTM_ComboBox5.Text <> "0") Then
                 glogtxt = glogtxt & "ミニブック有り " & vbNewLine
                 glogtxt = glogtxt & "ミニブックの冊数 : " & CSTM_ComboBox5.Text & vbNewLine
             End If
@@ -165,8 +165,8 @@ Partial Public Class frmMain
 
             'フォルダ名取得処理
             Dim DirName As String = ""
-            ' With an empty folder, the path controls and gTarDir keep their earlier values, while
-            ' Button1 is still enabled below.
+            ' With an empty folder, the path controls and gTarDir keep their earlier values, so
+            ' Button1 is disabled below.
             If CSTM_ListBox2.Items.Count <> 0 Then
                 DirName = sDir
                 CSTM_TextBox1.Text = DirName
@@ -176,7 +176,7 @@ Partial Public Class frmMain
                 gTarDir = DirName
             End If
 
-            Button1.Enabled = True
+            Button1.Enabled = (CSTM_ListBox2.Items.Count <> 0)
             Me.Refresh()
 
         Else
