@@ -416,6 +416,18 @@ Partial Public Class frmMain
                 If canceled Then
                     canceled = False
 
+                    Try
+                        File.Delete(zipPath)
+                    Catch ex As Exception
+                        lstInfo.Items.Add(ex.Message)
+                    End Try
+
+                    Try
+                        File.Delete(textFile)
+                    Catch ex As Exception
+                        lstInfo.Items.Add(ex.Message)
+                    End Try
+
                     ToolStripStatusLabel1.Text = ""
                     canceled = False
                     f_WorkInstance.Dispose()
@@ -652,9 +664,9 @@ Partial Public Class frmMain
 
                 If Directory.Exists(gTarDir) Then
 
-                    ' Directory.Delete without the recursive flag removes only an empty folder and
-                    ' throws otherwise.
-                    Directory.Delete(gTarDir)
+                    ' Directory.Delete with the recursive flag removes the folder together with
+                    ' everything in it.
+                    Directory.Delete(gTarDir, True)
 
                 End If
 
