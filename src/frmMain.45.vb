@@ -131,7 +131,7 @@ Partial Public Class frmMain
                         Array.Sort(DateArr)
                         For i = 0 To DateArr.Length - 1
                             TempStr = Integer.Parse(DateArr(i)) & "P"
-                            Me.ComboBox8.Items.Add(TempStr)
+                            If CheckSameItem(ComboBox8, TempStr) = False Then Me.ComboBox8.Items.Add(TempStr)
                         Next
                     Else
                         For i = 0 To DATA_PAGE.Length - 1
@@ -207,6 +207,7 @@ Partial Public Class frmMain
                 Else
                     Me.lbl_ALBUM_AL_BASE_COL.Visible = False
                     Me.ComboBox2.Visible = False
+                    Me.ComboBox2.Text = ""
                     Me.txt_ALBUM_AL_BASE_COL_CODE.Text = ""
                 End If
             End If
@@ -365,7 +366,7 @@ Partial Public Class frmMain
                         ' followed by the selected cover name, because those rows exclude that
                         ' cover.
                         If CheckSameItem(mensituComboBox, DATA_PAGE(i).TXTR_NM) = False _
-                            AndAlso strCver.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            AndAlso strCver.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                             Me.mensituComboBox.Items.Add(DATA_PAGE(i).TXTR_NM)
 
                         End If
@@ -411,7 +412,7 @@ Partial Public Class frmMain
                     For i = 0 To DATA_PAGE.Length - 1
                         strCver = DATA_PAGE(i).CVR_NM
                         If CheckSameItem(ComboBox9, DATA_PAGE(i).LMNT_NM) = False _
-                            AndAlso strCver.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            AndAlso strCver.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                             Me.ComboBox9.Items.Add(DATA_PAGE(i).LMNT_NM)
                         End If
                     Next
@@ -688,7 +689,7 @@ Partial Public Class frmMain
             If temp1 <> "" And sizename <> "" Then
 
                 Dim DATA_PAGE() As dbo_CSV_DATA_ALBUM_AL_HYOU_TEMPRow
-                DATA_PAGE = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_TEMP.Select("(ALBM_NM LIKE '%" + temp1 + "%' OR ALBM_NM = ',0,') AND (SZ_NM LIKE '%" + sizename + "%' OR SZ_NM = ',0,') AND (CVR_NM LIKE '%" + strMen + "%' OR CVR_NM = ',0,')", "ID DESC")
+                DATA_PAGE = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_TEMP.Select("(ALBM_NM LIKE '%" + temp1 + "%' OR ALBM_NM = ',0,') AND (SZ_NM LIKE '%" + sizename + "%' OR SZ_NM = ',0,') AND (CVR_NM LIKE '%" + HyouShi + "%' OR CVR_NM = ',0,')", "ID DESC")
                 If DATA_PAGE.Length > 0 Then
                     Me.grpOption2.Visible = True
                     Dim i As Integer = 0
@@ -776,7 +777,7 @@ Partial Public Class frmMain
                                 End If
                             Next
                             '同じじゃないなら追加する
-                            If onaji = False AndAlso cver01.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If onaji = False AndAlso cver01.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 optCheck(counter).Visible = True
                                 optCheck(counter).Text = DATA_PAGE(opt_i).ALBM_OPTION_NM
                                 counter = counter + 1
@@ -791,10 +792,10 @@ Partial Public Class frmMain
                                 temp_name = Old_Chek(ko).t_name
                                 temp_code = Old_Chek(ko).t_code
                                 If temp_name <> "" Then
-                                    If optCheck(opt_i).Text = temp_name Then
-                                        optCheck(opt_i).Checked = True
-                                        optNameTxt(opt_i).Text = temp_name
-                                        optCodeTxt(opt_i).Text = temp_code
+                                    If counter > 0 AndAlso optCheck(counter - 1).Text = temp_name Then
+                                        optCheck(counter - 1).Checked = True
+                                        optNameTxt(counter - 1).Text = temp_name
+                                        optCodeTxt(counter - 1).Text = temp_code
                                         Exit For
                                     End If
                                 End If
@@ -814,10 +815,10 @@ Partial Public Class frmMain
         '数量のテーブル、最大数、最小数を表示する
         Try
             ' This second pass over the quantity table runs after the first, so its settings are
-            ' the ones left on screen. TYPE "1" or empty shows ComboBox4 and hides TextBox13. "2"
-            ' shows TextBox13. Any other value, "3" included, falls back to ComboBox4. Labels
-            ' hidden for "3" by the first pass are not shown again here. With no matching row, the
-            ' defaults 数量 and 冊 are restored.
+            ' the ones left on screen. Empty TYPE shows ComboBox4 and hides TextBox13. "2" shows
+            ' TextBox13. "1" and "3" keep the first pass's settings. Any other value falls back to
+            ' ComboBox4. Labels hidden for "3" by the first pass are not shown again here. With no
+            ' matching row, the defaults 数量 and 冊 are restored.
             If temp <> "" Then
                 Dim SELECTST As String = "ALBM_NM = '" + temp + "'"
                 Dim DATA_ORDER() As dbo_CSV_DATA_ALBUM_AL_ORDER_NUMRow
@@ -825,7 +826,7 @@ Partial Public Class frmMain
                 DATA_ORDER = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ORDER_NUM.Select(SELECTST)
                 If DATA_ORDER.Length > 0 Then
 
-                    If DATA_ORDER(0).TYPE = "1" Or DATA_ORDER(0).TYPE = "" Then
+                    If DATA_ORDER(0).TYPE = "" Then
                         ComboBox4.Visible = True
                         TextBox13.Text = "0"
                         TextBox13.Visible = False
@@ -834,7 +835,7 @@ Partial Public Class frmMain
                         ComboBox4.Visible = False
                         TextBox13.Text = "0"
                         TextBox13.Visible = True
-                    Else
+                    ElseIf DATA_ORDER(0).TYPE <> "1" AndAlso DATA_ORDER(0).TYPE <> "3" Then
                         ComboBox4.Visible = True
                         TextBox13.Text = "0"
                         TextBox13.Visible = False
