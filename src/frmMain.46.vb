@@ -76,8 +76,8 @@ Partial Public Class frmMain
                     ' is stripped and the number padded to three digits so that a plain string
                     ' sort gives numeric order. For example "20P", "8P", "100P" become "020",
                     ' "008", "100", sort to "008", "020", "100", and are shown as "8P", "20P",
-                    ' "100P". Duplicates are not removed in this branch, and any non-digit left
-                    ' after the "P" is stripped makes Integer.Parse throw into the Catch.
+                    ' "100P". Duplicates are shown once, and any non-digit left after the "P" is
+                    ' stripped makes Integer.Parse throw into the Catch.
                     If Cayta_temp(0).PG_NM.Contains("P") = True Then
                         For i = 0 To Cayta_temp.Length - 1
                             SPage = Cayta_temp(i).PG_NM
@@ -89,7 +89,7 @@ Partial Public Class frmMain
                         Array.Sort(Array_Page)
                         For i = 0 To Array_Page.Length - 1
                             SPage = Integer.Parse(Array_Page(i)) & "P"
-                            ComboBox8.Items.Add(SPage)
+                            If CheckSameItem(ComboBox8, SPage) = False Then ComboBox8.Items.Add(SPage)
                         Next
                     Else
                         For i = 0 To Cayta_temp.Length - 1
@@ -160,6 +160,8 @@ Partial Public Class frmMain
                 Else
                     lbl_ALBUM_AL_BASE_COL.Visible = False
                     ComboBox2.Visible = False
+                    ComboBox2.Items.Clear()
+                    ComboBox2.Text = ""
                     txt_ALBUM_AL_BASE_COL_CODE.Text = ""
                 End If
             End If
@@ -246,7 +248,7 @@ Partial Public Class frmMain
                         Cover_save = Menshitu_temp(i).CVR_NM
 
                         If CheckSameItem(mensituComboBox, Menshitu_temp(i).TXTR_NM) = False Then
-                            If Cover_save.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If Cover_save.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 mensituComboBox.Items.Add(Menshitu_temp(i).TXTR_NM)
                             End If
                         End If
@@ -296,7 +298,7 @@ Partial Public Class frmMain
                         Cover_save = Lammen_temp(i).CVR_NM
 
                         If CheckSameItem(ComboBox9, Lammen_temp(i).LMNT_NM) = False Then
-                            If Cover_save.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If Cover_save.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 ComboBox9.Items.Add(Lammen_temp(i).LMNT_NM)
                             End If
                         End If
@@ -324,6 +326,7 @@ Partial Public Class frmMain
             lstInfo.Items.Add(ex.Message)
         End Try
 
+        Pat_In_uvmen_name = "," & ComboBox9.Text & ","
         ' LABEL & PATERN BINDING STYLE
         If Opt_type = "" Then
             Opt_type = " AND ALBM_OPTION_NM = '0'"
@@ -483,7 +486,7 @@ Partial Public Class frmMain
                                 ' Option rows marked ",!" plus the selected cover are not shown
                                 ' for that cover. Oj counts only the checkboxes actually filled,
                                 ' so the visible boxes stay contiguous from index 0.
-                                If Copt_save.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                                If Copt_save.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                     optCheck(Oj).Visible = True
                                     optCheck(Oj).Text = Option_temp(i).ALBM_OPTION_NM
                                     Oj = Oj + 1
@@ -498,11 +501,11 @@ Partial Public Class frmMain
                                 Am_Code = ""
                                 Am_Name = Old_Chek(Checkh).t_name
                                 Am_Code = Old_Chek(Checkh).t_code
-                                If Am_Name <> "" Then
-                                    If optCheck(i).Text = Am_Name Then
-                                        optCheck(i).Checked = True
-                                        optNameTxt(i).Text = Am_Name
-                                        optCodeTxt(i).Text = Am_Code
+                                If Am_Name <> "" AndAlso Oj > 0 Then
+                                    If optCheck(Oj - 1).Text = Am_Name Then
+                                        optCheck(Oj - 1).Checked = True
+                                        optNameTxt(Oj - 1).Text = Am_Name
+                                        optCodeTxt(Oj - 1).Text = Am_Code
                                         Exit For
                                     End If
                                 End If
