@@ -16,7 +16,7 @@ Partial Public Class frmMain
         Dim Cat_col As String = ComboBox6.Text
         ' Each selection is wrapped in commas so LIKE '%,X,%' matches a whole entry of a
         ' comma-separated list column. For example, ",B," matches ",A,B," but not ",AB,".
-        Cat_col = "," + Cat_col + ","
+        If Cat_col <> "" Then Cat_col = "," + Cat_col + ","
 
         Dim Base_col As String = ComboBox2.Text
 
@@ -109,7 +109,7 @@ Partial Public Class frmMain
                             Next
 
                             ''//No_95_0122
-                            If test_loop = False AndAlso Not CvrItem.Contains(",!" + Hyoushi_nameComboBox.Text) Then
+                            If test_loop = False AndAlso Fst_Cn <= 11 AndAlso Not CvrItem.Contains(",!" + Hyoushi_nameComboBox.Text + ",") Then
                                 optCheck(Fst_Cn).Visible = True
                                 optCheck(Fst_Cn).Text = Opt_row(C_Cnt).ALBM_OPTION_NM
                                 Fst_Cn += 1
@@ -122,11 +122,11 @@ Partial Public Class frmMain
                                 Dim Ck_cd As String = ""
                                 Ck_nm = Old_Chek(Old_ck).t_name
                                 Ck_cd = Old_Chek(Old_ck).t_code
-                                If Ck_nm <> "" Then
-                                    If optCheck(C_Cnt).Text = Ck_nm Then
-                                        optCheck(C_Cnt).Checked = True
-                                        optNameTxt(C_Cnt).Text = Ck_nm
-                                        optCodeTxt(C_Cnt).Text = Ck_cd
+                                If Ck_nm <> "" AndAlso Fst_Cn > 0 Then
+                                    If optCheck(Fst_Cn - 1).Text = Ck_nm Then
+                                        optCheck(Fst_Cn - 1).Checked = True
+                                        optNameTxt(Fst_Cn - 1).Text = Ck_nm
+                                        optCodeTxt(Fst_Cn - 1).Text = Ck_cd
 
                                         Exit For
 
@@ -151,7 +151,7 @@ Partial Public Class frmMain
         Dim Opt_Where As String
         Dim Cat_col As String = ComboBox6.Text
 
-        Cat_col = "," + Cat_col + ","
+        If Cat_col <> "" Then Cat_col = "," + Cat_col + ","
         '20130228 modeify sizehanndou COMBOBOX7　選択法変更
         Dim Sizecher As String = ComboBox7.Text
         Dim SizeLike As String = GetSizeCher(Sizecher)
@@ -187,8 +187,8 @@ Partial Public Class frmMain
         Try
             If Not (Cat_col = "") And Not (Size_Cher = "") Then
                 ' This only decides whether the UV choice is offered. The cover is matched as a
-                ' bare substring, without surrounding commas.
-                Dim Mens_UV_row() As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_IN_UVMENRow = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_IN_UVMEN.Select("ALBM_NM LIKE '" & Cat_col & "' AND (SZ_NM LIKE '%" & Size_Cher & "%' OR SZ_NM = ',0,') AND (TXTR_NM LIKE '%" & MenTxt & "%' OR TXTR_NM =',0,') AND (CVR_NM LIKE '%" & HyousiNm & "%' OR CVR_NM = ',0,' OR CVR_NM LIKE '%!%')", SortPater)
+                ' whole list entry, and rows excluding the current cover are left out.
+                Dim Mens_UV_row() As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_IN_UVMENRow = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_IN_UVMEN.Select("ALBM_NM LIKE '" & Cat_col & "' AND (SZ_NM LIKE '%" & Size_Cher & "%' OR SZ_NM = ',0,') AND (TXTR_NM LIKE '%" & MenTxt & "%' OR TXTR_NM =',0,') AND (CVR_NM LIKE '%," & HyousiNm & ",%' OR CVR_NM = ',0,' OR CVR_NM LIKE '%!%') AND NOT (CVR_NM LIKE '%,!" & HyousiNm & ",%')", SortPater)
                 If 0 < Mens_UV_row.Length Then
                     ComboBox9.Visible = True
                     lbl_ALBUM_AL_IN_UVMEN.Visible = True
@@ -268,7 +268,7 @@ Partial Public Class frmMain
     Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox9.SelectedIndexChanged
         'アルバム内面UV必須項目
         Dim Cat_col As String = ComboBox6.Text
-        Cat_col = "," + Cat_col + ","
+        If Cat_col <> "" Then Cat_col = "," + Cat_col + ","
         '20130228 modeify sizehanndou COMBOBOX7　選択法変更
         Dim Sizecher As String = ComboBox7.Text
         Dim SizeLike As String = GetSizeCher(Sizecher)
