@@ -185,7 +185,7 @@ Partial Public Class frmMain
                                             ' "P" is removed, this line throws. The Catch below
                                             ' logs it and the list keeps the entries added so far.
                                             Dim Pager_NM_hyouji As String = CStr(Integer.Parse(tempA(i_pager))) + "P"
-                                            ComboBox8.Items.Add(Pager_NM_hyouji)
+                                            If Not CheckSameItem(ComboBox8, Pager_NM_hyouji) Then ComboBox8.Items.Add(Pager_NM_hyouji)
                                         Next
 
 
@@ -377,7 +377,7 @@ Partial Public Class frmMain
                             ' by the current cover name, so "!" marks a cover the entry is not
                             ' offered for. The duplicate check runs first, so a later row with the
                             ' same TXTR_NM that is not excluded can still add the name.
-                            If V_IN_MEN.Contains(",!" & Hyoushi_nameComboBox.Text) Then
+                            If V_IN_MEN.Contains(",!" & Hyoushi_nameComboBox.Text & ",") Then
                             Else
                                 mensituComboBox.Items.Add(RetIN_MEN(i_IN_MEN).TXTR_NM)
                             End If
@@ -646,7 +646,7 @@ Partial Public Class frmMain
 
         Try
 
-            If Album_Name <> "" And Album_Size <> "" And Hyoushi_name <> "" Then
+            If Album_Name <> "" And Album_Size <> "" And Hyoushi_nameComboBox.Text <> "" Then
 
                 Dim ArryCol() As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_COLRow
 
@@ -867,7 +867,7 @@ Partial Public Class frmMain
                                 ' This follows the same exclusion rule as the inner-paper list: an
                                 ' option whose CVR_NM contains ",!" and the current cover name
                                 ' gets no check box.
-                                If hyoushi_chek.Contains(",!" & Hyoushi_nameComboBox.Text) Then
+                                If hyoushi_chek.Contains(",!" & Hyoushi_nameComboBox.Text & ",") Then
 
                                 Else
                                     ' HiduriCount advances only for options that are added, so the
@@ -900,15 +900,15 @@ Partial Public Class frmMain
                                 Old_Chek_Name = Old_Chek(j6).t_name
                                 Old_Chek_code = Old_Chek(j6).t_code
 
-                                If Old_Chek_Name <> "" Then
+                                If Old_Chek_Name <> "" And HiduriCount > 0 Then
 
-                                    If optCheck(kensu).Text = Old_Chek_Name Then
+                                    If optCheck(HiduriCount - 1).Text = Old_Chek_Name Then
 
 
-                                        optCheck(kensu).Checked = True
+                                        optCheck(HiduriCount - 1).Checked = True
 
-                                        optNameTxt(kensu).Text = Old_Chek_Name
-                                        optCodeTxt(kensu).Text = Old_Chek_code
+                                        optNameTxt(HiduriCount - 1).Text = Old_Chek_Name
+                                        optCodeTxt(HiduriCount - 1).Text = Old_Chek_code
                                         Exit For
                                     End If
 
