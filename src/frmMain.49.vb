@@ -228,7 +228,7 @@ Partial Public Class frmMain
                             If CheckFlg = False Then
                                 ' If CVR_NM is ",!Leather," and the selected cover is "Leather",
                                 ' the option is left hidden. For the cover "Cloth" it is shown.
-                                If COVER.Contains(",!" & Hyoushi_nameComboBox.Text) <> True Then
+                                If COVER.Contains(",!" & Hyoushi_nameComboBox.Text & ",") <> True Then
                                     optCheck(Iint).Visible = True
                                     optCheck(Iint).Text = Dr(Icnt02).ALBM_OPTION_NM
                                     Iint = Iint + 1
@@ -243,10 +243,10 @@ Partial Public Class frmMain
                                 Optcode = Old_Chek(Icnt03).t_code
                                 ' Optname <> "" skips empty snapshot slots. A matching name is
                                 ' checked again and its earlier name and code are put back.
-                                If Optname <> "" AndAlso optCheck(Icnt02).Text = Optname Then
-                                    optCheck(Icnt02).Checked = True
-                                    optNameTxt(Icnt02).Text = Optname
-                                    optCodeTxt(Icnt02).Text = Optcode
+                                If Optname <> "" AndAlso Iint > 0 AndAlso optCheck(Iint - 1).Text = Optname Then
+                                    optCheck(Iint - 1).Checked = True
+                                    optNameTxt(Iint - 1).Text = Optname
+                                    optCodeTxt(Iint - 1).Text = Optcode
                                     Exit For
                                 End If
                             Next
