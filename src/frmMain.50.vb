@@ -111,6 +111,8 @@ Partial Public Class frmMain
 
                lbl_ALBUM_AL_BASE_COL.Visible = False
                ComboBox2.Visible = False
+               ComboBox2.Items.Clear()
+               ComboBox2.Text = ""
                ' With no base-paper colour for the album, its code is cleared so no old code stays
                ' behind.
                txt_ALBUM_AL_BASE_COL_CODE.Text = ""
@@ -277,11 +279,13 @@ Partial Public Class frmMain
                      ' Rows whose CVR_NM holds ",!" followed by the current cover name get past
                      ' the CVR_NM LIKE '%!%' clause of the filter and are dropped here. For
                      ' example, CVR_NM ",!Linen," hides the option when the cover is "Linen".
-                     If cvr_name.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                     Dim shown As Integer = -1
+                     If cvr_name.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False And MyFlg = False And f < 12 Then
                         ' f is the next free checkbox, so shown options fill the checkboxes from 0
                         ' without gaps.
                         optCheck(f).Visible = True
                         optCheck(f).Text = OptSelect(i).ALBM_OPTION_NM
+                        shown = f
                         f = f + 1
                      End If
 
@@ -295,11 +299,11 @@ Partial Public Class frmMain
                         Old_name = ""
                         Old_name = Old_Chek(j).t_name
                         Old_Codename = Old_Chek(j).t_code
-                        If Old_name <> "" Then
-                           If optCheck(i).Text = Old_name Then
-                              optCheck(i).Checked = True
-                              optNameTxt(i).Text = Old_name
-                              optCodeTxt(i).Text = Old_Codename
+                        If Old_name <> "" And shown >= 0 Then
+                           If optCheck(shown).Text = Old_name Then
+                              optCheck(shown).Checked = True
+                              optNameTxt(shown).Text = Old_name
+                              optCodeTxt(shown).Text = Old_Codename
                               Exit For
                            End If
                         End If
@@ -439,7 +443,7 @@ Partial Public Class frmMain
                         " AND (PG_NM LIKE '%" & Dothou & "%' OR PG_NM = ',0,')" & _
                         " AND (CVR_NM LIKE '%" & hyoushi & "%' OR CVR_NM = ',0,' OR CVR_NM LIKE '%!%')" & _
                         " AND (LMNT_NM LIKE '%" & naiti_clr & "%' OR LMNT_NM = ',0,')" & _
-                        " AND (DODAISI_COL LIKE '" & opt_cell & "' OR DODAISI_COL = ',0,') AND ALBM_OPTION_NM = '" & opt_check_nm & "'"
+                        " AND (DODAISI_COL LIKE '%" & opt_cell & "%' OR DODAISI_COL = ',0,') AND ALBM_OPTION_NM = '" & opt_check_nm & "'"
 
                ' No sort order is given, so serect(0) is the first match in table order, not the
                ' highest ID.
@@ -449,7 +453,7 @@ Partial Public Class frmMain
                   Dim hyou_mei As String = serect(0).CVR_NM
                   ' When the first match is excluded for this cover, the slot keeps whatever it
                   ' held before.
-                  If hyou_mei.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                  If hyou_mei.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                      optNameTxt(index_num).Text = serect(0).ALBM_OPTION_NM
                      optCodeTxt(index_num).Text = serect(0).ALBM_OPTION_CD
                   End If
@@ -600,14 +604,14 @@ Partial Public Class frmMain
                         " AND (PG_NM LIKE '%" & Dothou & "%' OR PG_NM = ',0,')" & _
                         " AND (CVR_NM LIKE '%" & hyoushi & "%' OR CVR_NM = ',0,' OR CVR_NM LIKE '%!%')" & _
                         " AND (LMNT_NM LIKE '%" & naiti_clr & "%' OR LMNT_NM = ',0,')" & _
-                        " AND (DODAISI_COL LIKE '" & opt_cell & "' OR DODAISI_COL = ',0,') AND ALBM_OPTION_NM = '" & opt_check_nm & "'"
+                        " AND (DODAISI_COL LIKE '%," & opt_cell & ",%' OR DODAISI_COL = ',0,') AND ALBM_OPTION_NM = '" & opt_check_nm & "'"
 
                'cd追記
                serect = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_OPT.Select(kome)
                If serect.Length > 0 Then
                   'shete名が超の後でも、表紙表名に！がないか確認
                   Dim hyou_mei As String = serect(0).CVR_NM
-                  If hyou_mei.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                  If hyou_mei.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                      optNameTxt(index_num).Text = serect(0).ALBM_OPTION_NM
                      optCodeTxt(index_num).Text = serect(0).ALBM_OPTION_CD
                   End If
