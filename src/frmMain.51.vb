@@ -54,7 +54,7 @@ Partial Public Class frmMain
         ' Catalogue columns hold comma-wrapped lists such as ",A,B,". Wrapping the choice as ",A,"
         ' makes LIKE '%,A,%' match whole entries only, so "A" does not match ",AB,". Size, page,
         ' cover, paper and laminate are wrapped the same way below.
-        s_Name = "," & s_Name & ","
+        If s_Name <> "" Then s_Name = "," & s_Name & ","
         Try
             If s_Name <> "" Then
                 'ALBUM_DBDataSet.DATA_ALBUM_AL_SIZEとバインドさせる
@@ -133,8 +133,6 @@ Partial Public Class frmMain
                             str_pg_nm(iiCnt) = s_PG_NM
                         Next
 
-                        ' Rows are not checked for duplicates in this branch, so a repeated page
-                        ' name appears twice.
                         Array.Sort(str_pg_nm)
 
                         For iiCnt = 0 To str_pg_nm.Length - 1
@@ -143,7 +141,7 @@ Partial Public Class frmMain
                             ' with other non-digit text throws here, and the list stops at that
                             ' point.
                             s_add_page = Integer.Parse(str_pg_nm(iiCnt)) & "P"
-                            ComboBox8.Items.Add(s_add_page)
+                            If CheckSameItem(ComboBox8, s_add_page) = False Then ComboBox8.Items.Add(s_add_page)
 
                         Next
 
@@ -228,6 +226,7 @@ Partial Public Class frmMain
                 Else
                     lbl_ALBUM_AL_BASE_COL.Visible = False
                     ComboBox2.Visible = False
+                    ComboBox2.Text = ""
                     txt_ALBUM_AL_BASE_COL_CODE.Text = ""
                 End If
             End If
@@ -382,7 +381,7 @@ Partial Public Class frmMain
                         If CheckSameItem(mensituComboBox, MENRow(ii).TXTR_NM) = False Then
                             ' Skips rows that exclude the chosen cover with ",!" followed by its
                             ' name.
-                            If s_cvr_disp.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If s_cvr_disp.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 mensituComboBox.Items.Add(MENRow(ii).TXTR_NM)
                             End If
                         End If
@@ -435,7 +434,7 @@ Partial Public Class frmMain
                     For ii = 0 To UVMENRow.Length - 1
                         s_cvr_disp = UVMENRow(ii).CVR_NM
                         If CheckSameItem(ComboBox9, UVMENRow(ii).LMNT_NM) = False Then
-                            If s_cvr_disp.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If s_cvr_disp.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 ComboBox9.Items.Add(UVMENRow(ii).LMNT_NM)
                             End If
                         End If
@@ -701,7 +700,7 @@ Partial Public Class frmMain
                 Dim TEMPRow() As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_TEMPRow
                 TEMPRow = CType(ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_TEMP.Select("(ALBM_NM LIKE '%" & s_Name & "%'" & _
                                              " OR ALBM_NM = ',0,') AND (SZ_NM LIKE '%" & s_SIZE & "%' OR SZ_NM = ',0,')" & _
-                                             " AND (CVR_NM LIKE '%" & s_MEN_COL & "%' OR CVR_NM = ',0,')", "ID DESC"), _
+                                             " AND (CVR_NM LIKE '%" & s_MIZI_COL & "%' OR CVR_NM = ',0,')", "ID DESC"), _
                                                ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_TEMPRow())
 
                 If TEMPRow.Length > 0 Then
@@ -804,7 +803,7 @@ Partial Public Class frmMain
 
                             ' Options excluded for the chosen cover with ",!" followed by its name
                             ' get no checkbox. ii counts only the checkboxes actually shown.
-                            If CVR_WK.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If chk_chek = False AndAlso CVR_WK.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 optCheck(ii).Visible = True
                                 optCheck(ii).Text = OPTRow(iiCh_Opt).ALBM_OPTION_NM
                                 ii = ii + 1
@@ -820,12 +819,12 @@ Partial Public Class frmMain
 
                                 s_SML_NM = Old_Chek(iiOld).t_name
                                 s_SML_CD = Old_Chek(iiOld).t_code
-                                If s_SML_NM <> "" AndAlso optCheck(iiCh_Opt).Text = s_SML_NM Then
+                                If s_SML_NM <> "" AndAlso ii > 0 AndAlso optCheck(ii - 1).Text = s_SML_NM Then
 
-                                    optCheck(iiCh_Opt).Checked = True
+                                    optCheck(ii - 1).Checked = True
 
-                                    optNameTxt(iiCh_Opt).Text = s_SML_NM
-                                    optCodeTxt(iiCh_Opt).Text = s_SML_CD
+                                    optNameTxt(ii - 1).Text = s_SML_NM
+                                    optCodeTxt(ii - 1).Text = s_SML_CD
 
                                     Exit For
                                 End If
@@ -846,8 +845,8 @@ Partial Public Class frmMain
             lstInfo.Items.Add(ex.Message)
         End Try
 
-        ' Runs last and decides the final quantity control. TYPE "" or "1" shows ComboBox4, "2"
-        ' shows TextBox13, and anything else shows ComboBox4; TextBox13 always ends at "0". Label
+        ' Runs last and decides the final quantity control. TYPE "" shows ComboBox4, "1" shows
+        ' TextBox13 at "1", "2" shows TextBox13 at "0", "3" hides both, and anything else shows ComboBox4. Label
         ' visibility is not set here, so for TYPE "3" the labels stay hidden from the first pass.
         Try
             If s_Name_Ord <> "" Then
@@ -859,8 +858,16 @@ Partial Public Class frmMain
                 s_CH_Name = "ALBM_NM = '" & s_Name_Ord & "'"
                 CH_ORDER_NUMRow = CType(ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ORDER_NUM.Select(s_CH_Name), ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ORDER_NUMRow())
                 If CH_ORDER_NUMRow.Length > 0 Then
-                    If CH_ORDER_NUMRow(0).TYPE = "1" Or CH_ORDER_NUMRow(0).TYPE = "" Then
+                    If CH_ORDER_NUMRow(0).TYPE = "" Then
                         ComboBox4.Visible = True
+                        TextBox13.Text = "0"
+                        TextBox13.Visible = False
+                    ElseIf CH_ORDER_NUMRow(0).TYPE = "1" Then
+                        ComboBox4.Visible = False
+                        TextBox13.Text = "1"
+                        TextBox13.Visible = True
+                    ElseIf CH_ORDER_NUMRow(0).TYPE = "3" Then
+                        ComboBox4.Visible = False
                         TextBox13.Text = "0"
                         TextBox13.Visible = False
                     ElseIf CH_ORDER_NUMRow(0).TYPE = "2" Then
