@@ -105,12 +105,12 @@ Partial Public Class frmMain
             End If
             ' The cover fields are reset to "" when their group is hidden. A value left in a
             ' hidden combo therefore never reaches the order.
-            If grpOption2.Visible = True Then
+            If grpOption1.Visible = True Then
                 c_order_New(add_custumcnt).c_ALBUM_AL_HYOU_COL_CLR_NM = ComboBox15.Text       '表紙名
             Else
                 c_order_New(add_custumcnt).c_ALBUM_AL_HYOU_COL_CLR_NM = ""
             End If
-            If grpOption1.Visible = True Then
+            If grpOption2.Visible = True Then
                 c_order_New(add_custumcnt).c_ALBUM_AL_HYOU_TEMP_TMP_NM = ComboBox1.Text       'カラー布クロス名
             Else
                 c_order_New(add_custumcnt).c_ALBUM_AL_HYOU_TEMP_TMP_NM = ""
