@@ -132,7 +132,7 @@ Partial Public Class frmMain
         ID = ""
         Try
             ' This lookup needs the cover option code found above. When there is none, the ID box
-            ' keeps its previous text.
+            ' is cleared.
             If Not ALBUM_Code = "" And Not txt_DATA_ALBUM_AL_HYOU.Text = "" Then
                 ID = txt_DATA_ALBUM_AL_HYOU.Text
                 ID = "," & ID & ","
@@ -147,6 +147,8 @@ Partial Public Class frmMain
                 Else
                     txt_DATA_ALBUM_AL_HYOU_ID.Text = ""
                 End If
+            Else
+                txt_DATA_ALBUM_AL_HYOU_ID.Text = ""
             End If
         Catch Exp As System.Exception
             lstInfo.Items.Add(Exp.Message)
@@ -394,9 +396,8 @@ Partial Public Class frmMain
                     'オプション項目を表示（オプションチェックボックス）し、表紙のアルバム番号に基づいた値を入れていく
                     Dim ObjCnt As Integer = 0
                     ' optIdx packs the shown boxes from index 0 in query order and skips rows
-                    ' excluded for this cover, so it can lag behind ObjCnt. With more than twelve
-                    ' option rows, optCheck is indexed past 11; the error is caught below, logged
-                    ' to lstInfo, and the remaining rows are not processed.
+                    ' excluded for this cover, so it can lag behind ObjCnt. Only the first twelve
+                    ' shown options get a box; further rows are not shown.
                     Dim optIdx As Integer = 0 'オプションチェックボックスを表示していく時に使う位置
                     For ObjCnt = 0 To drOptionA.Length - 1
                         If drOptionA(ObjCnt).ALBM_OPTION_NM <> "" Then
@@ -417,9 +418,11 @@ Partial Public Class frmMain
                             Next
 
                             '表紙の品名には使用できないアイテムがオプションに指定されていない場合
-                            If hyousiItem.Contains(",!" + Hyoushi_nameComboBox.Text) = False Then
+                            Dim shownIdx As Integer = -1
+                            If existOpName = False And hyousiItem.Contains(",!" + Hyoushi_nameComboBox.Text + ",") = False And optIdx <= 11 Then
                                 optCheck(optIdx).Visible = True
                                 optCheck(optIdx).Text = drOptionA(ObjCnt).ALBM_OPTION_NM
+                                shownIdx = optIdx
                                 optIdx = optIdx + 1
                             End If
 
@@ -431,13 +434,13 @@ Partial Public Class frmMain
                                 temp_name = "" : temp_code = ""
                                 temp_name = Old_Chek(temp_count).t_name
                                 temp_code = Old_Chek(temp_count).t_code
-                                If temp_name <> "" Then
-                                    ' Restoring matches by text on the box at this row's position,
+                                If temp_name <> "" And shownIdx >= 0 Then
+                                    ' Restoring matches by text on the box shown for this row,
                                     ' then puts back the saved name and code.
-                                    If optCheck(ObjCnt).Text = temp_name Then
-                                        optCheck(ObjCnt).Checked = True
-                                        optNameTxt(ObjCnt).Text = temp_name
-                                        optCodeTxt(ObjCnt).Text = temp_code
+                                    If optCheck(shownIdx).Text = temp_name Then
+                                        optCheck(shownIdx).Checked = True
+                                        optNameTxt(shownIdx).Text = temp_name
+                                        optCodeTxt(shownIdx).Text = temp_code
                                         Exit For
                                     End If
                                 End If
