@@ -285,7 +285,7 @@ Partial Public Class frmMain
 
         If checkRes = False Then
             MessageBox.Show("入力内容に不備があります。" & vbNewLine & "再度ご入力お願いいたします。")
-            ComboBox13.Text = "0"
+            TextBox13.Text = "0"
             Exit Sub
         End If
 
