@@ -115,15 +115,14 @@ Partial Public Class frmMain
                             ' Padding to three digits makes the string sort numeric. For example,
                             ' "8P", "120P" and "24P" become "008", "120" and "024", which sort and
                             ' display as 8P, 24P, 120P. A four-digit count such as "1000" stays
-                            ' unpadded and sorts before "120". Unlike the else branch, this path
-                            ' does not drop duplicates.
+                            ' unpadded and sorts before "120".
                             NEPage = NEPage.PadLeft(3, "0"c)
                             arrPageName(i) = NEPage
                         Next
                         Array.Sort(arrPageName)
                         For i = 0 To arrPageName.Length - 1
                             Page_Name1 = Int32.Parse(arrPageName(i)) & "P"
-                            ComboBox8.Items.Add(Page_Name1)
+                            If CheckSameItem(ComboBox8, Page_Name1) = False Then ComboBox8.Items.Add(Page_Name1)
                         Next
                     Else
                         For i = 0 To Search_CSV_DATA_ALBUM_AL_PAGE.Length - 1
@@ -355,7 +354,7 @@ Partial Public Class frmMain
                     For i = 0 To Search_CSV_DATA_ALBUM_AL_IN_MEN.Length - 1
                         Dim CVR_NM As String = Search_CSV_DATA_ALBUM_AL_IN_MEN(i).CVR_NM
                         If CheckSameItem(mensituComboBox, Search_CSV_DATA_ALBUM_AL_IN_MEN(i).TXTR_NM) = False Then
-                            If CVR_NM.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If CVR_NM.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 mensituComboBox.Items.Add(Search_CSV_DATA_ALBUM_AL_IN_MEN(i).TXTR_NM)
                             End If
                         End If
@@ -404,7 +403,7 @@ Partial Public Class frmMain
                     For i = 0 To Search_CSV_DATA_ALBUM_AL_IN_UVMEN.Length - 1
                         Dim CVR_NM As String = Search_CSV_DATA_ALBUM_AL_IN_UVMEN(i).CVR_NM
                         If CheckSameItem(ComboBox9, Search_CSV_DATA_ALBUM_AL_IN_UVMEN(i).LMNT_NM) = False Then
-                            If CVR_NM.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                            If CVR_NM.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                 ComboBox9.Items.Add(Search_CSV_DATA_ALBUM_AL_IN_UVMEN(i).LMNT_NM)
                             End If
                         End If
@@ -510,8 +509,7 @@ Partial Public Class frmMain
 
 
         Try
-            ' When the cover option code is empty, this block is skipped and
-            ' txt_DATA_ALBUM_AL_HYOU_ID keeps its previous value.
+            ' When the cover option code is empty, txt_DATA_ALBUM_AL_HYOU_ID is cleared.
             If Search_Name <> "" And txt_DATA_ALBUM_AL_HYOU.Text <> "" Then
                 OptCode_Hyou1_Name = txt_DATA_ALBUM_AL_HYOU.Text
 
@@ -523,6 +521,8 @@ Partial Public Class frmMain
                     txt_DATA_ALBUM_AL_HYOU_ID.Text = ""
                 End If
 
+            Else
+                txt_DATA_ALBUM_AL_HYOU_ID.Text = ""
             End If
         Catch ex As Exception
             Me.lstInfo.Items.Add(ex.Message)
@@ -629,7 +629,7 @@ Partial Public Class frmMain
         Try
             If Search_Name <> "" And Sapline <> "" Then
 
-                Search_CSV_DATA_ALBUM_AL_HYOU_TEMP = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_TEMP.Select("(ALBM_NM LIKE '%" & Search_Name & "%' OR ALBM_NM = ',0,') AND (SZ_NM LIKE '%" & Sapline & "%' OR SZ_NM = ',0,') AND (CVR_NM LIKE '%" & Mensitu_name & "%' OR CVR_NM = ',0,')", "ID DESC")
+                Search_CSV_DATA_ALBUM_AL_HYOU_TEMP = Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_HYOU_TEMP.Select("(ALBM_NM LIKE '%" & Search_Name & "%' OR ALBM_NM = ',0,') AND (SZ_NM LIKE '%" & Sapline & "%' OR SZ_NM = ',0,') AND (CVR_NM LIKE '%" & Hyou_Col & "%' OR CVR_NM = ',0,')", "ID DESC")
 
 
                 If Search_CSV_DATA_ALBUM_AL_HYOU_TEMP.Length > 0 Then
@@ -722,7 +722,7 @@ Partial Public Class frmMain
                             If No_Name = False Then
                                 ' The same ",!cover" exclusion as the paper list: the option stays
                                 ' hidden for the excluded cover.
-                                If Old_CVR_NM.Contains(",!" & Hyoushi_nameComboBox.Text) = False Then
+                                If Old_CVR_NM.Contains(",!" & Hyoushi_nameComboBox.Text & ",") = False Then
                                     optCheck(Opt_No).Visible = True
                                     optCheck(Opt_No).Text = Search_CSV_DATA_ALBUM_AL_OPT(j).ALBM_OPTION_NM
                                     Opt_No = Opt_No + 1
@@ -739,12 +739,12 @@ Partial Public Class frmMain
                                 Old_Code = Old_Chek(ii).t_code
 
                                 If Old_name <> "" Then
-                                    ' This check reads slot j, which is the index of the current
-                                    ' table row, not Opt_No.
-                                    If optCheck(j).Text = Old_name Then
-                                        optCheck(j).Checked = True
-                                        optNameTxt(j).Text = Old_name
-                                        optCodeTxt(j).Text = Old_Code
+                                    ' This check reads the slot most recently handed out,
+                                    ' Opt_No - 1.
+                                    If Opt_No > 0 AndAlso optCheck(Opt_No - 1).Text = Old_name Then
+                                        optCheck(Opt_No - 1).Checked = True
+                                        optNameTxt(Opt_No - 1).Text = Old_name
+                                        optCodeTxt(Opt_No - 1).Text = Old_Code
                                         Exit For
                                     End If
 
@@ -766,8 +766,8 @@ Partial Public Class frmMain
         Dim Sss As String
 
         ' This second quantity lookup uses "=" and runs after the first one, so its visibility
-        ' settings win. For example, TYPE "1" ends with ComboBox4 shown and TextBox13 set to "0",
-        ' not "1". Any other TYPE value also falls back to the combo box.
+        ' settings win. For example, TYPE "1" ends with TextBox13 shown and set to "1". Any TYPE
+        ' value other than "", "1" and "2" falls back to the combo box.
         Try
             If Search_Name <> "" Then
 
@@ -777,10 +777,14 @@ Partial Public Class frmMain
 
                 If Search_CSV_DATA_ALBUM_AL_ORDER_NUM.Length > 0 Then
 
-                    If Search_CSV_DATA_ALBUM_AL_ORDER_NUM(0).TYPE = "1" Or Search_CSV_DATA_ALBUM_AL_ORDER_NUM(0).TYPE = "" Then
+                    If Search_CSV_DATA_ALBUM_AL_ORDER_NUM(0).TYPE = "" Then
                         ComboBox4.Visible = True
                         TextBox13.Text = "0"
                         TextBox13.Visible = False
+                    ElseIf Search_CSV_DATA_ALBUM_AL_ORDER_NUM(0).TYPE = "1" Then
+                        ComboBox4.Visible = False
+                        TextBox13.Text = "1"
+                        TextBox13.Visible = True
                     ElseIf Search_CSV_DATA_ALBUM_AL_ORDER_NUM(0).TYPE = "2" Then
                         ComboBox4.Visible = False
                         TextBox13.Text = "0"
