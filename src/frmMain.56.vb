@@ -110,10 +110,12 @@ Partial Public Class frmMain
             IO.File.Copy(custum_xml, custum_xml_backup, True)
         Catch ex As Exception
             ' On any failure the form closes. The presets are restored only when a backup exists.
-            ' Otherwise the possibly partial file stays as written.
+            ' Otherwise a message is shown and the possibly partial file stays as written.
             If File.Exists(custum_xml_backup) Then
                 MessageBox.Show("カスタム設定の書き込みに失敗しました。起動時のバックアップファイルを読み込みます。")
                 File.Copy(custum_xml_backup, custum_xml, True)
+            Else
+                MessageBox.Show("カスタム設定の書き込みに失敗しました。" & vbNewLine & ex.Message)
             End If
             xmlStream.Close()
             Me.Close()
