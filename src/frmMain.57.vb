@@ -734,8 +734,11 @@ Partial Public Class frmMain
         ' FileMode.Create replaces any existing settings file, so every field must be set on st
         ' before this point. The file holds only what this call writes.
         Dim fs As FileStream = New FileStream(SetXMLFile, FileMode.Create)
-        serializer.Serialize(fs, st)
-        fs.Close()
+        Try
+            serializer.Serialize(fs, st)
+        Finally
+            fs.Close()
+        End Try
 
     End Sub
     ''' <summary>
