@@ -8,7 +8,7 @@ Partial Public Class frmMain
     ''' Loads custom.xml, first as CustumClass() and, on any failure, as CustumClass_New(). When
     ''' every record has a name, the file is copied to the backup folder. A blank name opens
     ''' frmCustomSetEdit instead. When both reads fail, the user is told and the file is deleted
-    ''' unless a blank name was already found.
+    ''' unless a blank name was already found or the first read parsed the file.
     ''' </summary>
     Public Sub resd_custumsetting()
 
@@ -45,6 +45,7 @@ Partial Public Class frmMain
         ComboBox13.Items.Clear()
 
         Dim ErrorCustum As Boolean = False 'カスタムアルバム名がない場合に一時的に作成(カスタム設定画面がその後呼ばれる)
+        Dim firstReadDone As Boolean = False
 
         NewCustum_Use = False
 
@@ -63,6 +64,7 @@ Partial Public Class frmMain
                 ' Any exception thrown anywhere in this Try, not only a format mismatch, drops
                 ' into the bare Catch and retries the file as CustumClass_New().
                 customs = CType(serializer.Deserialize(fs), CustumClass())
+                firstReadDone = True
                 fs.Close()
                 fs.Dispose()
 
@@ -303,7 +305,7 @@ Partial Public Class frmMain
                             c_order_New(count).c_ALBUM_AL_BOX_COL_BOX_OPTION = ""
                         End If
 
-                        c_order(count).c_metalic = CType(custum.cutum_metalic, Boolean)
+                        c_order(count).c_metalic = (custum.cutum_metalic <> "" AndAlso CType(custum.cutum_metalic, Boolean))
                         c_order(count).c_metalic_code = custum.cutum_metalic_code
                         If custum.cutum_metalic <> "False" And custum.cutum_metalic <> "" Then
                             c_order_New(count).c_ALBUM_AL_OPT_ALBM_OPTION_NM_1 = "メタリックペーパー使用"
@@ -475,7 +477,11 @@ Partial Public Class frmMain
                     fs2 = New FileStream(custum_xml, FileMode.Open)
                     Dim serializer_new As XmlSerializer = New XmlSerializer(GetType(CustumClass_New()))
                     Dim customs_new() As CustumClass_New
-                    customs_new = CType(serializer_new.Deserialize(fs2), CustumClass_New())
+                    Try
+                        customs_new = CType(serializer_new.Deserialize(fs2), CustumClass_New())
+                    Finally
+                        fs2.Close()
+                    End Try
 
                     Dim Newcount As Integer = 0
 
@@ -499,7 +505,7 @@ Partial Public Class frmMain
                             If (c_order_New(Newcount).c_abmName <> "") Then
                                 ComboBox13.Items.Add(c_order_New(Newcount).c_abmName)
                             Else
-                                ComboBox13.Items.Add(custum_new.cutum_abmName)
+                                ComboBox13.Items.Add(custum_new.cutum_ALBUM_AL_ALBUM_ALBM_NM)
                                 MessageBox.Show("カスタムアルバム名が記入されていません。再度設定をお願いします。")
                                 c_order_New(Newcount).c_abmName = "errName"
                                 ErrorCustum = True
@@ -608,7 +614,7 @@ Partial Public Class frmMain
 
                         ''カスタムアルバム設定ボタン
                         add_custumcnt = Newcount
-                        ' fs2 is closed here, before File.Copy below reads the same file.
+                        ' fs2 was already closed after the read; closing again does not throw.
                         fs2.Close()
                         If (add_custumcnt > 0) Then
                             お客様専用商品名で表示ToolStripMenuItem.Enabled = True
@@ -633,10 +639,10 @@ Partial Public Class frmMain
                 Catch
                     ''指定されたファイルが無い or ファイルの中身が空の場合, こちらに入ってきます.
                     MessageBox.Show("カスタム設定の読み込みに失敗しました。再度設定をお願いします。")
-                    ' When a blank name was found, the file is kept so the user's entries are not
-                    ' lost. Otherwise the unreadable file is deleted so the next start takes the
-                    ' missing-file branch.
-                    If ErrorCustum = False Then
+                    ' When a blank name was found or the first read parsed the file, the file is
+                    ' kept so the user's entries are not lost. Otherwise the unreadable file is
+                    ' deleted so the next start takes the missing-file branch.
+                    If ErrorCustum = False And firstReadDone = False Then
                         If File.Exists(custum_xml) Then
                             File.Delete(custum_xml)
                         End If
