@@ -13,6 +13,7 @@ Public Class frmPhotoRunOrdervb
     Private codecs As RasterCodecs
     Private selectFname As String = ""
     Private DragPath As String = ""
+    Private loadingForm As Boolean = False
 
     Private Sub RadioButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.Click
         If RadioButton3.Checked Then
@@ -81,16 +82,18 @@ Public Class frmPhotoRunOrdervb
             Me.pnlCaption.Width = 392
             Me.pnlCaption.Height = 96
 
-            If System.IO.Directory.Exists(PR_SOUCE) = True Then
-                Call frmMain.DeleteDirectory(PR_SOUCE)
+            If Not loadingForm Then
+                If System.IO.Directory.Exists(PR_SOUCE) = True Then
+                    Call frmMain.DeleteDirectory(PR_SOUCE)
+                End If
+                Me.ListBox1.Items.Clear()
+                Me.RasterThumbnailBrowser1.Items.Clear()
+                Me.ToolStripProgressBar1.Value = 0
+                sendPhotoRun = False
+                MakePhotoRunData = False
+                PR_Move = ""
+                PR_SOUCE = ""
             End If
-            Me.ListBox1.Items.Clear()
-            Me.RasterThumbnailBrowser1.Items.Clear()
-            Me.ToolStripProgressBar1.Value = 0
-            sendPhotoRun = False
-            MakePhotoRunData = False
-            PR_Move = ""
-            PR_SOUCE = ""
 
             ' The alert is shown modally every time this option becomes checked.
             Dim dlg As New frmPRalert
@@ -101,19 +104,22 @@ Public Class frmPhotoRunOrdervb
     Private Sub frmPhotoRunOrdervb_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Thumbnails are cleared before Shutdown, which pairs with the Startup in Load.
         Me.RasterThumbnailBrowser1.Items.Clear()
+        codecs.Dispose()
+        RasterThumbnailBrowser1.Codecs.Dispose()
         RasterCodecs.Shutdown()
     End Sub
 
     Private Sub frmPhotoRunOrdervb_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        loadingForm = True
         If CheckGoodsName <> "" Then
 
             Select Case CheckGoodsName
 
                 Case "ポストカード"
                     ' Setting Checked here runs RadioButton2_CheckedChanged before the form is
-                    ' shown. That handler deletes the PR_SOUCE folder, resets the stored choice
-                    ' and shows frmPRalert. The lines after it then override the window size it
+                    ' shown. While loading, that handler keeps the stored choice and shows
+                    ' frmPRalert. The lines after it then override the window size it
                     ' set.
                     Me.RadioButton2.Checked = True
                     ' A title height of 35 clips the three radio buttons (at y 34 and below), so
@@ -181,6 +187,7 @@ Public Class frmPhotoRunOrdervb
                     Me.pnlTitle.Height = 112
             End Select
         End If
+        loadingForm = False
 
         ' The caption tells whether the button cancels an existing order or only closes the form.
         If sendPhotoRun Or MakePhotoRunData_Orignal Then
@@ -315,7 +322,7 @@ Public Class frmPhotoRunOrdervb
             ' listed.
             If (attr And System.IO.FileAttributes.Directory) = System.IO.FileAttributes.Directory Then
                 MessageBox.Show("ドロップ出来るのはファイルのみです。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
-                Exit Sub
+                Exit For
             End If
             Dim Ext2 As String = ""
             Ext2 = System.IO.Path.GetExtension(dobletmp)
@@ -324,7 +331,7 @@ Public Class frmPhotoRunOrdervb
             ' list.
             If Ext2 <> ".jpg" And Ext2 <> ".jpeg" And Ext2 <> ".tif" And Ext2 <> ".tiff" And Ext2 <> ".psd" And Ext2 <> ".png" Then
                 MessageBox.Show("処理できない種類のファイルが有ります。ファイル名 : " & System.IO.Path.GetFileName(dobletmp), "注意", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
-                Exit Sub
+                Exit For
             End If
 
             If Me.ListBox1.Items.Count = 0 Then
@@ -612,11 +619,14 @@ Public Class frmPhotoRunOrdervb
                         Me.RasterImageViewer1.Image = stamp
                     End If
                 Catch ex As Exception
-                    Dim original As RasterImage = codecs.Load(Me.TextBox1.Text)
-                    Me.RasterImageViewer1.Image = original
+                    Try
+                        Dim original As RasterImage = codecs.Load(Me.TextBox1.Text)
+                        Me.RasterImageViewer1.Image = original
+                    Catch ex2 As Exception
+                    End Try
+                Finally
                     RasterCodecs.Shutdown()
                 End Try
-                RasterCodecs.Shutdown()
             End If
         End If
 
@@ -639,11 +649,14 @@ Public Class frmPhotoRunOrdervb
                         Me.RasterImageViewer1.Image = stamp
                     End If
                 Catch ex As Exception
-                    Dim original As RasterImage = codecs.Load(Me.TextBox3.Text)
-                    Me.RasterImageViewer1.Image = original
+                    Try
+                        Dim original As RasterImage = codecs.Load(Me.TextBox3.Text)
+                        Me.RasterImageViewer1.Image = original
+                    Catch ex2 As Exception
+                    End Try
+                Finally
                     RasterCodecs.Shutdown()
                 End Try
-                RasterCodecs.Shutdown()
             End If
         End If
 
@@ -798,7 +811,11 @@ Public Class frmPhotoRunOrdervb
             If dl = DialogResult.No Then
                 Exit Sub
             ElseIf dl = DialogResult.Yes Then
-                Me.ListBox1.Items.Remove(selectFname)
+                For I As Integer = Me.ListBox1.Items.Count - 1 To 0 Step -1
+                    If System.IO.Path.GetFileName(CType(Me.ListBox1.Items(I), String)) = System.IO.Path.GetFileName(selectFname) Then
+                        Me.ListBox1.Items.RemoveAt(I)
+                    End If
+                Next
                 Me.ListBox1.Refresh()
                 ' This deletes the copy in the work folder. The thumbnails come from PR_SOUCE, so
                 ' the dropped original is never touched.

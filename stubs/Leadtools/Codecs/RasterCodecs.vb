@@ -9,6 +9,7 @@ Namespace Leadtools.Codecs
 
     ''' <summary>Reads and writes image files.</summary>
     Public Class RasterCodecs
+        Implements IDisposable
 
         Private Shared _startCount As Integer
         Private ReadOnly _options As New CodecsOptions()
@@ -24,6 +25,10 @@ Namespace Leadtools.Codecs
         End Sub
 
         Public Sub New()
+        End Sub
+
+        ' The stand-in holds no engine resources, so there is nothing to release.
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         Public ReadOnly Property Options As CodecsOptions
