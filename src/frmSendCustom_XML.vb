@@ -52,10 +52,11 @@ Public Class frmSendCustom_XML
                         '　オブジェクトの型を指定する
                         Dim serial As New XmlSerializer(GetType(EditCustomClass()))
                         ' 読み込むＸＭＬファイルを開く
-                        Dim sr As New StreamReader(EditCustom_XML, New UTF8Encoding(False))
-                        '　ＸＭＬファイルから読み込み、逆ｼﾘｱﾙ化する
-                        Dim List() As EditCustomClass = DirectCast(serial.Deserialize(sr), EditCustomClass())
-                        sr.Close()
+                        Dim List() As EditCustomClass
+                        Using sr As New StreamReader(EditCustom_XML, New UTF8Encoding(False))
+                            '　ＸＭＬファイルから読み込み、逆ｼﾘｱﾙ化する
+                            List = DirectCast(serial.Deserialize(sr), EditCustomClass())
+                        End Using
 
                         'まず必要データのカウント
                         Dim DataCnt As Integer = 0
@@ -296,7 +297,7 @@ Public Class frmSendCustom_XML
                 hozonIP = ""
                 Try
 
-                    hozonIP = CStr(DataGridView1.Item(3, row.Index).Value) 'GlobalIP
+                    hozonIP = Convert.ToString(DataGridView1.Item(3, row.Index).Value) 'GlobalIP
 
                     hozonIP = hozonIP.Trim
                     ' Rows whose global IP matches one of these three addresses ask for
@@ -453,17 +454,18 @@ Public Class frmSendCustom_XML
             webreq.Timeout = 5000
 
             ' Request に書き込む
-            Dim reqStream As System.IO.Stream = webreq.GetRequestStream()
-            reqStream.Write(postData, 0, postData.Length)
-            reqStream.Close()
+            Using reqStream As System.IO.Stream = webreq.GetRequestStream()
+                reqStream.Write(postData, 0, postData.Length)
+            End Using
             'サーバーからの応答を受信するためのWebResponseオブジェクトの作成
-            Dim webres As System.Net.WebResponse = webreq.GetResponse()
-            '応答データを受信するためのストリームを取得
-            Dim resStream As System.IO.Stream = webres.GetResponseStream()
-            '文字コードを指定して受信
-            Dim re As System.IO.StreamReader = New System.IO.StreamReader(resStream, enc)
-            UserCustomXML = re.ReadToEnd()
-            re.Close()
+            Using webres As System.Net.WebResponse = webreq.GetResponse()
+                '応答データを受信するためのストリームを取得
+                Dim resStream As System.IO.Stream = webres.GetResponseStream()
+                '文字コードを指定して受信
+                Using re As System.IO.StreamReader = New System.IO.StreamReader(resStream, enc)
+                    UserCustomXML = re.ReadToEnd()
+                End Using
+            End Using
 
         Catch ex As Exception
 
@@ -506,18 +508,19 @@ Public Class frmSendCustom_XML
             webreq.Timeout = 5000
 
             ' Request に書き込む
-            Dim reqStream As System.IO.Stream = webreq.GetRequestStream()
-            reqStream.Write(postData, 0, postData.Length)
-            reqStream.Close()
+            Using reqStream As System.IO.Stream = webreq.GetRequestStream()
+                reqStream.Write(postData, 0, postData.Length)
+            End Using
             'サーバーからの応答を受信するためのWebResponseオブジェクトの作成
-            Dim webres As System.Net.WebResponse = webreq.GetResponse()
-            '応答データを受信するためのストリームを取得
-            Dim resStream As System.IO.Stream = webres.GetResponseStream()
-            '文字コードを指定して受信
-            Dim re As System.IO.StreamReader = New System.IO.StreamReader(resStream, enc)
+            Using webres As System.Net.WebResponse = webreq.GetResponse()
+                '応答データを受信するためのストリームを取得
+                Dim resStream As System.IO.Stream = webres.GetResponseStream()
+                '文字コードを指定して受信
+                Using re As System.IO.StreamReader = New System.IO.StreamReader(resStream, enc)
 
-            ResponceWord = re.ReadToEnd()
-            re.Close()
+                    ResponceWord = re.ReadToEnd()
+                End Using
+            End Using
 
 
         Catch ex As Exception
