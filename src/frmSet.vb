@@ -3,10 +3,13 @@ Imports System.Windows.Forms
 
 Public Class frmSet
 
+	Private prevShowThumb As Boolean
+
     Private Sub frmSet_Load( _
              ByVal sender As System.Object, ByVal e As System.EventArgs) _
              Handles MyBase.Load
 		' The box shows the current showThumb each time the form opens.
+		prevShowThumb = showThumb
 		If showThumb = True Then
 			CheckBox3.Checked = True
 		Else
@@ -15,6 +18,7 @@ Public Class frmSet
     End Sub
 
 	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+		showThumb = prevShowThumb
 		Me.Close()
 	End Sub
 
@@ -34,7 +38,7 @@ Public Class frmSet
 
 
 	''' <summary>
-	''' showThumb changes on each click, so Cancel does not restore the previous value.
+	''' showThumb changes on each click; Cancel restores the value it had when the form opened.
 	''' </summary>
 	Private Sub CheckBox3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox3.Click
 		If CheckBox3.Checked Then
