@@ -3,12 +3,17 @@ Imports System.Windows.Forms
 
 Public Class frmSet_etc
 
+	Private memoErasePrev As Boolean
+	Private memoEraseSaved As Boolean
+
 	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If memoEraseSaved Then deleteMemo_etc = memoErasePrev
+        memoEraseSaved = False
         Me.Close()
     End Sub
 
 	''' <summary>
-	''' Stores the choice but leaves the form open.
+	''' Stores the choice and closes the form.
 	''' </summary>
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If (CheckBox2.Checked = True) Then
@@ -16,6 +21,8 @@ Public Class frmSet_etc
         Else
             deleteMemo_etc = False
         End If
+        memoEraseSaved = False
+        Me.Close()
     End Sub
 
 
@@ -25,9 +32,13 @@ Public Class frmSet_etc
 
 
 	''' <summary>
-	''' The setting changes on each click, so closing with Cancel keeps the new value.
+	''' The setting changes on each click; Cancel restores the earlier value.
 	''' </summary>
 	Private Sub CheckBox2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox2.Click
+		If Not memoEraseSaved Then
+			memoErasePrev = deleteMemo_etc
+			memoEraseSaved = True
+		End If
 		If CheckBox2.Checked Then
 			deleteMemo_etc = True
 		Else
