@@ -156,6 +156,7 @@ Public Class frmoffset
                             strwo.Close()
                         End If
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
 
