@@ -8,9 +8,8 @@ Partial Public Class frmCustomSet
     ''' </summary>
     Private Sub AlertCntrl()  '表示色変更サブルーチン
         Dim Cntr As Integer
-        ' ErrCntr must accept every index from 0 through 19, or this loop fails partway through
-        ' with some boxes already coloured.
-        For Cntr = 0 To 19
+        ' Every slot of ErrCntr is visited, so each failure recorded in it is coloured.
+        For Cntr = 0 To ErrCntr.Length - 1
             ' An empty entry means "no failure in this slot" and is passed over, so a partly
             ' filled list is fine.
             If ErrCntr(Cntr) <> "" Then

@@ -387,8 +387,9 @@ Partial Public Class frmMain
                         End If
 
                         ' The prompt text and the dashed "none" text both count as no laminate and
-                        ' leave the label empty.
+                        ' leave the label and target_laminate empty.
                         If Me.cmbSchool_Option.Text = "ラミネートをお選び下さい" Or Me.cmbSchool_Option.Text = "----------" Then
+                            Me.orderPanel(u).purint_list.target_laminate = ""
                             Me.orderPanel(u).Label16.Text = ""
                         Else
                             Me.orderPanel(u).Label16.Text = Me.cmbSchool_Option.Text

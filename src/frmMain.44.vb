@@ -81,7 +81,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' The error message is shown in lstInfo rather than raised to the caller.
             lstInfo.Items.Add(ex.Message)
-            Return False
+            Return sizeCher
         End Try
 
 
@@ -110,7 +110,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             lstInfo.Items.Add(ex.Message)
-            Return False
+            Return sizename
         End Try
 
 

@@ -566,8 +566,11 @@ Partial Public Class frmMain
             ' 書き込むファイルを開く
             Dim s As New System.IO.FileStream(SetXMLFile,
                                               System.IO.FileMode.Create)
-            ser.Serialize(s, asd)
-            s.Close()
+            Try
+                ser.Serialize(s, asd)
+            Finally
+                s.Close()
+            End Try
         End If
 
         ' The studio list is rewritten only if stsetFile already exists and st_kind has entries.

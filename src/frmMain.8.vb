@@ -660,7 +660,7 @@ Partial Public Class frmMain
 
                                 ComboBox13.Items.Add(c_order_New(sk_cnt).c_abmName)
                             Else
-                                ComboBox13.Items.Add(Info.cutum_abmName)
+                                ComboBox13.Items.Add("")
                                 MessageBox.Show("カスタムアルバム名が記入されていません。再度設定をお願いします。")
 
                                 c_order_New(sk_cnt).c_abmName = "errName"
