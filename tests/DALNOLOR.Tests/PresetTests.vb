@@ -139,6 +139,23 @@ Public Class PresetTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PresetFileDeliveredBesideTheSavedOneTakesItsPlaceAtStart()
+        Dim name = "MINE_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim delivered = "LAB_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim deliveredFile = Path.Combine(AppDir, "db", "new_custum.xml")
+        Ui(Sub()
+               Dim f = StartWithAlbums(True)
+               SavePresetThroughEditor(f, name)
+               CloseMain()
+               File.WriteAllText(deliveredFile, File.ReadAllText(PresetFile).Replace(name, delivered))
+               f = StartWithAlbums(False)
+               Assert.Equal({delivered}, ComboItems(f.ComboBox13))
+               Assert.False(File.Exists(deliveredFile))
+               CloseMain()
+           End Sub)
+    End Sub
+
     ' ---- helpers ----
 
     Private Shared ReadOnly Property PresetFile As String

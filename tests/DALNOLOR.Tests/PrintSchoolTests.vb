@@ -54,6 +54,37 @@ Public Class PrintSchoolTests
     End Sub
 
     <Fact>
+    Public Sub PrintOrderWithoutLaminateReportsNoLaminateOption()
+        Dim code = "911013"
+        Dim src = NewOrderFolder()
+        MakeJpeg(Path.Combine(src, "r1.jpg"), 600, 400)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Ui(Sub()
+               Dim messages As New List(Of String)
+               Dim f = StartAs(code)
+               Try
+                   SelectTab(f, f.TabPage1)
+                   Drop(f, "lstPrntMain_DragEnter", "lstPrntMain_DragDrop1", Path.Combine(src, "r1.jpg"))
+                   ' L判 offers no laminate.
+                   Pick(f.cmbPrntCategry, "デジタルスナップ")
+                   Pick(f.cmbPrntSize, "L判")
+                   Pick(f.cmbPrntSerface, "光沢")
+                   SelectAll(f)
+                   Apply(f.btnPrntOrderOk)
+                   WithDialogs(Answers(messages), Sub() f.btnPrintSend.PerformClick())
+               Finally
+                   CloseMain()
+               End Try
+               Dim zip = UploadedZip(code, started)
+               Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+               Dim report = Text.Encoding.GetEncoding(932).GetString(ReadZip(zip)("PrintReport.txt"))
+               Assert.Contains("UNIT_PRODUCT_CODE=DL,GL" & vbCrLf, report)
+               ' size and surface only
+               Assert.Equal(2, CountOf(report, "UNIT_OPTION_INDEX="))
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PrintSendWithPanelWithoutSizeIsRefusedAndNothingUploaded()
         Dim code = "911012"
         Dim src = NewOrderFolder()

@@ -96,6 +96,45 @@ Public Class ResizeEtcTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ResizeSendTheLabRefusesShowsTheFailureAndNoCompletion()
+        Dim src = NewOrderFolder("rsz_refused")
+        MakeJpeg(Path.Combine(src, "f.jpg"), 600, 400)
+        Dim messages As New List(Of String)
+        Ui(Sub()
+               Dim f = StartAs("913015")
+               ChooseResize(f, src)
+               ' The lab refuses the login.
+               f.Ftp1.Session.Password = "wrong-password"
+               WithDialogs(Answers(messages), Sub() f.btnRszSend.PerformClick())
+               CloseMain()
+           End Sub)
+        Assert.Contains(messages, Function(m) m.Contains("FTPの送信に失敗しました。"))
+        Assert.DoesNotContain(messages, Function(m) m.Contains("送信完了"))
+    End Sub
+
+    <Fact>
+    Public Sub OtherOrderInsideAPrintFolderIsUploaded()
+        Dim code = "914015"
+        Dim src = Path.Combine(NewOrderFolder("print_orders"), "etc_send")
+        Directory.CreateDirectory(src)
+        File.WriteAllText(Path.Combine(src, "memo.txt"), "そのまま")
+        MakeJpeg(Path.Combine(src, "g.jpg"), 640, 480)
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Dim messages As New List(Of String)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               SelectTab(f, f.TabPage2)
+               Drop(f, "lstEtcMain_DragEnter1", "lstEtcMain_DragDrop1", src)
+               WithDialogs(Answers(), Sub() f.btnEtcSend.PerformClick(), messages)
+               CloseMain()
+           End Sub)
+        Dim zip = UploadedZip(code, started)
+        Assert.True(zip IsNot Nothing, "no upload; messages: " & String.Join(" | ", messages))
+        Assert.Contains("memo.txt", ReadZip(zip).Keys)
+        Assert.Contains("g.jpg", ReadZip(zip).Keys)
+    End Sub
+
     ' ---- helpers ----
 
     ''' <summary>

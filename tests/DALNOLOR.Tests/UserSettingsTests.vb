@@ -197,6 +197,11 @@ Public Class UserSettingsTests
                WithDialogs(New Dictionary(Of String, Action(Of Form)) From {{"MessageBoxForm", MessageAnswer(messages)}},
                            Sub() ScanBarcode(f.txtBarcode, "20001X0001235"))
                Assert.True(messages.Any(Function(m) m.Contains("処理できないデータです。")), String.Join("|", messages))
+               ' A single digit leaves nothing once the check digit is cut off.
+               messages.Clear()
+               WithDialogs(New Dictionary(Of String, Action(Of Form)) From {{"MessageBoxForm", MessageAnswer(messages)}},
+                           Sub() ScanBarcode(f.txtBarcode, "5"))
+               Assert.True(messages.Any(Function(m) m.Contains("処理できないデータです。")), String.Join("|", messages))
                Assert.Equal("", f.MFA_TOKRKLabel1.Text)
                CloseMain()
            End Sub)
