@@ -47,7 +47,7 @@ Public Class LaterSendTests
                    DALNOLOR.My.MySettings.Default("FtpPassword") = password
                End Try
                Assert.True(zips.All(Function(z) File.Exists(z)), "a failed send keeps the zips")
-               ' Each send files its log under the second it ended in (yyMMdd_hhmmss_MPut.log.enc).
+               ' Each send files its log under the second it ended in (yyMMdd_HHmmss_MPut.log.enc).
                Threading.Thread.Sleep(1100)
                sendAll()
                Assert.Equal(2, listed)
