@@ -14,7 +14,7 @@ Public Class frmAuthentication
 
     ''' <summary>
     ''' The lab's authentication endpoint; the same address as frmMain.Post_data_authenticate
-    ''' (frmMain.29.vb), and it must follow that address wherever it is configured.
+    ''' (frmMain.ResizeOnly.vb), and it must follow that address wherever it is configured.
     ''' </summary>
     Friend Shared AuthUrl As String = My.Settings.LabWebUrl & "/cgi-bin/WebObjects/LORVARAAuth.woa/wa/Auth"
 

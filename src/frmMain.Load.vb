@@ -63,7 +63,7 @@ Partial Public Class frmMain
         ' The code the lab's records carry: the part before "-", as a studio choice sets it.
         gRealSTcode = If(gStCode, "")
         If gRealSTcode.IndexOf("-") > 0 Then gRealSTcode = gRealSTcode.Substring(0, gRealSTcode.IndexOf("-")).Trim()
-        ' The name display mode as its two menu handlers (frmMain.33.vb) set it, without their preset loading.
+        ' The name display mode as its two menu handlers (frmMain.DbProductMenus.vb) set it, without their preset loading.
         Dim custamMode As Boolean = (gOperationMode = "custam")
         velnovik商品名で表示ToolStripMenuItem.Checked = Not custamMode
         お客様専用商品名で表示ToolStripMenuItem.Checked = custamMode
@@ -102,7 +102,7 @@ Partial Public Class frmMain
             AddHandler optCheck(i).CheckedChanged, AddressOf optCheck_CheckedChanged
             AddHandler optCheck(i).Click, AddressOf optCheck_Click
         Next
-        ' The album list's prompt, which the send checks for (frmMain.39.vb); set once the option
+        ' The album list's prompt, which the send checks for (frmMain.AlbumSend.vb); set once the option
         ' arrays that its TextChanged handler clears exist.
         ComboBox6.Text = "アルバムをお選び下さい"
         AddHandler System.Net.NetworkInformation.NetworkChange.NetworkAvailabilityChanged, AddressOf NetworkChange_NetworkAvailabilityChanged
@@ -168,7 +168,7 @@ Partial Public Class frmMain
             Me.Dbo_CSV_DATA_ALBUM_AL_BOXTableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BOX)
             Me.Dbo_CSV_DATA_ALBUM_AL_BASE_COLTableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_BASE_COL)
             Me.Dbo_CSV_DATA_ALBUM_AL_ALBUM_CODETableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM_CODE)
-            ' The album list as the album download fills it (frmMain.33.vb); Shown restores the last choice.
+            ' The album list as the album download fills it (frmMain.DbProductMenus.vb); Shown restores the last choice.
             For Each r As ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUMRow In Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM.Select("ALBM_NM LIKE '*'", SortPater)
                 If CheckSameItem(ComboBox6, r.ALBM_NM) = False Then ComboBox6.Items.Add(r.ALBM_NM)
             Next

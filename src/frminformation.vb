@@ -10,7 +10,7 @@ Public Class frminformation
 
     ''' <summary>
     ''' The information page; the same address frmMain.ToolStripMenuItem5_Click checks
-    ''' (frmMain.32.vb), and it must follow that address wherever it is configured.
+    ''' (frmMain.IniSetup.vb), and it must follow that address wherever it is configured.
     ''' </summary>
     Friend Shared InfoUrl As String = My.Settings.PhotolabUrl & "soft/albumkun/information/info.html"
 

@@ -161,7 +161,7 @@ Public Module DataFiles
                 IdTable(cn, "tb_cstm_minibook_link", "cstm_id", "minibook_id")
                 IdTable(cn, "tb_cstm_option_link", "cstm_id", "option_id")
                 IdTable(cn, "tb_minibook_option_link", "minibook_id", "option_id")
-                ' names from the fixed list frmMain_Shown puts in CSTM_Tb_albmNameComboBox (frmMain.11.vb)
+                ' names from the fixed list frmMain_Shown puts in CSTM_Tb_albmNameComboBox (frmMain.FormShown.vb)
                 Rows(cn, "tb_cstm", {"name", "code", "code_increase", "code_sample"},
                      {1, "ジュレ", "CS1", "CS1P", "CS1S"}, {2, "プライム", "CS2", Nothing, Nothing})
                 Rows(cn, "tb_page", {"name", "code"},
@@ -294,7 +294,7 @@ Public Module DataFiles
     ''' AL_ALBUM_CODE) comes first, so each section starts at its own marker. Fields that hold
     ''' several values are quoted ("A4,A5"); the loader wraps the leading columns in commas and
     ''' the later list columns are written wrapped already. 0 stands for "any" (a cover's page list
-    ''' PG_NM is "0" or a list such as ",20P,30P,", frmMain.48.vb).
+    ''' PG_NM is "0" or a list such as ",20P,30P,", frmMain.AlbumCoverSelect.vb).
     ''' The text is plain ASCII, so it reads the same as Shift_JIS or as UTF-8.</summary>
     Private ReadOnly AlbumSections As String()() = {
         New String() {"CSV_DATA_ALBUM_MAS_SIZE",

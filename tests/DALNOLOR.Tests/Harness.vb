@@ -12,7 +12,7 @@ Public Module Harness
     Public ReadOnly LabRoot As String = "/tmp/dalnolor-lab"
     Public ReadOnly AppDir As String = Path.GetDirectoryName(GetType(DALNOLOR.frmMain).Assembly.Location)
     Public ReadOnly UploadDir As String = Path.Combine(LabRoot, "ftp/ntordrsw/upload")
-    ''' <summary>The zip password zip_make2 (frmMain.17.vb) writes.</summary>
+    ''' <summary>The zip password zip_make2 (frmMain.ZipMake.vb) writes.</summary>
     Public Const ZipPassword As String = "<ZIP_PASSWORD>"
 
     Private uiThread As Thread
