@@ -307,9 +307,11 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)
-            ' On a failed download the backup is copied back with overwrite, which replaces any
-            ' partial file left by the transfer.
-            File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file, True)
+            ' On a failed download the backup, when there is one, is copied back with overwrite,
+            ' which replaces any partial file left by the transfer.
+            If File.Exists(g_dbPath & "\db\backup_" & g_db_file) Then
+                File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file, True)
+            End If
 
             lstPN2Info.Items.Add(ex.Message)
             Ftp1.Abort()
@@ -458,7 +460,9 @@ Partial Public Class frmMain
             Me.Dbo_CSV_DATA_ALBUM_AL_ALBUM_CODETableAdapter.Fill(Me.ALBUM_DBDataSet.dbo_CSV_DATA_ALBUM_AL_ALBUM_CODE)
 
         Catch ex As Exception
-            File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file, True)
+            If File.Exists(g_dbPath & "\db\backup_" & g_db_file) Then
+                File.Copy(g_dbPath & "\db\backup_" & g_db_file, g_dbPath & "\" & g_db_file, True)
+            End If
 
             lstInfo.Items.Add(ex.Message)
             Ftp1.Abort()

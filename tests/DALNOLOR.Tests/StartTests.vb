@@ -22,4 +22,27 @@ Public Class StartTests
                CloseMain()
            End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PrintDatabaseFetchThatFailsWithNoLocalCopyIsReportedAndARetryBringsTheLabsCopy()
+        Ui(Sub()
+               Dim f = StartAs("1236")
+               Try
+                   Dim db = Path.Combine(AppDir, "db_print_new.mdb")
+                   File.Delete(db)
+                   ' The lab refuses the login; with no local copy there is no backup to put back.
+                   Dim password = f.Ftp1.Session.Password
+                   f.Ftp1.Session.Password = "wrong-password"
+                   Dim messages As New List(Of String)
+                   WithDialogs(New Dictionary(Of String, Action(Of Form)), Sub() f.プリント用データベースを取得ToolStripMenuItem.PerformClick(), messages)
+                   Assert.Equal(1, messages.Count)
+                   Assert.False(File.Exists(db))
+                   f.Ftp1.Session.Password = password
+                   f.プリント用データベースを取得ToolStripMenuItem.PerformClick()
+                   Assert.True(File.Exists(db), "the lab's print database arrived")
+               Finally
+                   CloseMain()
+               End Try
+           End Sub)
+    End Sub
 End Class
