@@ -141,6 +141,13 @@ Partial Public Class frmMain
                 Exit Sub
             End Try
 
+            ' A file failure or a cancel stops FastZip without an exception, and the archive is
+            ' incomplete: the caller reports it through zipErr or canceled.
+            If zipErr Or canceled Then
+                ToolStripProgressBar1.Value = 0
+                Exit Sub
+            End If
+
             ' The bar is set back to 0 once the job is done, even after a full run.
             ToolStripProgressBar1.Value = 0
             Me.Update()
@@ -197,11 +204,10 @@ Partial Public Class frmMain
 
         System.Console.WriteLine("{0}%({1}/{2})", e.PercentComplete, e.Processed, e.Target)
         System.Windows.Forms.Application.DoEvents()
-        ' Only this handler clears the flag after stopping, so a stop seen here is consumed.
-        ' CompletedFile and ProcessDirectory leave it True.
+        ' The flag stays True after stopping, as in CompletedFile and ProcessDirectory, so the
+        ' caller sees the cancel.
         If (canceled = True) Then
             '中断ボタンが押された時
-            canceled = False
             e.ContinueRunning = False '処理を停止
         End If
     End Sub
@@ -246,9 +252,10 @@ Partial Public Class frmMain
         '処理を停止する場合
         lstPN2Info.Items.Add(e.Name)
         lstPN2Info.Items.Add(e.Exception.Message)
-        ' Any single file error stops the whole archive. DirectoryFailure only logs and lets the
-        ' run go on.
+        ' Any single file error stops the whole archive and fails it. DirectoryFailure only logs
+        ' and lets the run go on.
         e.ContinueRunning = False
+        zipErr = True
     End Sub
     'フォルダの処理中にエラー発生時に呼び出される
     Private Sub DirectoryFailure(ByVal sender As [Object], ByVal e As ScanFailureEventArgs)

@@ -135,6 +135,26 @@ Public Class ResizeEtcTests
         Assert.Contains("g.jpg", ReadZip(zip).Keys)
     End Sub
 
+    <Fact>
+    Public Sub OtherOrderWithAFileThatCannotBeReadStopsAtTheZipAndUploadsNothing()
+        Dim code = "914016"
+        Dim src = NewOrderFolder("etc_unreadable")
+        File.WriteAllText(Path.Combine(src, "memo.txt"), "そのまま")
+        ' A link whose file is gone: it is listed with the folder but cannot be read into the archive.
+        Process.Start("ln", "-s /nonexistent/lost.jpg """ & Path.Combine(src, "lost.jpg") & """").WaitForExit()
+        Dim started = DateTime.Now.AddSeconds(-2)
+        Dim messages As New List(Of String)
+        Ui(Sub()
+               Dim f = StartAs(code)
+               SelectTab(f, f.TabPage2)
+               Drop(f, "lstEtcMain_DragEnter1", "lstEtcMain_DragDrop1", src)
+               WithDialogs(Answers(messages), Sub() f.btnEtcSend.PerformClick())
+               WithDialogs(Answers(), Sub() CloseMain())
+           End Sub)
+        Assert.Contains(messages, Function(m) m.Contains("ZIPファイル生成中にエラーが発生しました"))
+        Assert.Null(UploadedZip(code, started))
+    End Sub
+
     ' ---- helpers ----
 
     ''' <summary>
