@@ -161,8 +161,8 @@ Partial Public Class frmMain
         Else
             zzzzz.ALBUM_AL_HYOU_COL_OPTION_CD = ""
         End If
-        If ComboBox15.Text <> "" Then
-            zzzzz.ALBUM_AL_HYOU_TEMP_TMP_NM = ComboBox15.Text.Trim
+        If ComboBox1.Text <> "" Then
+            zzzzz.ALBUM_AL_HYOU_TEMP_TMP_NM = ComboBox1.Text.Trim
         Else
             zzzzz.ALBUM_AL_HYOU_TEMP_TMP_NM = ""
         End If

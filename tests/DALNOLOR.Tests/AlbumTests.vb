@@ -115,6 +115,29 @@ Public Class AlbumTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SavedSettingsHoldTheChosenCoverTemplateAndColourEachInItsOwnEntry()
+        Ui(Sub()
+               Try
+                   Dim f = StartWithAlbums("915004")
+                   Choose(f.ComboBox6, "PHOTOBOOK_S")
+                   Choose(f.Hyoushi_nameComboBox, "HARD_COVER")
+                   Choose(f.ComboBox15, "BLACK")
+                   Choose(f.ComboBox1, "SIMPLE")
+                   ' What frmregister saves before the restart of a passed dedicated-mode registration.
+                   f.set_ini()
+                   Dim st As DALNOLOR.appClass_New
+                   Using fs As New FileStream(Path.Combine(AppDir, "db", "setting.xml"), FileMode.Open)
+                       st = CType(New XmlSerializer(GetType(DALNOLOR.appClass_New)).Deserialize(fs), DALNOLOR.appClass_New)
+                   End Using
+                   Assert.Equal("BLACK", st.ALBUM_AL_HYOU_COL_CLR_NM)
+                   Assert.Equal("SIMPLE", st.ALBUM_AL_HYOU_TEMP_TMP_NM)
+               Finally
+                   CloseIfOpen()
+               End Try
+           End Sub)
+    End Sub
+
     ' ---- helpers ----
 
     ''' <summary>Start, album database fetched by the menu, album tab shown.</summary>
