@@ -236,7 +236,7 @@ Public Class Form7
                                 Try
                                     Ftp1.Rename(G_ftp_dir + "/" + finishFilename, G_ftp_dir + "/" + uploadedFilename)
                                 Catch ex3 As Exception
-
+                                    ftpTransOk = False
                                 End Try
                             End If
                         End Try
