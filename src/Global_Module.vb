@@ -726,8 +726,9 @@ Module Global_Module
     Public g_set_Drv As String
     Public g_set_UseNet As Boolean = True
     Public g_set_Dir As String = "\\192.168.101.5\config"
-    Public g_set_Id As String = "Administrator"
-    Public g_set_Pass As String = "<password>"
+    ' The config share's account is read from app.config, not held in the program.
+    Public g_set_Id As String = My.Settings.ConfigShareUser
+    Public g_set_Pass As String = My.Settings.ConfigSharePassword
 
     Public g_DataPath As String = "\\192.168.101.5\in-house"
     Public g_Data_Drv As String
@@ -766,8 +767,7 @@ Module Global_Module
         "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\ALBUM_DB.mdb;Persist Security Info=True;Jet OLEDB:Database Password=<password>"
     Public Cnstring_PRINT As String = _
         "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\db_print_new.mdb"
-    Public Cnstring_SOLNERO As String = _
-        "Data Source=192.168.101.26;Initial Catalog=FENVINIX_MASTER;Persist Security Info=True;User ID=art_user;Password=<password>"
+    Public Cnstring_SOLNERO As String = My.Settings.SOLNERO
     Public gmetalic As Boolean
     Public gmetalic_code As String
     Public gsp_ink As Boolean
